@@ -1,0 +1,52 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LnkLbl2_mdf1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl2_2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl3_b2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl3_1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl3_b3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl3_2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl3_3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox67 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl3_mdf1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl3_mdf2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox21 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl3_mdf3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox68 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl4_5 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl5_3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl5_2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox29 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox30 As System.Windows.Forms.PictureBox
+    Friend WithEvents PaLb6 As System.Windows.Forms.Panel
+    Friend WithEvents LnkLbl6_3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl6_2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl6_1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl6_c3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl6_c2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl6_c1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox36 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl3_c3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl5_mdf3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl5_mdf2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl5_c3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl5_c2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PaLb8 As System.Windows.Forms.Panel
+    Friend WithEvents LnkLbl8_c2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox31 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl8_mdf1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox32 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl8_mdf2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox33 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents LnkLbl8_2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl8_1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl8_c1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox39 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents PictTool8 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictTool9 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl2_1 As System.Windows.Forms.LinkLabel
+End Class

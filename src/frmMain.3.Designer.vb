@@ -1,0 +1,57 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents LnkLbl6_a2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl8_b1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox10 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl8_3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl8_c3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox11 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl8_mdf3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox17 As System.Windows.Forms.PictureBox
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents StatusBarPanel4 As System.Windows.Forms.StatusBarPanel
+    Friend WithEvents LnkLbl4_3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl4_queJd As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox27 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl2_b4 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox28 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl2_b5 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox37 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl2_b6 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox38 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox40 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox41 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl5_c4 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl5_4 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl5_mdf4 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl2_b7 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox43 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl6_a3 As LinkLabel
+    Friend WithEvents PictureBox46 As PictureBox
+    Friend WithEvents PictureBox42 As PictureBox
+    Friend WithEvents LnkLbl5_b1 As LinkLabel
+    Friend WithEvents LnkLbl5_b2 As LinkLabel
+    Friend WithEvents PictureBox35 As PictureBox
+    Friend WithEvents LnkLbl2_c4 As LinkLabel
+    Friend WithEvents LnkLbl2_mdf3 As LinkLabel
+    Friend WithEvents LnkLbl2_4 As LinkLabel
+    Friend WithEvents PictureBox55 As PictureBox
+    Friend WithEvents PictureBox45 As PictureBox
+    Friend WithEvents PictureBox4 As PictureBox
+    Friend WithEvents LnkLbl5_b3 As LinkLabel
+    Friend WithEvents PictureBox6 As PictureBox
+    Friend WithEvents LnkLbl6_c4 As LinkLabel
+    Friend WithEvents LnkLbl6_4 As LinkLabel
+    Friend WithEvents PictureBox22 As PictureBox
+    Friend WithEvents PictureBox49 As PictureBox
+    Friend WithEvents PictureBox48 As PictureBox
+    Friend WithEvents PictureBox47 As PictureBox
+    Friend WithEvents LnkLbl6_a7 As LinkLabel
+    Friend WithEvents LnkLbl6_a6 As LinkLabel
+    Friend WithEvents LnkLbl6_a5 As LinkLabel
+    Friend WithEvents PictureBox51 As PictureBox
+    Friend WithEvents LnkLbl6_a8 As LinkLabel
+    Friend WithEvents LnkLbl4_queJd2 As LinkLabel
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PictureBox52 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl4_c1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox34 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl4_b6 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox19 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl2_b1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl4_4 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl4_c2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox9 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl4_m4 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox18 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox23 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox26 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl4_byplan As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl4_byAndjc As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl4_byQue As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox54 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl6_a10 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl2_5 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox57 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl2_mdf4 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl2_c5 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox58 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox60 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl5_b4 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PicMain As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl4_6 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl1_9 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl1_6 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl1_10 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl1_11 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl2_b3_1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl6_5 As System.Windows.Forms.LinkLabel
+    Friend WithEvents PictureBox56 As System.Windows.Forms.PictureBox
+    Friend WithEvents LnkLbl6_c5 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl1_8 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LnkLbl5_PanDian As System.Windows.Forms.LinkLabel
+    Friend WithEvents PlLiucheng As System.Windows.Forms.Panel
+    Friend WithEvents picboxLc As System.Windows.Forms.PictureBox
+    Friend WithEvents LinkLc1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LinkLc2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LinkLc3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LinkLc4 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LinkLc5 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LinkLc6 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LinkLc7 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LinkLc8 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LinkLc9 As System.Windows.Forms.LinkLabel
+End Class
