@@ -1,0 +1,117 @@
+''' <summary>The system and settings windows, opened as frmMain's handlers open them.</summary>
+Public Class SystemTests
+    Implements IClassFixture(Of DatabaseFixture)
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(fixture As DatabaseFixture)
+        db = fixture
+        Modal.Reset()
+    End Sub
+
+    ''' <summary>Ticks a permission box as a click does: it takes the focus, then changes.</summary>
+    Private Shared Sub Tick(f As frmUsers, caption As String, value As Boolean)
+        Dim box = AllControls(f).OfType(Of CheckBox)().First(Function(c) c.Text = caption)
+        f.TabPBox.SelectedTab = CType(box.Parent, TabPage)
+        Assert.True(box.Focus())
+        box.Checked = value
+    End Sub
+
+    Private Shared Function Row(grid As DataGridView, name As String) As DataGridViewRow
+        Return grid.Rows.Cast(Of DataGridViewRow)().FirstOrDefault(Function(r) CStr(r.Cells(0).Value) = name)
+    End Function
+
+    ''' <summary>Clicks a user in the list: the grid takes the focus, then the row.</summary>
+    Private Shared Sub Pick(f As frmUsers, name As String)
+        f.DataGridView1.Focus()
+        f.DataGridView1.CurrentCell = Row(f.DataGridView1, name).Cells(0)
+    End Sub
+
+    ''' <summary>Types a value into a DataGrid cell: the cell is made current first, as a click does.</summary>
+    Private Shared Sub Edit(grid As DataGrid, rowIndex As Integer, column As Integer, value As Object)
+        grid.CurrentCell = New DataGridCell(rowIndex, column)
+        grid(rowIndex, column) = value
+    End Sub
+
+    ''' <summary>Clicks a DataGrid cell times times: the first click makes it current, each further one ticks a box cell on.</summary>
+    Private Shared Sub ClickCell(grid As DataGrid, rowIndex As Integer, column As Integer, times As Integer)
+        Dim b = grid.GetCellBounds(rowIndex, column)
+        For i = 1 To times
+            GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid,
+                {New MouseEventArgs(MouseButtons.Left, 1, b.X + b.Width \ 2, b.Y + b.Height \ 2, 0)})
+        Next
+    End Sub
+
+    ''' <summary>Clicks a button with the mouse: it takes the focus, then the click.</summary>
+    Private Shared Sub Press(button As Button)
+        button.Focus()
+        button.PerformClick()
+    End Sub
+
+    Private Shared Function AllControls(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+
+    <Fact>
+    Public Sub UsersAddsAUserWithTheDefaultPasswordAndTickedRights()
+        Using f As New frmUsers
+            f.Show()
+            Assert.Null(Row(f.DataGridView1, "admin"))
+            Assert.NotNull(Row(f.DataGridView1, "user"))
+            Ui.ClickTool(f.ToolBar1, "Add")
+            Tick(f, "工价及辅助项目设置", True)
+            Modal.Answer(DialogResult.OK)
+            Ui.ClickTool(f.ToolBar1, "Save")
+        End Using
+        Dim added = db.Rows("SELECT * FROM _AllUsers WHERE MyUserName=@n", "张三").Rows(0)
+        Assert.Equal("888888", added("MyPassWord"))
+        Assert.Equal("操作员", added("MyUserRole"))
+        Assert.True(CBool(added("P17")))
+        Assert.False(CBool(added("P01")))
+    End Sub
+
+    <Fact>
+    Public Sub UsersChangesRightsAndDeletesAUser()
+        db.Execute("INSERT INTO _AllUsers (MyUserName, MyPassWord, MyUserRole) VALUES (@n, @p, @r)", "李四", "123", "业务员")
+        Using f As New frmUsers
+            f.Show()
+            Pick(f, "user")
+            Tick(f, "材料档案", False)
+            Tick(f, "用户设置及数据清理", True)
+            Pick(f, "李四")
+            Ui.ClickTool(f.ToolBar1, "Del")
+            Modal.Answer(DialogResult.OK)
+            Ui.ClickTool(f.ToolBar1, "Save")
+        End Using
+        Dim user = db.Rows("SELECT * FROM _AllUsers WHERE MyUserName=@n", "user").Rows(0)
+        Assert.True(CBool(user("P01")))
+        Assert.False(CBool(user("P15")))
+        Assert.True(CBool(user("P11")))
+        Assert.Equal(0, db.Scalar("SELECT count(*) FROM _AllUsers WHERE MyUserName=@n", "李四"))
+        Assert.Equal({"确实保存吗？"}, Modal.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub SystemSettingsSaveToTheTableAndTheModuleVariables()
+        pDanweiPhone = "" : SelfCountMethod = False : ysJsFangshi = 1 : managerPaperPP = False
+        Using f As New frmSysSet
+            f.Show()
+            Edit(f.DataGrid2, 0, 2, "新印刷厂")
+            Edit(f.DataGrid2, 8, 3, 45)
+            ClickCell(f.DataGrid2, 10, 4, 3)
+            Modal.Answer(DialogResult.OK)
+            Press(f.btnSave)
+            Assert.False(f.Visible)
+        End Using
+        Dim saved = db.Rows("SELECT * FROM _sysShezhi ORDER BY xtID").Rows
+        Assert.Equal("新印刷厂", saved(0)("xtValueStr"))
+        Assert.Equal(45.0, saved(8)("xtValueNum"))
+        Assert.False(CBool(saved(10)("xtValueBool")))
+        Assert.Equal("新印刷厂", pDanweiName)
+        Assert.Equal("010-12345678", pDanweiPhone)
+        Assert.Equal(45, ListIdtNumberScope)
+        Assert.Equal(1, kchxFangshi)
+        Assert.Equal(0, ysJsFangshi)
+        Assert.True(SelfCountMethod)
+        Assert.True(managerPaperPP)
+    End Sub
+End Class
