@@ -41,10 +41,15 @@ Public Class SystemTests
         Next
     End Sub
 
-    ''' <summary>Clicks a button with the mouse: it takes the focus, then the click.</summary>
+    ''' <summary>Clicks a button with the mouse: it takes the focus, and clicks unless the box left refuses it.</summary>
     Private Shared Sub Press(button As Button)
-        button.Focus()
-        button.PerformClick()
+        If button.Focus() Then button.PerformClick()
+    End Sub
+
+    ''' <summary>Types into a box: it takes the focus, then the text.</summary>
+    Private Shared Sub TypeIn(box As TextBox, text As String)
+        box.Focus()
+        box.Text = text
     End Sub
 
     Private Shared Function AllControls(c As Control) As IEnumerable(Of Control)
@@ -113,5 +118,42 @@ Public Class SystemTests
         Assert.Equal(0, ysJsFangshi)
         Assert.True(SelfCountMethod)
         Assert.True(managerPaperPP)
+    End Sub
+
+    <Fact>
+    Public Sub DocumentPropertiesSaveCaptionPrefixNumberAndDate()
+        Using f As New frmIdtInfo
+            f.Show()
+            f.DataGrid1.CurrentRowIndex = 18
+            Assert.Equal("费用单", f.txtIdtName.Text)
+            TypeIn(f.txtIdtName, "费用报销单")
+            TypeIn(f.txtIdtPre, "BX")
+            TypeIn(f.txtIdtNo, "12")
+            f.DTPData.Focus()
+            f.DTPData.Value = New Date(2024, 3, 5)
+            Press(f.btnSave)
+            Assert.False(f.Visible)
+        End Using
+        Dim saved = db.Rows("SELECT * FROM _AllTables WHERE TableEnName=@t", "Pay_Cost").Rows(0)
+        Assert.Equal("费用报销单", saved("TableCaption"))
+        Assert.Equal("BX", saved("TableIndentPre"))
+        Assert.Equal(12, saved("TableCurrentNumber"))
+        Assert.Equal(New Date(2024, 3, 5), CDate(saved("TableCurrentDate")).Date)
+    End Sub
+
+    <Fact>
+    Public Sub DocumentNumberThatIsNotANumberBecomesZero()
+        db.Execute("UPDATE _AllTables SET TableCurrentNumber=@n WHERE TableEnName=@t", 7, "Pay_InCome")
+        Using f As New frmIdtInfo
+            f.Show()
+            f.DataGrid1.CurrentRowIndex = 19
+            TypeIn(f.txtIdtNo, "七")
+            Press(f.btnSave)
+            Assert.Equal("0", f.txtIdtNo.Text)
+            Assert.True(f.Visible)
+            Press(f.btnSave)
+            Assert.False(f.Visible)
+        End Using
+        Assert.Equal(0, db.Scalar("SELECT TableCurrentNumber FROM _AllTables WHERE TableEnName=@t", "Pay_InCome"))
     End Sub
 End Class
