@@ -213,7 +213,6 @@ Public Class frmOtherSet
         Catch myex As Exception
             MsgBox(myex.Message)
         End Try
-        isModified = False
     End Sub
 
 End Class

@@ -52,6 +52,10 @@ Public Class SystemTests
         box.Text = text
     End Sub
 
+    Private Shared Sub Category(f As frmOtherSet, name As String)
+        f.TreeView1.SelectedNode = f.TreeView1.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = name)
+    End Sub
+
     Private Shared Function AllControls(c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
     End Function
@@ -155,5 +159,39 @@ Public Class SystemTests
             Assert.False(f.Visible)
         End Using
         Assert.Equal(0, db.Scalar("SELECT TableCurrentNumber FROM _AllTables WHERE TableEnName=@t", "Pay_InCome"))
+    End Sub
+
+    <Fact>
+    Public Sub AuxiliaryListsAddDeleteAndSaveAcrossCategories()
+        Using f As New frmOtherSet
+            f.Show()
+            Category(f, "付款方式")
+            f.btnAdd.PerformClick()
+            Edit(f.DataGrid1, 3, 0, "汇票")
+            f.DataGrid1.CurrentRowIndex = 2
+            f.btnDel.PerformClick()
+            Category(f, "运输方式")
+            Modal.Answer(DialogResult.OK, DialogResult.OK)
+            f.btnSave.PerformClick()
+        End Using
+        Assert.Equal({"确实保存吗？", "保存完毕！"}, Modal.Messages)
+        Assert.Equal({"现金", "转帐", "汇票"}, db.Rows("SELECT EnumItem FROM _EnumClass WHERE EnumName=@n ORDER BY EnumId", "付款方式").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
+    End Sub
+
+    <Fact>
+    Public Sub AuxiliaryListsKeepBuiltInItemsAndRefuseAnEmptyOne()
+        Using f As New frmOtherSet
+            f.Show()
+            Category(f, "员工身份")
+            f.DataGrid1.CurrentRowIndex = 0
+            f.btnDel.PerformClick()
+            f.btnAdd.PerformClick()
+            Edit(f.DataGrid1, 6, 0, DBNull.Value)
+            f.btnSave.PerformClick()
+            f.btnReset.PerformClick()
+            Assert.Equal(6, f.BindingContext(f.DataGrid1.DataSource).Count)
+        End Using
+        Assert.Equal({"默认项，不能删除！", "项目内容不能为空！"}, Modal.Messages)
+        Assert.Equal(6, db.Scalar("SELECT count(*) FROM _EnumClass WHERE EnumName=@n", "员工身份"))
     End Sub
 End Class
