@@ -194,4 +194,73 @@ Public Class SystemTests
         Assert.Equal({"默认项，不能删除！", "项目内容不能为空！"}, Modal.Messages)
         Assert.Equal(6, db.Scalar("SELECT count(*) FROM _EnumClass WHERE EnumName=@n", "员工身份"))
     End Sub
+
+    <Fact>
+    Public Sub PaperFormatsAddAndSave()
+        Using f As New frmZhiDu
+            f.Show()
+            f.btnAdd.PerformClick()
+            f.dgridZhiDu.CurrentRowIndex = 2
+            Assert.Equal("889", f.txtDuX.Text)
+            TypeIn(f.txtDuName, "特规")
+            TypeIn(f.txtDuX, "900")
+            TypeIn(f.txtDuY, "1280")
+            Modal.Answer(DialogResult.OK)
+            Press(f.btnSave)
+        End Using
+        Dim saved = db.Rows("SELECT * FROM zzhiduSet WHERE zhiduName=@n", "特规").Rows(0)
+        Assert.Equal(db.Scalar("SELECT max(Sys_RecordNo) FROM zzhiduSet"), saved("Sys_RecordNo"))
+        Assert.Equal(900.0, saved("zhiduX"))
+        Assert.Equal(1280.0, saved("zhiduY"))
+        Assert.Equal({"保存后不能删除，确实保存吗？"}, Modal.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub PaperFormatsResetDropsUnsavedChanges()
+        Using f As New frmZhiDu
+            f.Show()
+            TypeIn(f.txtDuX, "800")
+            f.btnAdd.PerformClick()
+            Press(f.btnReset)
+            Assert.Equal(db.Scalar("SELECT count(*) FROM zzhiduSet"), f.BindingContext(f.dgridZhiDu.DataSource, f.dgridZhiDu.DataMember).Count)
+            Assert.Equal("787", f.txtDuX.Text)
+            Modal.Answer(DialogResult.OK)
+            Press(f.btnSave)
+        End Using
+        Assert.Equal(787.0, db.Scalar("SELECT zhiduX FROM zzhiduSet WHERE Sys_RecordNo=@n", 1))
+    End Sub
+
+    <Fact>
+    Public Sub PaperFormatWithoutANameIsRefused()
+        Using f As New frmZhiDu
+            f.Show()
+            TypeIn(f.txtDuName, " ")
+            Press(f.btnSave)
+        End Using
+        Assert.Equal({"此项不能为空！"}, Modal.Messages)
+        Assert.Equal("正度", db.Scalar("SELECT zhiduName FROM zzhiduSet WHERE Sys_RecordNo=@n", 1))
+    End Sub
+
+    <Fact>
+    Public Sub MessageBoardPostsAndShowsTodaysMessages()
+        db.Execute("INSERT INTO _NoteRec (fNo, fName, fTime, fczxz, fList) VALUES (@a, @b, @c, @d, @e)", "1", "张三", Today.AddHours(8), "留言", "早上好")
+        db.Execute("INSERT INTO _NoteRec (fNo, fName, fTime, fczxz, fList) VALUES (@a, @b, @c, @d, @e)", "2", "张三", Today.AddDays(-1), "留言", "昨天的")
+        Using f As New frmNotePad
+            f.Show()
+            Assert.Contains("早上好", f.TextBox1.Text)
+            Assert.DoesNotContain("昨天的", f.TextBox1.Text)
+            f.Button1.PerformClick()
+            Assert.Equal(2, db.Scalar("SELECT count(*) FROM _NoteRec"))
+            f.TextBox2.Text = "下午开会"
+            f.Button1.PerformClick()
+            Assert.Equal("", f.TextBox2.Text)
+            f.Timer1.Interval = 50
+            Dim until = Now.AddSeconds(5)
+            While Not f.TextBox1.Text.Contains("下午开会") AndAlso Now < until
+                Application.DoEvents()
+            End While
+            Assert.Matches("admin  \S+ \S+  说：\r\n  下午开会", f.TextBox1.Text)
+        End Using
+        Assert.Equal("admin", db.Scalar("SELECT fName FROM _NoteRec WHERE fList=@l", "下午开会"))
+    End Sub
 End Class
