@@ -263,4 +263,76 @@ Public Class SystemTests
         End Using
         Assert.Equal("admin", db.Scalar("SELECT fName FROM _NoteRec WHERE fList=@l", "下午开会"))
     End Sub
+
+    <Fact>
+    Public Sub SheetCuttingListsFourLayoutsPerPaperFormatAndDrawsOne()
+        Using f As New frmKaiZhi
+            f.Show()
+            f.btnSuanKai.PerformClick()
+            Assert.Equal(4 * CInt(db.Scalar("SELECT count(*) FROM zzhiduSet")), f.ListBox1.Items.Count)
+            Assert.Matches("^正度 +10联 +全开 +71\.3797%$", CStr(f.ListBox1.Items(0)))
+            f.ListBox1.SelectedIndex = 0
+            Using shot As New Drawing.Bitmap(f.Panel2.Width, f.Panel2.Height)
+                Using g = Drawing.Graphics.FromImage(shot)
+                    g.CopyFromScreen(f.Panel2.PointToScreen(Drawing.Point.Empty), Drawing.Point.Empty, shot.Size)
+                End Using
+                Assert.Contains(Drawing.Color.Blue.ToArgb(), Enumerable.Range(0, shot.Width * shot.Height).Select(Function(i) shot.GetPixel(i Mod shot.Width, i \ shot.Width).ToArgb()))
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>The layout that frmBaoyangAndCheck's 布局 button edits: three columns, the third not enabled.</summary>
+    Private Function OpenMachinePlanLayout() As frmStyle
+        db.Execute("DELETE FROM Stru_Machine_Plan")
+        db.Execute("INSERT INTO Stru_Machine_Plan (FieldID, FieldName, FieldCaption, FieldColumnKind, FieldEnable) VALUES " &
+                   "(1, @a, @b, @c, 1), (2, @d, @e, @c, 1), (3, @f, @g, @c, 0)", "MachineName", "设备名称", "一般列", "BaoyangItem", "保养条目", "Sys_RecordNo", "序号")
+        Dim f As New frmStyle With {.struTableName = "Stru_Machine_Plan"}
+        f.Show()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub LayoutSavesCaptionWidthVisibilityAlignmentAndFormat()
+        Using f = OpenMachinePlanLayout()
+            Assert.Equal(2, f.BindingContext(f.DataGrid1.DataSource).Count)
+            Edit(f.DataGrid1, 0, 1, "机台")
+            Edit(f.DataGrid1, 0, 2, 120)
+            Edit(f.DataGrid1, 0, 3, 1)
+            Edit(f.DataGrid1, 0, 4, "n2")
+            ClickCell(f.DataGrid1, 1, 0, 2)
+            Press(f.btnSave)
+            Assert.Equal(DialogResult.OK, f.DialogResult)
+        End Using
+        Dim saved = db.Rows("SELECT * FROM Stru_Machine_Plan ORDER BY FieldID").Rows
+        Assert.Equal({"机台", "120", "1", "n2", "True"}, {"FieldCaption", "FieldWidth", "FieldAlignment", "FieldFormatString", "FieldVisible"}.Select(Function(c) CStr(saved(0)(c))))
+        Assert.False(CBool(saved(1)("FieldVisible")))
+        Assert.Empty(Modal.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub LayoutRefusesAnEmptyCaptionOrNoVisibleColumn()
+        Using f = OpenMachinePlanLayout()
+            Edit(f.DataGrid1, 1, 1, "")
+            Press(f.btnSave)
+            Edit(f.DataGrid1, 1, 1, "条目")
+            f.btnDelAll.PerformClick()
+            Press(f.btnSave)
+            Assert.True(f.Visible)
+        End Using
+        Assert.Equal({"列标题不能为空！", "请至少选中一项！"}, Modal.Messages)
+        Assert.Equal("保养条目", db.Scalar("SELECT FieldCaption FROM Stru_Machine_Plan WHERE FieldID=@n", 2))
+    End Sub
+
+    <Fact>
+    Public Sub LayoutCannotBeSavedWithoutRightP19()
+        db.LogIn("user")
+        Try
+            Using f = OpenMachinePlanLayout()
+                Assert.False(f.btnSave.Enabled)
+            End Using
+        Finally
+            db.LogIn("admin")
+        End Try
+        Assert.Equal({"您没有此操作权限！"}, Modal.Messages)
+    End Sub
 End Class
