@@ -32,7 +32,7 @@ Public Class SystemTests
         grid(rowIndex, column) = value
     End Sub
 
-    ''' <summary>Clicks a DataGrid cell times times: the first click makes it current, each further one ticks a box cell on.</summary>
+    ''' <summary>Clicks a DataGrid cell times times: the first click makes it current, each further one toggles a box cell.</summary>
     Private Shared Sub ClickCell(grid As DataGrid, rowIndex As Integer, column As Integer, times As Integer)
         Dim b = grid.GetCellBounds(rowIndex, column)
         For i = 1 To times
@@ -334,5 +334,18 @@ Public Class SystemTests
             db.LogIn("admin")
         End Try
         Assert.Equal({"您没有此操作权限！"}, Modal.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub ClearingBusinessDataEmptiesTheDocumentsAndResetsTheCounters()
+        db.Execute("INSERT INTO Idt_SaleIndent (SelfNumber) VALUES (@a)", "DD2024030001")
+        db.Execute("INSERT INTO Pay_Sale (SelfNumber) VALUES (@a)", "SK2024030001")
+        db.Execute("INSERT INTO Machine_Plan (Sys_RecordNo, MachineName) VALUES (@n, @m)", 1, "海德堡")
+        db.Execute("UPDATE _AllTables SET TableCurrentNumber=@n", 5)
+        Assert.True(havePermit("P01", CurrentUserName))
+        DelAlltableDate()
+        Assert.Equal({"清理完毕！"}, Modal.Messages)
+        Assert.Equal(0, db.Scalar("SELECT (SELECT count(*) FROM Idt_SaleIndent) + (SELECT count(*) FROM Pay_Sale) + (SELECT count(*) FROM Machine_Plan)"))
+        Assert.Equal(0, db.Scalar("SELECT max(TableCurrentNumber) FROM _AllTables"))
     End Sub
 End Class
