@@ -102,26 +102,31 @@ Public Class SystemTests
     <Fact>
     Public Sub SystemSettingsSaveToTheTableAndTheModuleVariables()
         pDanweiPhone = "" : SelfCountMethod = False : ysJsFangshi = 1 : managerPaperPP = False
-        Using f As New frmSysSet
-            f.Show()
-            Edit(f.DataGrid2, 0, 2, "新印刷厂")
-            Edit(f.DataGrid2, 8, 3, 45)
-            ClickCell(f.DataGrid2, 10, 4, 3)
-            Modal.Answer(DialogResult.OK)
-            Press(f.btnSave)
-            Assert.False(f.Visible)
-        End Using
-        Dim saved = db.Rows("SELECT * FROM _sysShezhi ORDER BY xtID").Rows
-        Assert.Equal("新印刷厂", saved(0)("xtValueStr"))
-        Assert.Equal(45.0, saved(8)("xtValueNum"))
-        Assert.False(CBool(saved(10)("xtValueBool")))
-        Assert.Equal("新印刷厂", pDanweiName)
-        Assert.Equal("010-12345678", pDanweiPhone)
-        Assert.Equal(45, ListIdtNumberScope)
-        Assert.Equal(1, kchxFangshi)
-        Assert.Equal(0, ysJsFangshi)
-        Assert.True(SelfCountMethod)
-        Assert.True(managerPaperPP)
+        Try
+            Using f As New frmSysSet
+                f.Show()
+                Edit(f.DataGrid2, 0, 2, "新印刷厂")
+                Edit(f.DataGrid2, 8, 3, 45)
+                ClickCell(f.DataGrid2, 10, 4, 3)
+                Modal.Answer(DialogResult.OK)
+                Press(f.btnSave)
+                Assert.False(f.Visible)
+            End Using
+            Dim saved = db.Rows("SELECT * FROM _sysShezhi ORDER BY xtID").Rows
+            Assert.Equal("新印刷厂", saved(0)("xtValueStr"))
+            Assert.Equal(45.0, saved(8)("xtValueNum"))
+            Assert.False(CBool(saved(10)("xtValueBool")))
+            Assert.Equal("新印刷厂", pDanweiName)
+            Assert.Equal("010-12345678", pDanweiPhone)
+            Assert.Equal(45, ListIdtNumberScope)
+            Assert.Equal(1, kchxFangshi)
+            Assert.Equal(0, ysJsFangshi)
+            Assert.True(SelfCountMethod)
+            Assert.True(managerPaperPP)
+        Finally
+            ' Other classes' windows read these: back to the values the program starts with.
+            pDanweiName = "" : ListIdtNumberScope = 30 : kchxFangshi = 0
+        End Try
     End Sub
 
     <Fact>
