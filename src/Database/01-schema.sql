@@ -49,9 +49,10 @@ CREATE TABLE Arc_Machine (MachineTopID nvarchar(50), MachineName nvarchar(100), 
 GO
 CREATE TABLE GoodsKind_Buy (GoodsTopID nvarchar(50), GoodsSysID nvarchar(50) NOT NULL, CONSTRAINT PK_GoodsKind_Buy PRIMARY KEY (GoodsSysID))
 GO
--- GoodsRefTime stays last: frmGoodsArcSet1 gives every column but the last a default
-CREATE TABLE GoodsArc_Buy (GoodsTopID nvarchar(50), GoodsSysID nvarchar(50), GoodsName nvarchar(100) NOT NULL, GoodsCountry nvarchar(50), GoodsVersion int, GoodsSize int,
- GoodsSizeX float, GoodsSizeY float, GoodsWeight float, GoodsMetering nvarchar(20), GoodsPriceD float, GoodsPriceZ float, GoodsPrice float NOT NULL DEFAULT 0, GoodsPriceEx float,
+-- GoodsRefTime stays last: frmGoodsArcSet1 gives every column but the last a default. Its edit boxes follow the column
+-- order, and GoodsName, built when its box is entered, comes after the brand, size and weight it is built from
+CREATE TABLE GoodsArc_Buy (GoodsTopID nvarchar(50), GoodsSysID nvarchar(50), GoodsCountry nvarchar(50), GoodsVersion int, GoodsSize int,
+ GoodsSizeX float, GoodsSizeY float, GoodsWeight float, GoodsName nvarchar(100) NOT NULL, GoodsMetering nvarchar(20), GoodsPriceD float, GoodsPriceZ float, GoodsPrice float NOT NULL DEFAULT 0, GoodsPriceEx float,
  GoodsInitAmount float NOT NULL DEFAULT 0, GoodsInitPrice float, GoodsInAmount float, GoodsOutAmount float, GoodsCurAmount float, GoodsCurSum float,
  IsBJUsed bit NOT NULL DEFAULT 0, GoodsRefTime datetime, CONSTRAINT PK_GoodsArc_Buy PRIMARY KEY (GoodsName))
 GO

@@ -31,18 +31,19 @@ INSERT INTO Stru_GoodsKind_Buy (FieldID, FieldName, FieldCaption, FieldColumnKin
  (1, 'GoodsTopID', N'材料大类', N'枚举列', 120, 1, 'EnumItem', N'材料大类'), (2, 'GoodsSysID', N'材料类别', N'一般列', 120, 1, NULL, NULL)
 GO
 -- GoodsRefTime, written by the stock refresh only, is shown in the list and not edited
-INSERT INTO Stru_GoodsArc_Buy (FieldID, FieldName, FieldCaption, FieldColumnKind, FieldDefault, FieldWidth, FieldAlignment, FieldEnable, FieldPrnFront, FieldSourceFieldName, FieldSourceTableName, FieldExpress) VALUES
- (1, 'GoodsTopID', N'材料大类', N'一般列', NULL, 80, 0, 1, 1, NULL, NULL, NULL), (2, 'GoodsSysID', N'材料类别', N'一般列', NULL, 80, 0, 1, 1, NULL, NULL, NULL),
- (3, 'GoodsName', N'材料名称', N'一般列', N'新材料', 160, 0, 1, 1, NULL, NULL, NULL), (4, 'GoodsCountry', N'品牌产地', N'枚举列', NULL, 60, 0, 1, 1, 'EnumItem', N'材料品牌', NULL),
- (5, 'GoodsVersion', N'纸度', N'档案列', NULL, 50, 0, 1, 1, 'zhiduName', 'zzhiduSet', ' ORDER BY Sys_RecordNo'), (6, 'GoodsSize', N'开数', N'数据列', '0', 40, 2, 1, 1, NULL, NULL, NULL),
- (7, 'GoodsSizeX', N'宽(mm)', N'数据列', '0', 50, 2, 1, 1, NULL, NULL, NULL), (8, 'GoodsSizeY', N'长(mm)', N'数据列', '0', 50, 2, 1, 1, NULL, NULL, NULL),
- (9, 'GoodsWeight', N'克重', N'数据列', '0', 50, 2, 1, 1, NULL, NULL, NULL), (10, 'GoodsMetering', N'单位', N'枚举列', NULL, 40, 0, 1, 1, 'EnumItem', N'材料单位', NULL),
- (11, 'GoodsPriceD', N'吨价', N'数据列', '0', 60, 2, 1, 1, NULL, NULL, NULL), (12, 'GoodsPriceZ', N'张价', N'数据列', '0', 60, 2, 1, 1, NULL, NULL, NULL),
- (13, 'GoodsPrice', N'最近价', N'数据列', '0', 60, 2, 1, 1, NULL, NULL, NULL), (14, 'GoodsPriceEx', N'上次价', N'数据列', '0', 60, 2, 1, 1, NULL, NULL, NULL),
- (15, 'GoodsInitAmount', N'期初数量', N'数据列', '0', 60, 2, 1, 1, NULL, NULL, NULL), (16, 'GoodsInitPrice', N'期初单价', N'数据列', '0', 60, 2, 1, 1, NULL, NULL, NULL),
- (17, 'GoodsInAmount', N'入库数量', N'数据列', '0', 60, 2, 1, 1, NULL, NULL, NULL), (18, 'GoodsOutAmount', N'出库数量', N'数据列', '0', 60, 2, 1, 1, NULL, NULL, NULL),
- (19, 'GoodsCurAmount', N'库存数量', N'数据列', '0', 60, 2, 1, 1, NULL, NULL, NULL), (20, 'GoodsCurSum', N'库存金额', N'数据列', '0', 70, 2, 1, 1, NULL, NULL, NULL),
- (21, 'IsBJUsed', N'报价用', N'是否列', NULL, 50, 1, 1, 1, NULL, NULL, NULL), (22, 'GoodsRefTime', N'刷新时间', N'日期列', NULL, 120, 0, 0, 1, NULL, NULL, NULL)
+INSERT INTO Stru_GoodsArc_Buy (FieldID, FieldName, FieldCaption, FieldColumnKind, FieldDefault, FieldWidth, FieldAlignment, FieldEnable, FieldVisible, FieldPrnFront, FieldSourceFieldName, FieldSourceTableName, FieldExpress) VALUES
+ (1, 'GoodsTopID', N'材料大类', N'一般列', NULL, 80, 0, 1, 1, 1, NULL, NULL, NULL), (2, 'GoodsSysID', N'材料类别', N'一般列', NULL, 80, 0, 1, 1, 1, NULL, NULL, NULL),
+ (3, 'GoodsCountry', N'品牌产地', N'枚举列', NULL, 60, 0, 1, 1, 1, 'EnumItem', N'材料品牌', NULL),
+ (4, 'GoodsVersion', N'纸度', N'档案列', NULL, 50, 0, 1, 0, 1, 'zhiduName', 'zzhiduSet', ' ORDER BY Sys_RecordNo'), (5, 'GoodsSize', N'开数', N'数据列', '0', 40, 2, 1, 1, 1, NULL, NULL, NULL),
+ (6, 'GoodsSizeX', N'宽(mm)', N'数据列', '0', 50, 2, 1, 1, 1, NULL, NULL, NULL), (7, 'GoodsSizeY', N'长(mm)', N'数据列', '0', 50, 2, 1, 1, 1, NULL, NULL, NULL),
+ (8, 'GoodsWeight', N'克重', N'数据列', '0', 50, 2, 1, 1, 1, NULL, NULL, NULL), (9, 'GoodsName', N'材料名称', N'一般列', N'新材料', 160, 0, 1, 1, 1, NULL, NULL, NULL),
+ (10, 'GoodsMetering', N'单位', N'枚举列', NULL, 40, 0, 1, 1, 1, 'EnumItem', N'材料单位', NULL),
+ (11, 'GoodsPriceD', N'吨价', N'数据列', '0', 60, 2, 1, 1, 1, NULL, NULL, NULL), (12, 'GoodsPriceZ', N'张价', N'数据列', '0', 60, 2, 1, 1, 1, NULL, NULL, NULL),
+ (13, 'GoodsPrice', N'最近价', N'数据列', '0', 60, 2, 1, 1, 1, NULL, NULL, NULL), (14, 'GoodsPriceEx', N'上次价', N'数据列', '0', 60, 2, 1, 1, 1, NULL, NULL, NULL),
+ (15, 'GoodsInitAmount', N'期初数量', N'数据列', '0', 60, 2, 1, 1, 1, NULL, NULL, NULL), (16, 'GoodsInitPrice', N'期初单价', N'数据列', '0', 60, 2, 1, 1, 1, NULL, NULL, NULL),
+ (17, 'GoodsInAmount', N'入库数量', N'数据列', '0', 60, 2, 1, 1, 1, NULL, NULL, NULL), (18, 'GoodsOutAmount', N'出库数量', N'数据列', '0', 60, 2, 1, 1, 1, NULL, NULL, NULL),
+ (19, 'GoodsCurAmount', N'库存数量', N'数据列', '0', 60, 2, 1, 1, 1, NULL, NULL, NULL), (20, 'GoodsCurSum', N'库存金额', N'数据列', '0', 70, 2, 1, 1, 1, NULL, NULL, NULL),
+ (21, 'IsBJUsed', N'报价用', N'是否列', NULL, 50, 1, 1, 1, 1, NULL, NULL, NULL), (22, 'GoodsRefTime', N'刷新时间', N'日期列', NULL, 120, 0, 0, 1, 1, NULL, NULL, NULL)
 GO
 INSERT INTO Stru_Arc_Client_Sale (FieldID, FieldName, FieldCaption, FieldColumnKind, FieldDefault, FieldWidth, FieldPrnFront, FieldWhatPart, FieldSourceFieldName, FieldSourceTableName, FieldExpress) VALUES
  (1, 'ClientName', N'客户名称', N'一般列', NULL, 160, 1, NULL, NULL, NULL, NULL),
