@@ -8,8 +8,8 @@ Imports System.Windows.Forms
 Module MdlCreateControls
     ''' <summary>
     ''' Runs struSql (rows of a Stru_* table in FieldID order) and, for each row, adds a caption Label
-    ''' and then one edit control named FieldName, two fields to a line or as many as the panel's
-    ''' width holds. The control follows FieldColumnKind: 档案列 and 枚举列 give a ComboBox with Tag 1
+    ''' and then one edit control named FieldName, as many fields to a 24-pixel line as the panel's
+    ''' width holds at ctlWidth per edit control. The control follows FieldColumnKind: 档案列 and 枚举列 give a ComboBox with Tag 1
     ''' (a lookup that must not stay empty), bound by SelectedIndex when its column is an int;
     ''' 日期列 a DateTimePicker; 是否列 a CheckBox; any other kind a TextBox. Every other control has
     ''' Tag 0. A row whose FieldWhatPart names a page other than 公共部分 goes to that page of
@@ -17,6 +17,8 @@ Module MdlCreateControls
     ''' get one item per row, FieldDefault as read (DBNull included) and FieldColumnKind.
     ''' A DataTable source is bound through its DataSet as "tableName.FieldName", so that
     ''' BindingContext(ds, tableName) manages the controls; a DataView source is bound directly.
+    ''' A control writes its value to the row as it changes, so values the window sets in code (prices
+    ''' worked out when a box is left) are saved as well as typed ones.
     ''' A grid docked at the bottom of pal1 is shortened so the fields stay above it.
     ''' Returns the number of edit controls made.
     ''' </summary>
