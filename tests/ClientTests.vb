@@ -75,4 +75,137 @@ Public Class ClientTests
             Assert.StartsWith("版本：", f.lblVersion.Text)
         End Using
     End Sub
+
+    ''' <summary>The client window as frmMain opens it from its menu (Text and table set), shown.</summary>
+    Private Shared Function OpenList(text As String, table As String) As frmClientManage
+        Dim f As New frmClientManage
+        f.Text = text
+        f.tableArcOrIniName = table
+        f.Show()
+        Return f
+    End Function
+
+    ''' <summary>Answers the next frmArcClientSet: sets the named fields, then saves.</summary>
+    Private Shared Sub SaveClient(ParamArray fields As String())
+        Modal.Drive(Of frmArcClientSet)(Sub(s)
+                                            For i = 0 To fields.Length - 1 Step 2
+                                                s.Controls.Find(fields(i), True).Single().Text = fields(i + 1)
+                                            Next
+                                            s.btnSave.PerformClick()
+                                        End Sub)
+    End Sub
+
+    Private Shared Function Names(f As frmClientManage) As String()
+        Return f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("ClientName").Value)).ToArray()
+    End Function
+
+    Private Shared Sub Pick(f As frmClientManage, name As String)
+        f.DataGridView1.CurrentCell = f.DataGridView1.Rows(Array.IndexOf(Names(f), name)).Cells("ClientName")
+    End Sub
+
+    <Fact>
+    Public Sub SalesClientsAreAddedModifiedAndDeleted()
+        Using f = OpenList("销售客户管理", "Arc_Client_Sale")
+            Assert.Contains("华文出版社", Names(f))
+            Assert.Equal("客户名称", f.DataGridView1.Columns("ClientName").HeaderText)
+            SaveClient("ClientName", "远航广告", "ClientPhone", "0731-5550001")
+            Ui.ClickTool(f.ToolBar1, "Add")
+            Assert.Contains("远航广告", Names(f))
+            Pick(f, "远航广告")
+            Modal.Drive(Of frmArcClientSet)(Sub(s)
+                                                Assert.Equal("0731-5550001", s.Controls.Find("ClientPhone", True).Single().Text)
+                                                s.Controls.Find("ClientPhone", True).Single().Text = "0731-5550002"
+                                                s.btnSave.PerformClick()
+                                            End Sub)
+            Ui.ClickTool(f.ToolBar1, "Modify")
+            Assert.Equal("0731-5550002", db.Scalar("SELECT ClientPhone FROM Arc_Client_Sale WHERE ClientName=@n", "远航广告"))
+            Pick(f, "远航广告")
+            Modal.Answer(DialogResult.OK)
+            Ui.ClickTool(f.ToolBar1, "Del")
+            Assert.DoesNotContain("远航广告", Names(f))
+        End Using
+        Assert.Equal(0, db.Scalar("SELECT count(*) FROM Arc_Client_Sale WHERE ClientName=@n", "远航广告"))
+        Assert.Equal({"确实删除吗？"}, Modal.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub SuppliersAndOutsourcersAreAddedWithTheirOwnLayouts()
+        Using f = OpenList("供应商管理", "Arc_Client_Buy")
+            Assert.Equal("供应商名称", f.DataGridView1.Columns("ClientName").HeaderText)
+            SaveClient("ClientName", "新星纸品", "ClientFax", "0731-5550009", "InitDebt", "120")
+            Ui.ClickTool(f.ToolBar1, "Add")
+            Assert.Contains("新星纸品", Names(f))
+        End Using
+        Dim supplier = db.Rows("SELECT ClientFax, InitDebt, IsUsed FROM Arc_Client_Buy WHERE ClientName=@n", "新星纸品").Rows(0)
+        Assert.Equal({"0731-5550009", "120", "True"}, supplier.ItemArray.Select(Function(v) CStr(v)))
+        Using f = OpenList("外加工单位管理", "Arc_Client_Other")
+            Assert.Equal("外加工单位", f.DataGridView1.Columns("ClientName").HeaderText)
+            SaveClient("ClientName", "恒信覆膜厂", "ClientLxr", "周师傅")
+            Ui.ClickTool(f.ToolBar1, "Add")
+            Assert.Contains("恒信覆膜厂", Names(f))
+        End Using
+        Assert.Equal("周师傅", db.Scalar("SELECT ClientLxr FROM Arc_Client_Other WHERE ClientName=@n", "恒信覆膜厂"))
+        Assert.Empty(Modal.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub ClientWithoutANameIsRefused()
+        Dim before = db.Scalar("SELECT count(*) FROM Arc_Client_Buy")
+        Using f = OpenList("供应商管理", "Arc_Client_Buy")
+            SaveClient("ClientLxr", "王五")
+            Ui.ClickTool(f.ToolBar1, "Add")
+        End Using
+        Assert.Contains("ClientName", Assert.Single(Modal.Messages))
+        Assert.Equal(before, db.Scalar("SELECT count(*) FROM Arc_Client_Buy"))
+    End Sub
+
+    <Fact>
+    Public Sub DuplicateClientIsRefused()
+        Using f = OpenList("外加工单位管理", "Arc_Client_Other")
+            SaveClient("ClientName", "精诚装订厂", "ClientLxr", "王五")
+            Ui.ClickTool(f.ToolBar1, "Add")
+        End Using
+        Assert.Contains("PK_Arc_Client_Other", Assert.Single(Modal.Messages))
+        Assert.Equal("李师傅", db.Scalar("SELECT ClientLxr FROM Arc_Client_Other WHERE ClientName=@n", "精诚装订厂"))
+    End Sub
+
+    <Fact>
+    Public Sub ClientListLayoutIsEdited()
+        Using f = OpenList("供应商管理", "Arc_Client_Buy")
+            Modal.Drive(Of frmStyle)(Sub(s)
+                                         Dim rows = CType(s.DataGrid1.DataSource, DataView)
+                                         rows(1)("FieldCaption") = "联系人员" : rows(3)("FieldVisible") = False
+                                         s.btnSave.PerformClick()
+                                     End Sub)
+            Ui.ClickTool(f.ToolBar1, "Caption")
+            Assert.Equal("联系人员", f.DataGridView1.Columns("ClientLxr").HeaderText)
+            Assert.False(f.DataGridView1.Columns("ClientFax").Visible)
+        End Using
+        Assert.Equal(False, db.Scalar("SELECT FieldVisible FROM Stru_Arc_Client_Buy WHERE FieldName=@n", "ClientFax"))
+    End Sub
+
+    <Fact>
+    Public Sub ClientListIsExportedAndPrinted()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xls")
+        Dim preview As PrintPreviewDialog = Nothing
+        Using f = OpenList("外加工单位管理", "Arc_Client_Other")
+            ' Mono's save dialog: the file name box is its one editable plain ComboBox.
+            Modal.Drive(Of Form)(Sub(d)
+                                     d.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                                     CType(d.AcceptButton, Button).PerformClick()
+                                 End Sub)
+            Ui.ClickTool(f.ToolBar1, "Excel")
+            Modal.Drive(Of PrintPreviewDialog)(Sub(p)
+                                                   preview = p
+                                                   p.Close()
+                                               End Sub)
+            f.mnuPrintView.PerformClick()
+        End Using
+        Dim lines = IO.File.ReadAllLines(file)
+        IO.File.Delete(file)
+        Assert.StartsWith("外加工单位" & vbTab & "联系人", lines(0))
+        Assert.Contains(lines, Function(l) l.StartsWith("精诚装订厂" & vbTab & "李师傅"))
+        Assert.Equal("档案表", preview.Document.DocumentName)
+        Assert.Equal({"导出成功！"}, Modal.Messages)
+    End Sub
 End Class
