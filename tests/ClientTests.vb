@@ -74,6 +74,7 @@ Public Class ClientTests
             Assert.Equal("当前操作员：admin", f.lblUser.Text)
             Assert.StartsWith("版本：", f.lblVersion.Text)
         End Using
+        pDanweiName = ""
     End Sub
 
     ''' <summary>The client window as frmMain opens it from its menu (Text and table set), shown.</summary>
