@@ -1,6 +1,3 @@
-Imports System.Data
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' Builds a window's edit controls from the rows of a Stru_* layout table and binds them to the
 ''' caller's data.

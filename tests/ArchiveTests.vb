@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>The archive lists and their edit windows, opened as frmMain's handlers open them.</summary>
 Public Class ArchiveTests
     Implements IClassFixture(Of DatabaseFixture)
@@ -8,23 +6,6 @@ Public Class ArchiveTests
     Public Sub New(fixture As DatabaseFixture)
         db = fixture
         Modal.Reset()
-    End Sub
-
-    ''' <summary>The edit control that CreateControlsFromStru made for a column.</summary>
-    Friend Shared Function Field(f As Form, name As String) As Control
-        Return f.Controls.Find(name, True).Single()
-    End Function
-
-    Friend Shared Function Column(grid As DataGridView, name As String) As String()
-        Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(name).Value)).ToArray()
-    End Function
-
-    ''' <summary>Clicks the grid row whose cell in the named column holds value.</summary>
-    Friend Shared Sub Pick(grid As DataGridView, name As String, value As String)
-        Dim row = Array.IndexOf(Column(grid, name), value)
-        Dim col = grid.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.Visible).Index
-        grid.CurrentCell = grid.Rows(row).Cells(col)
-        GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(col, row)})
     End Sub
 
     Private Function Row(sql As String, ParamArray values As Object()) As DataRow

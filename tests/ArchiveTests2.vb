@@ -1,5 +1,3 @@
-Imports jalriMex.Tests.ArchiveTests
-
 ''' <summary>The material list and its edit, re-price, stock, export and print jobs, opened as frmMain opens it.</summary>
 Public Class MaterialTests
     Implements IClassFixture(Of DatabaseFixture)

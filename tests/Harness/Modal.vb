@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Answers the modal windows a job opens (message boxes, dialogs, previews) as a user would:
 ''' each window that opens is handed to the next queued handler; one with none queued is closed
