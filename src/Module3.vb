@@ -25,6 +25,16 @@ Module Module3
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "提示")
         End Try
     End Sub
+    ''' <summary>
+    ''' Writes every bound control's value into the current row, then ends its edit: what the .NET
+    ''' Framework's EndCurrentEdit does, where Mono's only ends the edit.
+    ''' </summary>
+    Sub EndCurrentEditB(ByVal bmb As BindingManagerBase)
+        For Each b As Binding In bmb.Bindings
+            b.WriteValue()
+        Next
+        bmb.EndCurrentEdit()
+    End Sub
 
 
     Function InstanceReadOnlyDt(ByVal sql As String) As DataTable

@@ -83,7 +83,7 @@ Public Class frmPay
         ComSalesPerson.Text = "" : txtZsum.Text = ""
 
         ' Pushes the bound control values into the current row before the fields are changed.
-        IdtPubBmb.EndCurrentEdit()
+        EndCurrentEditB(IdtPubBmb)
         If tableName = "Pay_Sale" Then
             ' This relies on FillTwoComboxPlus filling both lists in the same row order, so equal
             ' indexes give the client and its salesperson.
@@ -226,7 +226,7 @@ Public Class frmPay
         IdtPubBmb = Me.BindingContext(usedIdtDS, tableName)
 
         txtSelfNumber.DataBindings.Add("Text", usedIdtDS, tableName & ".SelfNumber")
-        DTPBillDate.DataBindings.Add("Text", usedIdtDS, tableName & ".BillDate")
+        DTPBillDate.DataBindings.Add("Value", usedIdtDS, tableName & ".BillDate")
         ComClientName.DataBindings.Add("Text", usedIdtDS, tableName & ".ClientName")
         txtPaySum.DataBindings.Add("Text", usedIdtDS, tableName & ".PaySum")
         ComPayMethod.DataBindings.Add("Text", usedIdtDS, tableName & ".PayMethod")
@@ -340,7 +340,7 @@ Public Class frmPay
                                         CompleteString(MayBeNullToString(Month(Now)), 2) &
                                         CompleteString(MayBeNullToString(idtTableNumber), 4)
             End If
-            IdtPubBmb.EndCurrentEdit()
+            EndCurrentEditB(IdtPubBmb)
             UpdOriginalTable(usedIdtDS, usedIdtPubDA, tableName)
             If tableName = "Pay_Sale" Or tableName = "Pay_Buy" Then
                 ' Orders or delivery notes are marked settled right after the voucher is written

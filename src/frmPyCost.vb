@@ -74,7 +74,7 @@ Public Class frmPyCost
 
         ' Bindings are added on each call, so this may run only once per form.
         txtSelfNumber.DataBindings.Add("Text", usedIdtDS, tableName & ".SelfNumber")
-        DTPBillDate.DataBindings.Add("Text", usedIdtDS, tableName & ".BillDate")
+        DTPBillDate.DataBindings.Add("Value", usedIdtDS, tableName & ".BillDate")
         ComSalesPerson.DataBindings.Add("Text", usedIdtDS, tableName & ".SalesPerson")
         ComClientName.DataBindings.Add("Text", usedIdtDS, tableName & ".ClientName")
         txtPaySum.DataBindings.Add("Text", usedIdtDS, tableName & ".PaySum")
@@ -153,7 +153,7 @@ Public Class frmPyCost
             txtSelfNumber.Text = Trim(idtTablePrdfix) & MayBeNullToString(Year(Now)) & CompleteString(MayBeNullToString(Month(Now)), 2) & CompleteString(MayBeNullToString(idtTableNumber), 4)
         End If
         '
-        IdtPubBmb.EndCurrentEdit()
+        EndCurrentEditB(IdtPubBmb)
         ' This must stay after EndCurrentEdit; otherwise the last edited field and the regenerated
         ' number would not be in the row when the table is written.
         UpdOriginalTable(usedIdtDS, usedIdtPubDA, tableName)

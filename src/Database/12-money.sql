@@ -1,0 +1,82 @@
+-- Payment, cash-flow, finished-goods stock and maintenance windows (frmPay, frmSelJZ, frmPyCost, frmCheckCashKc, frmRptProductKc, frmBaoyangAndCheck)
+-- Documents to settle as frmSelJZ lists them: ticks (IsSelect) and the settled mark (idtJZFinish) are editable; orders show layout L4, edit L1
+INSERT INTO Stru_Idt_SaleIndent (FieldID, FieldName, FieldCaption, FieldColumnKind, FieldWhatPart, FieldVisibleL4, FieldWidthL4, FieldAllowModifyL1, FieldAlignment, FieldFormatString) VALUES
+ (1, 'IsSelect', N'选择', N'是否列', NULL, 1, 40, 1, 1, NULL), (2, 'SelfNumber', N'定单号', N'一般列', N'公共部分', 1, 100, 0, 0, NULL),
+ (3, 'CalcNumber', N'报价单号', N'一般列', N'公共部分', 0, 80, 0, 0, NULL), (4, 'BillDate', N'下单日期', N'日期列', N'公共部分', 1, 90, 0, 0, 'yyyy-MM-dd'),
+ (5, 'WritePerson', N'制单', N'一般列', N'公共部分', 0, 80, 0, 0, NULL), (6, 'WriteGDPerson', N'开工单人', N'一般列', N'公共部分', 0, 80, 0, 0, NULL),
+ (7, 'CheckPerson', N'审核人', N'一般列', N'公共部分', 0, 80, 0, 0, NULL), (8, 'IdtChkTime', N'审核时间', N'一般列', N'公共部分', 0, 80, 0, 0, NULL),
+ (9, 'SalesPerson', N'业务员', N'一般列', N'公共部分', 1, 70, 0, 0, NULL), (10, 'ClientName', N'客户名称', N'一般列', N'公共部分', 1, 140, 0, 0, NULL),
+ (11, 'ClientLxr', N'联系人', N'一般列', N'公共部分', 0, 80, 0, 0, NULL), (12, 'ClientPhone', N'电话', N'一般列', N'公共部分', 0, 80, 0, 0, NULL),
+ (13, 'GoodsName', N'印件名称', N'一般列', N'公共部分', 1, 140, 0, 0, NULL), (14, 'GoodsSysID', N'产品类别', N'一般列', N'公共部分', 0, 80, 0, 0, NULL),
+ (15, 'GoodsVersion', N'号码', N'一般列', N'公共部分', 0, 80, 0, 0, NULL), (16, 'GoodsCountry', N'成品尺寸', N'一般列', N'公共部分', 0, 80, 0, 0, NULL),
+ (17, 'GoodsAmount', N'数量', N'数据列', N'公共部分', 1, 70, 0, 2, 'n0'), (18, 'GoodsMetering', N'单位', N'一般列', N'公共部分', 1, 40, 0, 0, NULL),
+ (19, 'GoodsPrice', N'单价', N'数据列', N'公共部分', 1, 70, 0, 2, 'n4'), (20, 'GoodsSum', N'金额', N'数据列', N'公共部分', 1, 90, 0, 2, 'n2'),
+ (21, 'GoodsComDate', N'交货日期', N'一般列', N'公共部分', 0, 80, 0, 0, NULL), (22, 'GoodsPakMethod', N'包装方式', N'一般列', N'公共部分', 0, 80, 0, 0, NULL),
+ (23, 'GoodsTransMethod', N'运输方式', N'一般列', N'公共部分', 0, 80, 0, 0, NULL), (24, 'GoodsFkYaoqiu', N'付款要求', N'一般列', N'公共部分', 0, 80, 0, 0, NULL),
+ (25, 'GoodsYaoqiu', N'质量要求', N'备注列', N'公共部分', 0, 80, 0, 0, NULL), (26, 'GoodsHetongId', N'合同号', N'一般列', N'公共部分', 0, 80, 0, 0, NULL),
+ (27, 'GoodsMemo1', N'备注', N'备注列', N'公共部分', 0, 80, 0, 0, NULL), (28, 'GoodsMemoYs', N'印刷备注', N'备注列', N'公共部分', 0, 80, 0, 0, NULL),
+ (29, 'GoodsMemoDd', N'装订备注', N'备注列', N'公共部分', 0, 80, 0, 0, NULL), (30, 'UsePaperLx', N'用纸类型', N'数据列', N'公共部分', 0, 80, 0, 0, NULL),
+ (31, 'GoodsPaperSum', N'纸张金额', N'数据列', N'公共部分', 0, 80, 0, 2, 'n2'), (32, 'GoodsYqSum', N'印前金额', N'数据列', N'公共部分', 0, 80, 0, 2, 'n2'),
+ (33, 'GoodsYsSum', N'印刷金额', N'数据列', N'公共部分', 0, 80, 0, 2, 'n2'), (34, 'GoodsYhSum', N'印后金额', N'数据列', N'公共部分', 0, 80, 0, 2, 'n2'),
+ (35, 'GoodsBanSum', N'版费', N'数据列', N'公共部分', 0, 80, 0, 2, 'n2'), (36, 'GoodsSaleSum', N'合计金额', N'数据列', N'公共部分', 0, 80, 0, 2, 'n2'),
+ (37, 'GoodsTransSum', N'运费', N'数据列', N'公共部分', 0, 80, 0, 2, 'n2'), (38, 'GoodsTaxSum', N'税金', N'数据列', N'公共部分', 0, 80, 0, 2, 'n2'),
+ (39, 'GoodsOtherSum', N'其他费用', N'数据列', N'公共部分', 0, 80, 0, 2, 'n2'), (40, 'GoodsInAmount', N'入库数量', N'数据列', N'公共部分', 0, 80, 0, 2, 'n0'),
+ (41, 'GoodsOutAmount', N'出库数量', N'数据列', N'公共部分', 0, 80, 0, 2, 'n0'), (42, 'IdtChecked', N'已审核', N'是否列', N'公共部分', 0, 50, 0, 1, NULL),
+ (43, 'IdtIsJiaJi', N'加急', N'是否列', N'公共部分', 0, 50, 0, 1, NULL), (44, 'IdtIsJIaYin', N'加印', N'是否列', N'公共部分', 0, 50, 0, 1, NULL),
+ (45, 'IdtNeedHeBan', N'合版', N'是否列', N'公共部分', 0, 50, 0, 1, NULL), (46, 'IdtAllFw', N'全部发外', N'是否列', N'公共部分', 0, 50, 0, 1, NULL),
+ (47, 'IdtKdEnd', N'开单完成', N'是否列', N'公共部分', 0, 50, 0, 1, NULL), (48, 'IdtKcgdEnd', N'开工单完成', N'是否列', N'公共部分', 0, 50, 0, 1, NULL),
+ (49, 'IdtLlEnd', N'领料完成', N'是否列', N'公共部分', 0, 50, 0, 1, NULL), (50, 'IdtFwKd', N'发外开单', N'是否列', N'公共部分', 0, 50, 0, 1, NULL),
+ (51, 'IdtKdsjEnd', N'设计完成', N'是否列', N'公共部分', 0, 50, 0, 1, NULL), (52, 'IdtKscEnd', N'生产完成', N'是否列', N'公共部分', 0, 50, 0, 1, NULL),
+ (53, 'IdtJiaoHuoEnd', N'交货完成', N'是否列', N'公共部分', 0, 50, 0, 1, NULL), (54, 'idtJZFinish', N'已结帐', N'是否列', NULL, 1, 50, 1, 1, NULL)
+GO
+INSERT INTO Stru_Idt_ProductOut (FieldID, FieldName, FieldCaption, FieldColumnKind, FieldWhatPart, FieldVisibleL1, FieldWidthL1, FieldAllowModify, FieldAlignment, FieldFormatString) VALUES
+ (1, 'IsSelect', N'选择', N'是否列', NULL, 1, 40, 1, 1, NULL), (2, 'SelfNumber', N'出库单号', N'一般列', N'公共部分', 1, 100, 0, 0, NULL),
+ (3, 'BillDate', N'出库日期', N'日期列', N'公共部分', 1, 90, 0, 0, 'yyyy-MM-dd'), (4, 'ClientName', N'客户名称', N'一般列', N'公共部分', 1, 140, 0, 0, NULL),
+ (5, 'SalesPerson', N'业务员', N'一般列', N'公共部分', 1, 70, 0, 0, NULL), (6, 'ShopName', N'分支机构', N'一般列', N'公共部分', 0, 80, 0, 0, NULL),
+ (7, 'ClientAddress', N'送货地址', N'一般列', N'公共部分', 0, 80, 0, 0, NULL), (8, 'ClientPhone', N'电话', N'一般列', N'公共部分', 0, 80, 0, 0, NULL),
+ (9, 'GoodsTotalSum', N'金额', N'数据列', N'公共部分', 1, 90, 0, 2, 'n2'), (10, 'idtMemo1', N'备注', N'备注列', N'公共部分', 1, 120, 0, 0, NULL),
+ (11, 'WritePerson', N'制单', N'一般列', N'公共部分', 0, 80, 0, 0, NULL), (12, 'idtJZFinish', N'已结帐', N'是否列', NULL, 1, 50, 1, 1, NULL)
+GO
+INSERT INTO Stru_Idt_GoodsIn (FieldID, FieldName, FieldCaption, FieldColumnKind, FieldWhatPart, FieldVisibleL1, FieldWidthL1, FieldAllowModify, FieldAlignment, FieldFormatString) VALUES
+ (1, 'IsSelect', N'选择', N'是否列', NULL, 1, 40, 1, 1, NULL), (2, 'SelfNumber', N'入库单号', N'一般列', N'公共部分', 1, 100, 0, 0, NULL),
+ (3, 'BillDate', N'入库日期', N'日期列', N'公共部分', 1, 90, 0, 0, 'yyyy-MM-dd'), (4, 'ClientName', N'供应商', N'一般列', N'公共部分', 1, 140, 0, 0, NULL),
+ (5, 'IndentNumber', N'采购单号', N'一般列', N'公共部分', 1, 100, 0, 0, NULL), (6, 'GoodsTotalSum', N'金额', N'数据列', N'公共部分', 1, 90, 0, 2, 'n2'),
+ (7, 'idtMemo1', N'备注', N'备注列', N'公共部分', 1, 120, 0, 0, NULL), (8, 'WritePerson', N'制单', N'一般列', N'公共部分', 0, 80, 0, 0, NULL),
+ (9, 'idtJZFinish', N'已结帐', N'是否列', NULL, 1, 50, 1, 1, NULL)
+GO
+-- Report columns: built in FieldCreateSort order with the .NET type in FieldDataKind; FieldPrnFront columns get a 总计; 表达式列 computes from FieldExpress
+INSERT INTO Stru_Rpt_CashBill (FieldID, FieldName, FieldCaption, FieldColumnKind, FieldWidth, FieldAlignment, FieldFormatString, FieldDataKind, FieldExpress, FieldCreateSort, FieldPrnFront) VALUES
+ (1, 'SelfNumber', N'序号', N'主键列', 60, 0, NULL, 'System.String', NULL, 1, 0), (2, 'BillDate', N'日期', N'一般列', 120, 0, 'yyyy-MM-dd HH:mm', 'System.DateTime', NULL, 2, 0),
+ (3, 'PayMethod', N'收付方式', N'一般列', 80, 0, NULL, 'System.String', NULL, 3, 0), (4, 'ClientName', N'客户/单位', N'一般列', 160, 0, NULL, 'System.String', NULL, 4, 0),
+ (5, 'AccSub', N'项目', N'一般列', 90, 0, NULL, 'System.String', NULL, 5, 0), (6, 'BillIn', N'收入', N'一般列', 90, 2, 'n2', 'System.Double', NULL, 6, 1),
+ (7, 'BillOut', N'支出', N'一般列', 90, 2, 'n2', 'System.Double', NULL, 7, 1), (8, 'BillYe', N'余额', N'表达式列', 90, 2, 'n2', 'System.Double', 'BillIn-BillOut', 8, 0)
+GO
+INSERT INTO Stru_Rpt_ProductKc (FieldID, FieldName, FieldCaption, FieldColumnKind, FieldWidth, FieldAlignment, FieldFormatString, FieldDataKind, FieldExpress, FieldCreateSort, FieldPrnFront) VALUES
+ (1, 'SelfNumber', N'单号', N'主键列', 100, 0, NULL, 'System.String', NULL, 1, 0), (2, 'ClientName', N'客户名称', N'一般列', 140, 0, NULL, 'System.String', NULL, 2, 0),
+ (3, 'GoodsName', N'产品名称', N'一般列', 140, 0, NULL, 'System.String', NULL, 3, 0), (4, 'GoodsCountry', N'规格', N'一般列', 70, 0, NULL, 'System.String', NULL, 4, 0),
+ (5, 'GoodsMetering', N'单位', N'一般列', 40, 0, NULL, 'System.String', NULL, 5, 0), (6, 'GoodsInAmount', N'入库数量', N'一般列', 80, 2, 'n0', 'System.Double', NULL, 6, 1),
+ (7, 'GoodsInVersion', N'入库号码', N'一般列', 90, 0, NULL, 'System.String', NULL, 7, 0), (8, 'GoodsOutAmount', N'出库数量', N'一般列', 80, 2, 'n0', 'System.Double', NULL, 8, 1),
+ (9, 'GoodsOutVersion', N'出库号码', N'一般列', 90, 0, NULL, 'System.String', NULL, 9, 0),
+ (10, 'GoodsKcAmount', N'库存数量', N'表达式列', 80, 2, 'n0', 'System.Double', 'GoodsInAmount-GoodsOutAmount', 10, 0)
+GO
+-- Maintenance plan grid: the checker may change the deduction and the memo (保存修改)
+INSERT INTO Stru_Machine_Plan (FieldID, FieldName, FieldCaption, FieldColumnKind, FieldVisible, FieldWidth, FieldAllowModify, FieldAlignment, FieldFormatString) VALUES
+ (1, 'Sys_RecordNo', N'序号', N'数据列', 0, 40, 0, 0, NULL), (2, 'BillDate', N'计划日期', N'日期列', 1, 80, 0, 0, 'yyyy-MM-dd'),
+ (3, 'MachineName', N'设备名称', N'一般列', 1, 100, 0, 0, NULL), (4, 'MachineAddress', N'位置', N'一般列', 1, 70, 0, 0, NULL),
+ (5, 'MachineJyPerson', N'负责人', N'一般列', 1, 60, 0, 0, NULL), (6, 'BaoyangItem', N'保养条目', N'一般列', 1, 100, 0, 0, NULL),
+ (7, 'BaoyangNeirong', N'保养内容', N'备注列', 1, 140, 0, 0, NULL), (8, 'BaoyangZhouqi', N'周期(天)', N'数据列', 1, 50, 0, 2, 'n0'),
+ (9, 'BaoyangGongju', N'工具', N'一般列', 0, 80, 0, 0, NULL), (10, 'BaoyangShoufa', N'手法', N'备注列', 0, 80, 0, 0, NULL),
+ (11, 'BaoyangBiaozhun', N'标准', N'备注列', 0, 80, 0, 0, NULL), (12, 'IsFinish', N'已保养', N'是否列', 1, 50, 0, 1, NULL),
+ (13, 'MachinePerson', N'保养人', N'一般列', 1, 80, 0, 0, NULL), (14, 'ActDate', N'保养日期', N'日期列', 1, 80, 0, 0, 'yyyy-MM-dd'),
+ (15, 'IsChecked', N'已检查', N'是否列', 1, 50, 0, 1, NULL), (16, 'CheckPerson', N'检查人', N'一般列', 1, 60, 0, 0, NULL),
+ (17, 'CheckDate', N'检查日期', N'日期列', 1, 80, 0, 0, 'yyyy-MM-dd'), (18, 'BaoyangRenshu', N'保养人数', N'数据列', 1, 50, 0, 2, 'n0'),
+ (19, 'BaoyangJifen', N'积分', N'数据列', 1, 50, 0, 2, 'n1'), (20, 'BaoyangKoufen', N'扣分', N'数据列', 1, 50, 1, 2, 'n1'),
+ (21, 'BaoyangDefen', N'得分', N'数据列', 1, 50, 0, 2, 'n2'), (22, 'MachineMemo1', N'备注', N'备注列', 1, 120, 1, 0, NULL)
+GO
+-- One client of each kind to pay or collect from
+INSERT INTO Arc_Client_Buy (ClientName, ClientLxr, InitDebt, IsUsed) VALUES (N'示例收付纸业公司', N'李四', 1000, 1)
+GO
+INSERT INTO Arc_Client_Sale (ClientName, ClientLx, SalesPerson, ClientLxr, InitDebt, IsUsed) VALUES (N'示例收付客户', N'普通客户', N'张三', N'王五', 500, 1)
+GO
+INSERT INTO Arc_Client_Other (ClientName, ClientLxr, InitDebt, IsUsed) VALUES (N'示例收付装订厂', N'赵六', 0, 1)
+GO
