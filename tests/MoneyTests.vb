@@ -170,6 +170,18 @@ Public Class CostTests
     End Sub
 End Class
 
+Friend Module Excel
+    ''' <summary>The next save-file dialog gets this name typed into its file-name box and its save button clicked.</summary>
+    Sub SaveAs(fileName As String)
+        Modal.Drive(Of Form)(Sub(f)
+                                 Dim dialog = f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
+                                 Dim part = Function(name As String) GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog)
+                                 CType(part("fileNameComboBox"), ComboBox).Text = fileName
+                                 CType(part("openSaveButton"), Button).PerformClick()
+                             End Sub)
+    End Sub
+End Module
+
 Friend Module Preview
     ''' <summary>The next print preview renders its document, adds the number of pages to pages and closes.</summary>
     Sub Render(pages As List(Of Integer))
@@ -185,3 +197,160 @@ Friend Module Preview
                                            End Sub)
     End Sub
 End Module
+
+''' <summary>The cash-flow statement (frmCheckCashKc) over the five payment tables.</summary>
+Public Class CashTests
+    Implements IClassFixture(Of DatabaseFixture)
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(fixture As DatabaseFixture)
+        db = fixture
+        Modal.Reset()
+        If CInt(db.Scalar("SELECT count(*) FROM Pay_Sale")) > 0 Then Return
+        For Each p In {({"Pay_Sale", "SK2024030001", "现金", 1000}), ({"Pay_InCome", "QS2024030001", "现金", 200}), ({"Pay_Buy", "FK2024030001", "转帐", 300}),
+                       ({"Pay_Other", "WF2024030001", "现金", 100}), ({"Pay_Cost", "FY2024030001", "转帐", 50})}
+            db.Execute("INSERT INTO " & CStr(p(0)) & " (SelfNumber, BillDate, ClientName, PayMethod, AccSub, PaySum) VALUES (@n, @d, @c, @m, @s, @p)",
+                       p(1), New Date(2024, 3, 5, 9, 30, 0), "示例收付客户", p(2), "其他收入", p(3))
+        Next
+    End Sub
+
+    Private Shared Function Report(f As frmCheckCashKc) As String()
+        Return CType(f.DataGridView1.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(
+            Function(r) String.Join(" ", r("SelfNumber"), r("PayMethod"), r("AccSub"), r("BillIn"), r("BillOut"), r("BillYe"))).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub BalancesPerPaymentMethodThenTheBillsOfOne()
+        Dim f As New frmCheckCashKc
+        f.Show()
+        Assert.Equal({"现金", "转帐"}, f.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+        f.TreeView1.SelectedNode = f.TreeView1.Nodes(0)
+        Assert.Equal({"No0 现金  1200 100 1100", "No1 转帐  0 350 -350", "总计   1200 450 750"}, Report(f))
+        f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(0)
+        Assert.Equal({"No1 现金 销售收款 1000 0 1000", "No2 现金 其他收入 200 0 200", "No3 现金 外加工付款 0 100 -100", "总计   1200 100 1100"}, Report(f))
+        Assert.Equal("共有 4 条记录！", f.StatusBarPanel1.Text)
+        Dim pages As New List(Of Integer)
+        Preview.Render(pages)
+        f.mnuPrintView.PerformClick()
+        Assert.Equal({1}, pages)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NothingUpToADayBeforeTheFirstBill()
+        Dim f As New frmCheckCashKc
+        f.Show()
+        f.DTPto.Value = New Date(2024, 3, 4)
+        f.TreeView1.SelectedNode = f.TreeView1.Nodes(0)
+        Assert.Equal({"No0 现金  0 0 0", "No1 转帐  0 0 0", "总计   0 0 0"}, Report(f))
+        f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(1)
+        Assert.Empty(Report(f))
+        Assert.Equal("共有 0 条记录！", f.StatusBarPanel1.Text)
+        Ui.ClickTool(f.ToolBar1, "Excel")
+        f.Close()
+        Assert.Equal({"没有数据，不能导出！"}, Modal.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub LayoutIsSavedAndTheReportExported()
+        Dim f As New frmCheckCashKc
+        f.Show()
+        f.TreeView1.SelectedNode = f.TreeView1.Nodes(0)
+        Modal.Drive(Of frmStyle)(Sub(s)
+                                     CType(s.DataGrid1.DataSource, DataView).Table.Rows(7)("FieldCaption") = "结余"
+                                     s.btnSave.PerformClick()
+                                 End Sub)
+        Ui.ClickTool(f.ToolBar1, "Caption")
+        Assert.Equal("结余", f.DataGridView1.Columns("BillYe").HeaderText)
+        Assert.Equal("结余", db.Scalar("SELECT FieldCaption FROM Stru_Rpt_CashBill WHERE FieldName=@n", "BillYe"))
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xls")
+        Excel.SaveAs(file)
+        Ui.ClickTool(f.ToolBar1, "Excel")
+        f.Close()
+        Dim lines = IO.File.ReadAllLines(file)
+        IO.File.Delete(file)
+        Assert.Equal(String.Join(vbTab, "序号", "日期", "收付方式", "客户/单位", "项目", "收入", "支出", "结余"), lines(0))
+        Assert.Equal(String.Join(vbTab, "总计", "", "", "", "", "1200", "450", "750"), lines(3))
+        Assert.Equal({"导出成功！"}, Modal.Messages)
+    End Sub
+End Class
+
+''' <summary>The finished-goods stock report (frmRptProductKc) over the product in and out documents.</summary>
+Public Class StockTests
+    Implements IClassFixture(Of DatabaseFixture)
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(fixture As DatabaseFixture)
+        db = fixture
+        Modal.Reset()
+        If CInt(db.Scalar("SELECT count(*) FROM Idt_ProductIn")) > 0 Then Return
+        For Each d In {({"Idt_ProductIn", "CR2024030001", 1, "No.0001-0500", 500}), ({"Idt_ProductIn", "CR2024030002", 3, "No.0501-0800", 300}),
+                       ({"Idt_ProductOut", "CC2024030001", 4, "No.0001-0200", 200})}
+            db.Execute("INSERT INTO " & CStr(d(0)) & " (SelfNumber, BillDate, ClientName) VALUES (@n, @d, @c)", d(1), New Date(2024, 3, CInt(d(2))), "示例收付客户")
+            db.Execute("INSERT INTO " & CStr(d(0)) & "_Dtl (Sys_RecordNo, SelfNumber, GoodsName, GoodsMetering, GoodsCountry, GoodsVersion, GoodsAmount) VALUES (@r, @n, @g, @m, @s, @v, @a)",
+                       d(2), d(1), "画册", "本", "16开", d(3), d(4))
+        Next
+    End Sub
+
+    Private Shared Function Open() As frmRptProductKc
+        Dim f As New frmRptProductKc With {.rptStruTblName = "Stru_Rpt_ProductKc"}
+        f.Show()
+        Return f
+    End Function
+
+    Private Shared Function Report(f As frmRptProductKc) As String()
+        Return CType(f.DataGridView1.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(
+            Function(r) String.Join(" ", r("SelfNumber"), r("ClientName"), r("GoodsName"), r("GoodsCountry"), r("GoodsMetering"), r("GoodsInAmount"), r("GoodsOutAmount"), r("GoodsKcAmount"))).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub StockPerProductThenTheMovesOfOneWithTheNumbersInStock()
+        Dim f = Open()
+        Dim client = f.TreeView1.Nodes(0).Nodes(0)
+        Assert.Equal({"示例收付客户", "画册(本)"}, {client.Text, client.Nodes(0).Text})
+        f.TreeView1.SelectedNode = client
+        Assert.Equal({"No0 示例收付客户 画册 16开 本 800 200 600"}, Report(f))
+        f.TreeView1.SelectedNode = client.Nodes(0)
+        Assert.Equal({"CR2024030001 示例收付客户 画册 16开 本 500 0 500", "CR2024030002 示例收付客户 画册 16开 本 300 0 300",
+                      "CC2024030001 示例收付客户 画册 16开 本 0 200 -200", "总计     800 200 600"}, Report(f))
+        Assert.Equal("库存号码：0201-0800", f.TextBox1.Text)
+        Dim pages As New List(Of Integer)
+        Preview.Render(pages)
+        f.mnuPrintView.PerformClick()
+        Assert.Equal({1}, pages)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NothingUpToADayBeforeTheFirstMove()
+        Dim f = Open()
+        f.DTPto.Value = New Date(2024, 2, 29)
+        f.TreeView1.SelectedNode = f.TreeView1.Nodes(0)
+        Assert.Equal({"No0 示例收付客户 画册 16开 本 0 0 0"}, Report(f))
+        f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(0).Nodes(0)
+        Assert.Empty(Report(f))
+        Assert.Equal("", f.TextBox1.Text)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LayoutIsSavedAndTheReportExported()
+        Dim f = Open()
+        f.TreeView1.SelectedNode = f.TreeView1.Nodes(0)
+        Modal.Drive(Of frmStyle)(Sub(s)
+                                     CType(s.DataGrid1.DataSource, DataView).Table.Rows(9)("FieldCaption") = "结存"
+                                     s.btnSave.PerformClick()
+                                 End Sub)
+        Ui.ClickTool(f.ToolBar1, "Caption")
+        Assert.Equal("结存", f.DataGridView1.Columns("GoodsKcAmount").HeaderText)
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xls")
+        Excel.SaveAs(file)
+        Ui.ClickTool(f.ToolBar1, "Excel")
+        f.Close()
+        Dim lines = IO.File.ReadAllLines(file)
+        IO.File.Delete(file)
+        Assert.Equal({String.Join(vbTab, "单号", "客户名称", "产品名称", "规格", "单位", "入库数量", "入库号码", "出库数量", "出库号码", "结存"),
+                      String.Join(vbTab, "No0", "示例收付客户", "画册", "16开", "本", "800", "", "200", "", "600")}, lines)
+        Assert.Equal({"导出成功！"}, Modal.Messages)
+    End Sub
+End Class
