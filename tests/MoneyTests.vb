@@ -354,3 +354,75 @@ Public Class StockTests
         Assert.Equal({"导出成功！"}, Modal.Messages)
     End Sub
 End Class
+
+''' <summary>Recording the month's machine maintenance and its checks (frmBaoyangAndCheck).</summary>
+Public Class MaintenanceTests
+    Implements IClassFixture(Of DatabaseFixture)
+    Private ReadOnly db As DatabaseFixture
+
+    Public Sub New(fixture As DatabaseFixture)
+        db = fixture
+        Modal.Reset()
+    End Sub
+
+    ''' <summary>Opens the window as the main window does for the current user, with the current month listed.</summary>
+    Private Shared Function Open() As frmBaoyangAndCheck
+        Dim f As New frmBaoyangAndCheck With {.baoyangPermit = havePermit("P518", CurrentUserName), .checkPermit = havePermit("P519", CurrentUserName)}
+        f.Show()
+        f.btnHistory.PerformClick()
+        Return f
+    End Function
+
+    Private Shared Sub Choose(f As frmBaoyangAndCheck, machine As String)
+        Dim row = f.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("MachineName").Value) = machine)
+        f.DataGridView1.CurrentCell = row.Cells("MachineName")
+    End Sub
+
+    <Fact>
+    Public Sub MaintenanceIsRecordedCheckedAndScored()
+        db.Execute("INSERT INTO Machine_Plan (Sys_RecordNo, BillDate, MachineName, BaoyangItem, BaoyangZhouqi, BaoyangRenshu, BaoyangJifen, BaoyangKoufen) VALUES (1, @d, @m, @i, 7, 0, 10, 2), (2, @e, @n, @j, 0, 0, 5, 0)",
+                   Today, "四色胶印机", "滚筒清洁", New Date(Today.Year, Today.Month, 1), "切纸机", "刀片检查")
+        Dim f = Open()
+        Assert.Equal("共有 2 条符合条件的记录！", f.StatusBarPanel1.Text)
+        Choose(f, "四色胶印机")
+        f.btnCheck.PerformClick()
+        f.btnBaoyang.PerformClick()
+        f.btnBaoyang.PerformClick()
+        f.btnCheck.PerformClick()
+        f.btnBaoyang.PerformClick()
+        Choose(f, "切纸机")
+        f.btnBaoyang.PerformClick()
+        CType(f.DataGridView1.DataSource, DataView).Delete(f.DataGridView1.CurrentRow.Index)
+        f.btnSave.PerformClick()
+        Modal.Drive(Of frmStyle)(Sub(s)
+                                     CType(s.DataGrid1.DataSource, DataView).Table.Rows(21)("FieldCaption") = "说明"
+                                     s.btnSave.PerformClick()
+                                 End Sub)
+        f.btnCaption.PerformClick()
+        Assert.Equal("说明", f.DataGridView1.Columns("MachineMemo1").HeaderText)
+        f.btnExit.PerformClick()
+        Dim done = db.Rows("SELECT * FROM Machine_Plan ORDER BY Sys_RecordNo").Rows
+        Assert.Equal({True, True, 1, 8.0}, {done(0)("IsFinish"), done(0)("IsChecked"), done(0)("BaoyangRenshu"), done(0)("BaoyangDefen")})
+        Assert.Equal({",admin", "admin"}, {done(0)("MachinePerson"), done(0)("CheckPerson")})
+        Assert.Equal({Today, Today}, {done(0)("ActDate"), done(0)("CheckDate")})
+        Assert.Equal(1, done.Count)
+        Assert.Equal({"该项还未进行过保养！", "确实进行吗？", "您已对该项进行过保养！", "确实进行吗？", "该项已通过检查，不能继续进行保养！", "该条目已过期，不能继续进行保养！"}, Modal.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub EachStepNeedsItsOwnRight()
+        db.Execute("INSERT INTO Machine_Plan (Sys_RecordNo, BillDate, MachineName, BaoyangZhouqi, BaoyangRenshu) VALUES (11, @d, @m, 7, 0)", Today, "覆膜机")
+        db.Execute("UPDATE _AllUsers SET P518=1 WHERE MyUserName=@u", "user")
+        db.LogIn("user")
+        Try
+            Dim f = Open()
+            Choose(f, "覆膜机")
+            f.btnCheck.PerformClick()
+            f.btnSave.PerformClick()
+            f.Close()
+        Finally
+            db.LogIn("admin")
+        End Try
+        Assert.Equal({"您没有此操作权限！", "您没有此操作权限！"}, Modal.Messages)
+    End Sub
+End Class

@@ -311,6 +311,7 @@ Public Class Session
     ' error ends it.
     Private Sub Execute(text As String, params As Dictionary(Of String, Object), w As TdsWriter, inProc As Boolean)
         Dim token = If(inProc, &HFF, &HFD), failed = False
+        Dim options = (FmtOnly, Browse, NoCount)
         Dim stmts = TSql.SplitStatements(TSql.Tokenize(text))
         For i = 0 To stmts.Count - 1
             Dim part As New TdsWriter
@@ -327,6 +328,8 @@ Public Class Session
         Next
         If stmts.Count = 0 AndAlso Not inProc Then w.Done(token, 0, 0, 0)
         If inProc Then
+            ' As in SQL Server, SET options changed inside sp_executesql end when it returns.
+            FmtOnly = options.FmtOnly : Browse = options.Browse : NoCount = options.NoCount
             w.B(&H79) : w.I32(0)
             w.Done(&HFE, If(failed, TdsWriter.DoneError, 0), 0, 0)
         End If
