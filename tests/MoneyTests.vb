@@ -88,7 +88,6 @@ Public Class PayTests
         Assert.Equal({"idtJZFinish", "IsSelect"}, editable)
         Assert.Equal(0, db.Scalar("SELECT count(*) FROM Idt_ProductOut WHERE idtJZFinish=1"))
         Assert.Equal("", f.txtIdtNum.Text)
-        f.btnReset.PerformClick()
         f.Close()
         Assert.Equal({"保存成功！"}, Modal.Messages)
     End Sub
@@ -115,7 +114,6 @@ Public Class PayTests
         Assert.Equal(1, db.Scalar("SELECT count(*) FROM Pay_Other"))
         Assert.Equal({"请选择结帐客户！", "请选择客户！", "付/收金额为零，确实保存吗？", "确实保存吗？"}, Modal.Messages)
     End Sub
-
 End Class
 
 ''' <summary>Expense and other-income vouchers (frmPyCost) as the main window opens them.</summary>
