@@ -132,10 +132,7 @@ Public Class MaterialTests
     Public Sub ListIsExportedToExcel()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "archives-" & Guid.NewGuid().ToString("N") & ".xls")
         Using f = OpenList("铜版纸")
-            Modal.Drive(Of Form)(Sub(d)
-                                     d.Controls.OfType(Of ComboBox)().Single(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                                     d.AcceptButton.PerformClick()
-                                 End Sub)
+            SaveFileAs(file)
             Ui.ClickTool(f.ToolBar1, "Excel")
         End Using
         Dim lines = IO.File.ReadAllLines(file)

@@ -190,11 +190,7 @@ Public Class ClientTests
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xls")
         Dim preview As PrintPreviewDialog = Nothing
         Using f = OpenList("外加工单位管理", "Arc_Client_Other")
-            ' Mono's save dialog: the file name box is its one editable plain ComboBox.
-            Modal.Drive(Of Form)(Sub(d)
-                                     d.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                                     CType(d.AcceptButton, Button).PerformClick()
-                                 End Sub)
+            SaveFileAs(file)
             Ui.ClickTool(f.ToolBar1, "Excel")
             Modal.Drive(Of PrintPreviewDialog)(Sub(p)
                                                    preview = p

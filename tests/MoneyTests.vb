@@ -32,7 +32,7 @@ Public Class PayTests
         db.Execute("INSERT INTO Idt_GoodsIn_Dtl (Sys_RecordNo, SelfNumber, GoodsSum) VALUES (1, @a, 300), (2, @b, 200)", "RK2024030001", "RK2024030002")
         Dim f = OpenPay("Pay_Buy")
         Pick(1)
-        f.ComClientName.SelectedIndex = 0
+        f.ComClientName.SelectedIndex = f.ComClientName.FindStringExact("示例收付纸业公司")
         Assert.Equal({"RK2024030002", "200"}, {f.txtIdtNum.Text, f.txtPaySum.Text})
         f.btnList.PerformClick()
         Assert.EndsWith("1,500.00", f.txtZsum.Text)
@@ -58,7 +58,7 @@ Public Class PayTests
         db.Execute("INSERT INTO Idt_SaleIndent (SelfNumber, ClientName, GoodsName, GoodsSum) VALUES (@a, @c, @g, 800), (@b, @c, @g, 400)", "DD2024030001", "示例收付客户", "画册", "DD2024030002")
         Dim f = OpenPay("Pay_Sale")
         Pick(0, 1)
-        f.ComClientName.SelectedIndex = 0
+        f.ComClientName.SelectedIndex = f.ComClientName.FindStringExact("示例收付客户")
         Assert.Equal({"张三", "1200", "DD2024030001 DD2024030002 "}, {f.ComSalesPerson.Text, f.txtPaySum.Text, f.txtMemo1.Text})
         f.btnList.PerformClick()
         Assert.EndsWith("1,700.00", f.txtZsum.Text)
@@ -84,7 +84,7 @@ Public Class PayTests
                                      s.btnSave.PerformClick()
                                      s.btnCancel.PerformClick()
                                  End Sub)
-        f.ComClientName.SelectedIndex = 0
+        f.ComClientName.SelectedIndex = f.ComClientName.FindStringExact("示例收付客户")
         Assert.Equal({"idtJZFinish", "IsSelect"}, editable)
         Assert.Equal(0, db.Scalar("SELECT count(*) FROM Idt_ProductOut WHERE idtJZFinish=1"))
         Assert.Equal("", f.txtIdtNum.Text)
@@ -102,7 +102,7 @@ Public Class PayTests
         f.btnReset.PerformClick()
         Assert.True(f.btnAdd.Enabled)
         f.btnAdd.PerformClick()
-        f.ComClientName.SelectedIndex = 0
+        f.ComClientName.SelectedIndex = f.ComClientName.FindStringExact("示例收付装订厂")
         f.btnList.PerformClick()
         Assert.EndsWith("150.00", f.txtZsum.Text)
         Modal.Answer(DialogResult.Cancel)
@@ -133,8 +133,8 @@ Public Class CostTests
             Dim f As New frmPyCost With {.tableName = t}
             f.Show()
             f.btnAdd.PerformClick()
-            f.ComSalesPerson.SelectedIndex = 0
-            f.ComClientName.SelectedIndex = 0
+            f.ComSalesPerson.SelectedIndex = f.ComSalesPerson.FindStringExact("张三")
+            f.ComClientName.SelectedIndex = f.ComClientName.FindStringExact("示例收付客户")
             f.Comkm.Text = "管理费用"
             f.ComPayMethod.SelectedIndex = 0
             f.txtPaySum.Text = "66.5"
@@ -167,18 +167,6 @@ Public Class CostTests
         Assert.Equal({"项目名称不能为空！", "付/收金额为零，确实保存吗？"}, Modal.Messages)
     End Sub
 End Class
-
-Friend Module Excel
-    ''' <summary>The next save-file dialog gets this name typed into its file-name box and its save button clicked.</summary>
-    Sub SaveAs(fileName As String)
-        Modal.Drive(Of Form)(Sub(f)
-                                 Dim dialog = f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)
-                                 Dim part = Function(name As String) GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog)
-                                 CType(part("fileNameComboBox"), ComboBox).Text = fileName
-                                 CType(part("openSaveButton"), Button).PerformClick()
-                             End Sub)
-    End Sub
-End Module
 
 Friend Module Preview
     ''' <summary>The next print preview renders its document, adds the number of pages to pages and closes.</summary>
@@ -262,7 +250,7 @@ Public Class CashTests
         Assert.Equal("结余", f.DataGridView1.Columns("BillYe").HeaderText)
         Assert.Equal("结余", db.Scalar("SELECT FieldCaption FROM Stru_Rpt_CashBill WHERE FieldName=@n", "BillYe"))
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xls")
-        Excel.SaveAs(file)
+        SaveFileAs(file)
         Ui.ClickTool(f.ToolBar1, "Excel")
         f.Close()
         Dim lines = IO.File.ReadAllLines(file)
@@ -342,7 +330,7 @@ Public Class StockTests
         Ui.ClickTool(f.ToolBar1, "Caption")
         Assert.Equal("结存", f.DataGridView1.Columns("GoodsKcAmount").HeaderText)
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xls")
-        Excel.SaveAs(file)
+        SaveFileAs(file)
         Ui.ClickTool(f.ToolBar1, "Excel")
         f.Close()
         Dim lines = IO.File.ReadAllLines(file)

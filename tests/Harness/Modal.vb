@@ -36,6 +36,17 @@ Public NotInheritable Class Modal
         pending.Enqueue(Sub(f) handle(DirectCast(f, T)))
     End Sub
 
+    ''' <summary>A handler that fails, or meets a window of another type, closes the window and
+    ''' leaves its error in Messages, so that the test fails on its checks instead of hanging.</summary>
+    Private Shared Sub Run(handle As Action(Of Form), f As Form)
+        Try
+            handle(f)
+        Catch ex As Exception
+            Messages.Add(f.GetType().Name & ": " & ex.Message)
+            f.DialogResult = DialogResult.Cancel
+        End Try
+    End Sub
+
     Private Shared Sub poll_Tick(sender As Object, e As EventArgs) Handles poll.Tick
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
             If f.Modal AndAlso f.Visible AndAlso seen.Add(f) Then
@@ -44,7 +55,7 @@ Public NotInheritable Class Modal
                 ' Run outside the tick, so that a window it opens is answered in turn.
                 Dim handle As Action(Of Form) = If(pending.Count > 0, pending.Dequeue(), Sub(x) x.DialogResult = DialogResult.OK)
                 Dim target = f
-                f.BeginInvoke(Sub() handle(target))
+                f.BeginInvoke(Sub() Run(handle, target))
             End If
         Next
     End Sub

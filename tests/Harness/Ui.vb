@@ -22,4 +22,12 @@ Public Module Ui
         grid.CurrentCell = grid.Rows(row).Cells(col)
         GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(col, row)})
     End Sub
+
+    ''' <summary>The next save-file dialog (Mono's) gets this name in its file-name box and is accepted.</summary>
+    Public Sub SaveFileAs(fileName As String)
+        Modal.Drive(Of Form)(Sub(d)
+                                 d.Controls.OfType(Of ComboBox)().Single(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
+                                 d.AcceptButton.PerformClick()
+                             End Sub)
+    End Sub
 End Module
