@@ -101,10 +101,14 @@ Module Module5
     End Sub
 
     ''' <summary>
-    ''' Exports every row of a DataGridView, but only its visible columns, with the same .xls size
-    ''' limits. Hidden columns still count toward the 255-column check.
+    ''' Exports every row of a DataGridView, but only its visible columns, with the same P90 right
+    ''' and .xls size limits. Hidden columns still count toward the 255-column check.
     ''' </summary>
     Public Sub ExportToExcelByDgd2B(ByVal dGrid As DataGridView)
+        If havePermit("P90", CurrentUserName) = False Then
+            MsgBox("您没有此操作权限！", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "提示")
+            Exit Sub
+        End If
         If dGrid Is Nothing OrElse dGrid.ColumnCount <= 0 OrElse dGrid.RowCount <= 0 Then
             MsgBox("没有数据，不能导出！", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "提示")
             Exit Sub

@@ -238,6 +238,21 @@ Public Class CashTests
     End Sub
 
     <Fact>
+    Public Sub ExportNeedsRightP90()
+        Dim f As New frmCheckCashKc
+        f.Show()
+        f.TreeView1.SelectedNode = f.TreeView1.Nodes(0)
+        db.LogIn("user")
+        Try
+            Ui.ClickTool(f.ToolBar1, "Excel")
+        Finally
+            db.LogIn("admin")
+        End Try
+        f.Close()
+        Assert.Equal({"您没有此操作权限！"}, Modal.Messages)
+    End Sub
+
+    <Fact>
     Public Sub LayoutIsSavedAndTheReportExported()
         Dim f As New frmCheckCashKc
         f.Show()
