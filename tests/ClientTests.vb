@@ -96,23 +96,15 @@ Public Class ClientTests
                                         End Sub)
     End Sub
 
-    Private Shared Function Names(f As frmClientManage) As String()
-        Return f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("ClientName").Value)).ToArray()
-    End Function
-
-    Private Shared Sub Pick(f As frmClientManage, name As String)
-        f.DataGridView1.CurrentCell = f.DataGridView1.Rows(Array.IndexOf(Names(f), name)).Cells("ClientName")
-    End Sub
-
     <Fact>
     Public Sub SalesClientsAreAddedModifiedAndDeleted()
         Using f = OpenList("销售客户管理", "Arc_Client_Sale")
-            Assert.Contains("华文出版社", Names(f))
+            Assert.Contains("华文出版社", Column(f.DataGridView1, "ClientName"))
             Assert.Equal("客户名称", f.DataGridView1.Columns("ClientName").HeaderText)
             SaveClient("ClientName", "远航广告", "ClientPhone", "0731-5550001")
             Ui.ClickTool(f.ToolBar1, "Add")
-            Assert.Contains("远航广告", Names(f))
-            Pick(f, "远航广告")
+            Assert.Contains("远航广告", Column(f.DataGridView1, "ClientName"))
+            Pick(f.DataGridView1, "ClientName", "远航广告")
             Modal.Drive(Of frmArcClientSet)(Sub(s)
                                                 Assert.Equal("0731-5550001", s.Controls.Find("ClientPhone", True).Single().Text)
                                                 s.Controls.Find("ClientPhone", True).Single().Text = "0731-5550002"
@@ -120,10 +112,10 @@ Public Class ClientTests
                                             End Sub)
             Ui.ClickTool(f.ToolBar1, "Modify")
             Assert.Equal("0731-5550002", db.Scalar("SELECT ClientPhone FROM Arc_Client_Sale WHERE ClientName=@n", "远航广告"))
-            Pick(f, "远航广告")
+            Pick(f.DataGridView1, "ClientName", "远航广告")
             Modal.Answer(DialogResult.OK)
             Ui.ClickTool(f.ToolBar1, "Del")
-            Assert.DoesNotContain("远航广告", Names(f))
+            Assert.DoesNotContain("远航广告", Column(f.DataGridView1, "ClientName"))
         End Using
         Assert.Equal(0, db.Scalar("SELECT count(*) FROM Arc_Client_Sale WHERE ClientName=@n", "远航广告"))
         Assert.Equal({"确实删除吗？"}, Modal.Messages)
@@ -135,7 +127,7 @@ Public Class ClientTests
             Assert.Equal("供应商名称", f.DataGridView1.Columns("ClientName").HeaderText)
             SaveClient("ClientName", "新星纸品", "ClientFax", "0731-5550009", "InitDebt", "120")
             Ui.ClickTool(f.ToolBar1, "Add")
-            Assert.Contains("新星纸品", Names(f))
+            Assert.Contains("新星纸品", Column(f.DataGridView1, "ClientName"))
         End Using
         Dim supplier = db.Rows("SELECT ClientFax, InitDebt, IsUsed FROM Arc_Client_Buy WHERE ClientName=@n", "新星纸品").Rows(0)
         Assert.Equal({"0731-5550009", "120", "True"}, supplier.ItemArray.Select(Function(v) CStr(v)))
@@ -143,7 +135,7 @@ Public Class ClientTests
             Assert.Equal("外加工单位", f.DataGridView1.Columns("ClientName").HeaderText)
             SaveClient("ClientName", "恒信覆膜厂", "ClientLxr", "周师傅")
             Ui.ClickTool(f.ToolBar1, "Add")
-            Assert.Contains("恒信覆膜厂", Names(f))
+            Assert.Contains("恒信覆膜厂", Column(f.DataGridView1, "ClientName"))
         End Using
         Assert.Equal("周师傅", db.Scalar("SELECT ClientLxr FROM Arc_Client_Other WHERE ClientName=@n", "恒信覆膜厂"))
         Assert.Empty(Modal.Messages)
