@@ -15,7 +15,8 @@ Module MdlCreateControls
     ''' A DataTable source is bound through its DataSet as "tableName.FieldName", so that
     ''' BindingContext(ds, tableName) manages the controls; a DataView source is bound directly.
     ''' A control writes its value to the row as it changes, so values the window sets in code (prices
-    ''' worked out when a box is left) are saved as well as typed ones.
+    ''' worked out when a box is left) are saved as well as typed ones; a value that code writes to the
+    ''' row is shown in its control.
     ''' A grid docked at the bottom of pal1 is shortened so the fields stay above it.
     ''' Returns the number of edit controls made.
     ''' </summary>
@@ -119,7 +120,13 @@ Module MdlCreateControls
             editCtl.Tag = editTag
             editCtl.SetBounds(x + 76, y, fieldWidth, 21)
             target.Controls.Add(editCtl)
-            editCtl.DataBindings.Add(bindProperty, bindSource, bindPrefix & fieldName, True, DataSourceUpdateMode.OnPropertyChanged)
+            Dim fieldBinding As Binding = editCtl.DataBindings.Add(bindProperty, bindSource, bindPrefix & fieldName, True, DataSourceUpdateMode.OnPropertyChanged)
+            If bindPrefix <> "" Then
+                '代码写入行的值（导入的单号、带出的联系人）显示到控件上：表中还没有行时建立的绑定，Mono 不再随行更新
+                AddHandler dt.ColumnChanged, Sub(s As Object, ev As DataColumnChangeEventArgs)
+                                                 If ev.Column.ColumnName = fieldName And Not fieldBinding.Control.Focused Then fieldBinding.ReadValue()
+                                             End Sub
+            End If
         Next
 
         '同一容器中停靠在下方的表格让出上方放控件的位置

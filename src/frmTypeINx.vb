@@ -173,9 +173,9 @@ Public Class frmTypeINx
 
                 If CbxDataGridView1.UserDGView.CurrentRow Is Nothing Then GoTo EndSub
                 Try
-                    ' On a bound grid, removing an existing row marks it Deleted, so the adapter
-                    ' deletes it on save. A row added since the last save is dropped outright.
-                    CbxDataGridView1.UserDGView.Rows.RemoveAt(CbxDataGridView1.UserDGView.CurrentRow.Index)
+                    ' Deleting the row behind the grid line marks an existing row Deleted, so the
+                    ' adapter deletes it on save. A row added since the last save is dropped outright.
+                    CType(CbxDataGridView1.UserDGView.CurrentRow.DataBoundItem, DataRowView).Delete()
                 Catch exp As Exception
                     MsgBox(exp.Message, MsgBoxStyle.Exclamation, "提示")
 
@@ -256,13 +256,13 @@ Public Class frmTypeINx
                             ' This pushes the number just written into txtSelfNumber through its
                             ' binding into the header row, before CompleteFieldItem copies it to
                             ' the detail rows.
-                            Me.IdtPubBmb.EndCurrentEdit()
+                            EndCurrentEditB(Me.IdtPubBmb)
 
                         Else
                             idtTableNumber = idtTableNumber + 1
                             Me.txtSelfNumber.Text = Trim(idtTablePrdfix) & MayBeNullToString(Year(Now())) & CompleteString(MayBeNullToString(Month(Now())), 2) & CompleteString(MayBeNullToString(idtTableNumber), 4)
 
-                            Me.IdtPubBmb.EndCurrentEdit()
+                            EndCurrentEditB(Me.IdtPubBmb)
 
                         End If
 
@@ -741,7 +741,7 @@ EndSub:
 
         ' Committing pending edits from the bound controls and grid here makes sure the values
         ' read below are the ones on screen.
-        IdtPubBmb.EndCurrentEdit()
+        EndCurrentEditB(IdtPubBmb)
         IdtDtlBmb.EndCurrentEdit()
 
         If savIng = True Then

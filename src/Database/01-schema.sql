@@ -96,37 +96,38 @@ CREATE TABLE Idt_BuyForm (SelfNumber nvarchar(30) NOT NULL, BillDate datetime NO
  GoodsTotalSum float, IdtGdsIn bit NOT NULL DEFAULT 0,
  CONSTRAINT PK_Idt_BuyForm PRIMARY KEY (SelfNumber))
 GO
-CREATE TABLE Idt_BuyForm_Dtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), GoodsName nvarchar(100), GoodsPrice float, GoodsAmount float, GoodsTransSum float, GoodsSum float, CONSTRAINT PK_Idt_BuyForm_Dtl PRIMARY KEY (Sys_RecordNo))
+CREATE TABLE Idt_BuyForm_Dtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), GoodsName nvarchar(100), GoodsMetering nvarchar(20), GoodsPrice float, GoodsAmount float, GoodsTransSum float, GoodsSum float, CONSTRAINT PK_Idt_BuyForm_Dtl PRIMARY KEY (Sys_RecordNo))
 GO
 CREATE TABLE Idt_GoodsIn (SelfNumber nvarchar(30) NOT NULL, BillDate datetime NOT NULL DEFAULT getdate(), WritePerson nvarchar(50), idtMemo1 nvarchar(512), IndentNumber nvarchar(30), ClientName nvarchar(100), GoodsTotalSum float, idtJZFinish bit NOT NULL DEFAULT 0, IsSelect bit NOT NULL DEFAULT 0,
  CONSTRAINT PK_Idt_GoodsIn PRIMARY KEY (SelfNumber))
 GO
-CREATE TABLE Idt_GoodsIn_Dtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), GoodsName nvarchar(100), GoodsPrice float, GoodsDiscount float, GoodsAmount float, GoodsTransSum float, GoodsSum float, CONSTRAINT PK_Idt_GoodsIn_Dtl PRIMARY KEY (Sys_RecordNo))
+CREATE TABLE Idt_GoodsIn_Dtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), GoodsName nvarchar(100), GoodsMetering nvarchar(20), GoodsPrice float, GoodsDiscount float, GoodsAmount float, GoodsTransSum float, GoodsSum float, CONSTRAINT PK_Idt_GoodsIn_Dtl PRIMARY KEY (Sys_RecordNo))
 GO
 CREATE TABLE Idt_GoodsInOut (SelfNumber nvarchar(30) NOT NULL, BillDate datetime NOT NULL DEFAULT getdate(), WritePerson nvarchar(50), idtMemo1 nvarchar(512), ClientName nvarchar(100), GoodsTotalSum float,
  CONSTRAINT PK_Idt_GoodsInOut PRIMARY KEY (SelfNumber))
 GO
-CREATE TABLE Idt_GoodsInOut_Dtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), GoodsName nvarchar(100), GoodsPrice float, GoodsAmount float, GoodsSum float, CONSTRAINT PK_Idt_GoodsInOut_Dtl PRIMARY KEY (Sys_RecordNo))
+CREATE TABLE Idt_GoodsInOut_Dtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), GoodsName nvarchar(100), GoodsMetering nvarchar(20), GoodsPrice float, GoodsAmount float, GoodsSum float, CONSTRAINT PK_Idt_GoodsInOut_Dtl PRIMARY KEY (Sys_RecordNo))
 GO
 CREATE TABLE Idt_GoodsLose (SelfNumber nvarchar(30) NOT NULL, BillDate datetime NOT NULL DEFAULT getdate(), WritePerson nvarchar(50), idtMemo1 nvarchar(512), GoodsTotalSum float,
  CONSTRAINT PK_Idt_GoodsLose PRIMARY KEY (SelfNumber))
 GO
-CREATE TABLE Idt_GoodsLose_Dtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), GoodsName nvarchar(100), GoodsPrice float, GoodsAmount float, GoodsSum float, CONSTRAINT PK_Idt_GoodsLose_Dtl PRIMARY KEY (Sys_RecordNo))
+CREATE TABLE Idt_GoodsLose_Dtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), GoodsName nvarchar(100), GoodsMetering nvarchar(20), GoodsPrice float, GoodsAmount float, GoodsSum float, CONSTRAINT PK_Idt_GoodsLose_Dtl PRIMARY KEY (Sys_RecordNo))
 GO
 CREATE TABLE Idt_GoodsOut (SelfNumber nvarchar(30) NOT NULL, BillDate datetime NOT NULL DEFAULT getdate(), WritePerson nvarchar(50), idtMemo1 nvarchar(512), IndentNumber nvarchar(30), OutReason nvarchar(50), GoodsTotalSum float,
  CONSTRAINT PK_Idt_GoodsOut PRIMARY KEY (SelfNumber))
 GO
-CREATE TABLE Idt_GoodsOut_Dtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), GoodsName nvarchar(100), GoodsPrice float, GoodsAmount float, GoodsSum float, CONSTRAINT PK_Idt_GoodsOut_Dtl PRIMARY KEY (Sys_RecordNo))
+CREATE TABLE Idt_GoodsOut_Dtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), GoodsName nvarchar(100), GoodsMetering nvarchar(20), GoodsPrice float, GoodsAmount float, GoodsSum float, CONSTRAINT PK_Idt_GoodsOut_Dtl PRIMARY KEY (Sys_RecordNo))
 GO
 CREATE TABLE Idt_SelfGoodsIn (SelfNumber nvarchar(30) NOT NULL, BillDate datetime NOT NULL DEFAULT getdate(), WritePerson nvarchar(50), idtMemo1 nvarchar(512),
  CONSTRAINT PK_Idt_SelfGoodsIn PRIMARY KEY (SelfNumber))
 GO
-CREATE TABLE Idt_SelfGoodsIn_Dtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), GoodsName nvarchar(100), GoodsPrice float, GoodsAmount float, GoodsSum float, CONSTRAINT PK_Idt_SelfGoodsIn_Dtl PRIMARY KEY (Sys_RecordNo))
+CREATE TABLE Idt_SelfGoodsIn_Dtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), IndentNumber nvarchar(30), ClientName nvarchar(100), GoodsName nvarchar(100), GoodsMetering nvarchar(20), GoodsPrice float, GoodsAmount float, GoodsSum float, CONSTRAINT PK_Idt_SelfGoodsIn_Dtl PRIMARY KEY (Sys_RecordNo))
 GO
 CREATE TABLE Idt_PdtQuality (SelfNumber nvarchar(30) NOT NULL, BillDate datetime NOT NULL DEFAULT getdate(), WritePerson nvarchar(50), idtMemo1 nvarchar(512), GoodsTotalSum float,
  CONSTRAINT PK_Idt_PdtQuality PRIMARY KEY (SelfNumber))
 GO
-CREATE TABLE Idt_PdtQuality_Dtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), FakuanSum float, CONSTRAINT PK_Idt_PdtQuality_Dtl PRIMARY KEY (Sys_RecordNo))
+CREATE TABLE Idt_PdtQuality_Dtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), IndentNumber nvarchar(30), ClientName nvarchar(100), GoodsName nvarchar(100),
+ GoodsAmount float, GoodsMetering nvarchar(32), CheckMemo nvarchar(255), FakuanSum float, CONSTRAINT PK_Idt_PdtQuality_Dtl PRIMARY KEY (Sys_RecordNo))
 GO
 CREATE TABLE Idt_ProductIn (SelfNumber nvarchar(30) NOT NULL, BillDate datetime NOT NULL DEFAULT getdate(), WritePerson nvarchar(50), idtMemo1 nvarchar(512), ClientName nvarchar(100), SalesPerson nvarchar(50), ShopName nvarchar(100), GoodsTotalSum float,
  CONSTRAINT PK_Idt_ProductIn PRIMARY KEY (SelfNumber))
@@ -142,22 +143,26 @@ GO
 CREATE TABLE Idt_Sheji (SelfNumber nvarchar(30) NOT NULL, BillDate datetime NOT NULL DEFAULT getdate(), WritePerson nvarchar(50), idtMemo1 nvarchar(512), IndentNumber nvarchar(30),
  CONSTRAINT PK_Idt_Sheji PRIMARY KEY (SelfNumber))
 GO
-CREATE TABLE Idt_Sheji_Dtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), CONSTRAINT PK_Idt_Sheji_Dtl PRIMARY KEY (Sys_RecordNo))
+CREATE TABLE Idt_Sheji_Dtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), UnitName nvarchar(50), UnitItem nvarchar(100), UnitAmount float, UnitMetering nvarchar(20),
+ UnitPrice float, UnitSum float, UnitBeizhu nvarchar(255), CONSTRAINT PK_Idt_Sheji_Dtl PRIMARY KEY (Sys_RecordNo))
 GO
 CREATE TABLE Idt_Wjg_Ys (SelfNumber nvarchar(30) NOT NULL, BillDate datetime NOT NULL DEFAULT getdate(), WritePerson nvarchar(50), idtMemo1 nvarchar(512), IndentNumber nvarchar(30), ClientName nvarchar(100), ClientLxr nvarchar(50), ClientPhone nvarchar(50), GoodsTotalSum float,
  CONSTRAINT PK_Idt_Wjg_Ys PRIMARY KEY (SelfNumber))
 GO
-CREATE TABLE Idt_Wjg_Ys_Dtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), UnitPaperSum float, UnitYsSum float, UnitSum float, CONSTRAINT PK_Idt_Wjg_Ys_Dtl PRIMARY KEY (Sys_RecordNo))
+CREATE TABLE Idt_Wjg_Ys_Dtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), UnitName nvarchar(50), UnitPaperName nvarchar(100), UnitPaperTotal float,
+ UnitYinSe nvarchar(20), UnitYsFangshi nvarchar(50), UnitPaperSum float, UnitYsSum float, UnitSum float, CONSTRAINT PK_Idt_Wjg_Ys_Dtl PRIMARY KEY (Sys_RecordNo))
 GO
 CREATE TABLE Idt_Wjg_Yh (SelfNumber nvarchar(30) NOT NULL, BillDate datetime NOT NULL DEFAULT getdate(), WritePerson nvarchar(50), idtMemo1 nvarchar(512), IndentNumber nvarchar(30), ClientName nvarchar(100), ClientLxr nvarchar(50), ClientPhone nvarchar(50), GoodsTotalSum float,
  CONSTRAINT PK_Idt_Wjg_Yh PRIMARY KEY (SelfNumber))
 GO
-CREATE TABLE Idt_Wjg_Yh_Dtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), UnitPrice float, UnitAmount float, UnitSum float, CONSTRAINT PK_Idt_Wjg_Yh_Dtl PRIMARY KEY (Sys_RecordNo))
+CREATE TABLE Idt_Wjg_Yh_Dtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), UnitName nvarchar(50), UnitItem nvarchar(100), UnitMetering nvarchar(20),
+ UnitPrice float, UnitAmount float, UnitBeizhu nvarchar(255), UnitSum float, CONSTRAINT PK_Idt_Wjg_Yh_Dtl PRIMARY KEY (Sys_RecordNo))
 GO
 CREATE TABLE Idt_YqPutOut (SelfNumber nvarchar(30) NOT NULL, BillDate datetime NOT NULL DEFAULT getdate(), WritePerson nvarchar(50), idtMemo1 nvarchar(512), IndentNumber nvarchar(30), ClientName nvarchar(100), GoodsTotalSum float,
  CONSTRAINT PK_Idt_YqPutOut PRIMARY KEY (SelfNumber))
 GO
-CREATE TABLE Idt_YqPutOut_Dtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), UnitPrice float, UnitAmount float, UnitSum float, CONSTRAINT PK_Idt_YqPutOut_Dtl PRIMARY KEY (Sys_RecordNo))
+CREATE TABLE Idt_YqPutOut_Dtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), UnitName nvarchar(50), UnitItem nvarchar(100), UnitMetering nvarchar(20),
+ UnitPrice float, UnitAmount float, UnitBeizhu nvarchar(255), UnitSum float, CONSTRAINT PK_Idt_YqPutOut_Dtl PRIMARY KEY (Sys_RecordNo))
 GO
 -- Documents whose windows are not in the source yet; only cleared by Module1.DelAlltableDate
 CREATE TABLE DayReport_Wage (SelfNumber nvarchar(30) NOT NULL, BillDate datetime NOT NULL DEFAULT getdate(), WritePerson nvarchar(50), idtMemo1 nvarchar(512),

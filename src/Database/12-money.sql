@@ -29,21 +29,6 @@ INSERT INTO Stru_Idt_SaleIndent (FieldID, FieldName, FieldCaption, FieldColumnKi
  (51, 'IdtKdsjEnd', N'设计完成', N'是否列', N'公共部分', 0, 50, 0, 1, NULL), (52, 'IdtKscEnd', N'生产完成', N'是否列', N'公共部分', 0, 50, 0, 1, NULL),
  (53, 'IdtJiaoHuoEnd', N'交货完成', N'是否列', N'公共部分', 0, 50, 0, 1, NULL), (54, 'idtJZFinish', N'已结帐', N'是否列', NULL, 1, 50, 1, 1, NULL)
 GO
-INSERT INTO Stru_Idt_ProductOut (FieldID, FieldName, FieldCaption, FieldColumnKind, FieldWhatPart, FieldVisibleL1, FieldWidthL1, FieldAllowModify, FieldAlignment, FieldFormatString) VALUES
- (1, 'IsSelect', N'选择', N'是否列', NULL, 1, 40, 1, 1, NULL), (2, 'SelfNumber', N'出库单号', N'一般列', N'公共部分', 1, 100, 0, 0, NULL),
- (3, 'BillDate', N'出库日期', N'日期列', N'公共部分', 1, 90, 0, 0, 'yyyy-MM-dd'), (4, 'ClientName', N'客户名称', N'一般列', N'公共部分', 1, 140, 0, 0, NULL),
- (5, 'SalesPerson', N'业务员', N'一般列', N'公共部分', 1, 70, 0, 0, NULL), (6, 'ShopName', N'分支机构', N'一般列', N'公共部分', 0, 80, 0, 0, NULL),
- (7, 'ClientAddress', N'送货地址', N'一般列', N'公共部分', 0, 80, 0, 0, NULL), (8, 'ClientPhone', N'电话', N'一般列', N'公共部分', 0, 80, 0, 0, NULL),
- (9, 'GoodsTotalSum', N'金额', N'数据列', N'公共部分', 1, 90, 0, 2, 'n2'), (10, 'idtMemo1', N'备注', N'备注列', N'公共部分', 1, 120, 0, 0, NULL),
- (11, 'WritePerson', N'制单', N'一般列', N'公共部分', 0, 80, 0, 0, NULL), (12, 'idtJZFinish', N'已结帐', N'是否列', NULL, 1, 50, 1, 1, NULL)
-GO
-INSERT INTO Stru_Idt_GoodsIn (FieldID, FieldName, FieldCaption, FieldColumnKind, FieldWhatPart, FieldVisibleL1, FieldWidthL1, FieldAllowModify, FieldAlignment, FieldFormatString) VALUES
- (1, 'IsSelect', N'选择', N'是否列', NULL, 1, 40, 1, 1, NULL), (2, 'SelfNumber', N'入库单号', N'一般列', N'公共部分', 1, 100, 0, 0, NULL),
- (3, 'BillDate', N'入库日期', N'日期列', N'公共部分', 1, 90, 0, 0, 'yyyy-MM-dd'), (4, 'ClientName', N'供应商', N'一般列', N'公共部分', 1, 140, 0, 0, NULL),
- (5, 'IndentNumber', N'采购单号', N'一般列', N'公共部分', 1, 100, 0, 0, NULL), (6, 'GoodsTotalSum', N'金额', N'数据列', N'公共部分', 1, 90, 0, 2, 'n2'),
- (7, 'idtMemo1', N'备注', N'备注列', N'公共部分', 1, 120, 0, 0, NULL), (8, 'WritePerson', N'制单', N'一般列', N'公共部分', 0, 80, 0, 0, NULL),
- (9, 'idtJZFinish', N'已结帐', N'是否列', NULL, 1, 50, 1, 1, NULL)
-GO
 -- Report columns: built in FieldCreateSort order with the .NET type in FieldDataKind; FieldPrnFront columns get a 总计; 表达式列 computes from FieldExpress
 INSERT INTO Stru_Rpt_CashBill (FieldID, FieldName, FieldCaption, FieldColumnKind, FieldWidth, FieldAlignment, FieldFormatString, FieldDataKind, FieldExpress, FieldCreateSort, FieldPrnFront) VALUES
  (1, 'SelfNumber', N'序号', N'主键列', 60, 0, NULL, 'System.String', NULL, 1, 0), (2, 'BillDate', N'日期', N'一般列', 120, 0, 'yyyy-MM-dd HH:mm', 'System.DateTime', NULL, 2, 0),
