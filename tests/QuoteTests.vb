@@ -1,0 +1,94 @@
+''' <summary>The brochure quote window (frmJiaHua) and the quote query (frmQueryFormBJ), as frmMain opens them.</summary>
+Public Class QuoteTests
+    Implements IClassFixture(Of DatabaseFixture)
+    Private ReadOnly db As DatabaseFixture
+    Private ReadOnly month As String = Today.ToString("yyyyMM")
+
+    Public Sub New(fixture As DatabaseFixture)
+        db = fixture
+        Modal.Reset()
+    End Sub
+
+    Private Shared Sub Choose(c As ComboBox, item As String)
+        c.SelectedIndex = c.FindStringExact(item)
+        Assert.NotEqual(-1, c.SelectedIndex)
+    End Sub
+
+    ''' <summary>Ticks the pick row of a pre- or post-press panel whose process is named group.</summary>
+    Private Shared Sub Tick(panel As Panel, group As String)
+        panel.Controls.Cast(Of Control)().SelectMany(Function(r) r.Controls.OfType(Of CheckBox)()).Single(Function(c) c.Text = group).Checked = True
+    End Sub
+
+    ''' <summary>
+    ''' 1000 brochures of 16 leaves 大16开 (8 leaves to a 对开 sheet on the 对开机), 4+4 on 128克 paper, and a
+    ''' cover 大8开 (2 to a 四开 sheet on the 四开机), 4+0 on 157克 paper with 光膜, saddle-stitched.
+    ''' </summary>
+    Private Shared Function OpenBrochure() As frmJiaHua
+        Dim f As New frmJiaHua
+        f.Show()
+        Choose(f.ComClientName, "华文出版社")
+        f.txtShuliang.Text = "1000"
+        Choose(f.ComBenGuige, "画册大16开")
+        f.txtNei1YeSu.Text = "16"
+        Choose(f.ComNei1Zhi, "128克进口大度铜版纸")
+        Choose(f.ComNei1Yinji, "对开机")
+        Choose(f.ComFenGuige, "画册封面大8开")
+        Choose(f.ComFenKaiZhi, "4")
+        Choose(f.ComFenZhi, "157克国产正度铜版纸")
+        Choose(f.comFenYinji, "四开机")
+        Choose(f.ComFenSe2, "0")
+        Tick(f.PaLHouItemFen, "覆膜")
+        Choose(f.Comzhuangding, "骑马钉")
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub BrochureIsPricedSavedAndOrdered()
+        Dim f = OpenBrochure()
+        f.btnSuan.PerformClick()
+        f.btnSuan.PerformClick()
+        ' Paper = sheets per copy × sheet price × (run + spoilage) / sheet kai, spoilage = fixed × colours + run × colours × %:
+        '   inner 2 × 0.883 × (1000 + 80×8 + 40) / 2 = 1483.44 → 1483; cover 0.81 × (500 + 50×4 + 10) / 4 = 143.775 → 144.
+        ' Printing, first tier (run up to 1000): inner 2 × 8 colours × 300 / 4 = 1200; cover 4 × 200 / 4 = 200.
+        ' Plates (晒版, by sheet kai): inner 2 × 8 × 60 = 960; cover 4 × 40 = 160.
+        ' 光膜 on the cover, 500 × 0.787 × 1.092 / 4 m² × 0.6 = 64.45, raised to its minimum 100; binding 1000 × (0.05 + 16 × 0.03) = 530.
+        Assert.Equal({"1627.00", "1400.00", "1120.00", "630.00", "4777.00", "4.7770", "4777.00"},
+                     {f.txtPaperfei.Text, f.txtYsFei.Text, f.txtYqFei.Text, f.txtYhFei.Text, f.txtZongjia.Text, f.txtDanJia.Text, f.txtGoodsSum.Text})
+        Assert.False(f.BtnXd.Enabled)
+
+        f.btnSave.PerformClick()
+        Dim number = "BJ" & month & "0001"
+        Dim saved = db.Rows("SELECT * FROM Idt_SaleCalc WHERE SelfNumber=@n", number).Rows(0)
+        Assert.Equal({"华文出版社", "周明", "画册", "画册大16开", "210X285", "骑马钉", "admin"},
+                     {saved("ClientName"), saved("SalesPerson"), saved("GoodsName"), saved("GoodsVersion"), saved("GoodsCountry"), saved("ZhuangDingFs"), saved("WritePerson")})
+        Assert.Equal({1000.0, 4.777, 4777.0}, {saved("GoodsAmount"), saved("GoodsPrice"), saved("GoodsSum")})
+        Assert.Equal({1483.0, 144.0}, db.Rows("SELECT UnitPaperSum FROM Idt_SaleCalc_PaperDtl WHERE SelfNumber=@n ORDER BY UnitPaperSum DESC", number).Rows.Cast(Of DataRow)().Select(Function(r) r(0)))
+        Assert.Equal({"封面 PS版晒版 160", "内页 PS版晒版 960"}, db.Rows("SELECT UnitName, UnitItem, UnitSum FROM Idt_SaleCalc_YqDtl WHERE SelfNumber=@n ORDER BY UnitSum", number).Rows.Cast(Of DataRow)().Select(Function(r) r(0) & " " & r(1) & " " & r(2)))
+        Assert.Equal({"封面 光膜 100", "装订 骑马钉 530"}, db.Rows("SELECT UnitName, UnitItem, UnitSum FROM Idt_SaleCalc_YhDtl WHERE SelfNumber=@n ORDER BY UnitSum", number).Rows.Cast(Of DataRow)().Select(Function(r) r(0) & " " & r(1) & " " & r(2)))
+        Assert.True(f.BtnXd.Enabled)
+
+        f.txtGoodsSum.Text = "4800"
+        f.BtnXd.PerformClick()
+        Dim order = db.Rows("SELECT * FROM Idt_SaleIndent WHERE CalcNumber=@n", number).Rows(0)
+        Assert.Equal({"DD" & month & "0001", "华文出版社", "周明", "骑马钉"}, {order("SelfNumber"), order("ClientName"), order("SalesPerson"), order("GoodsPakMethod")})
+        Assert.Equal({4800.0, 4.8, 1627.0, 1400.0}, {order("GoodsSum"), order("GoodsPrice"), order("GoodsPaperSum"), order("GoodsYsSum")})
+        Assert.True(CBool(order("IdtChecked")))
+        For Each dtl In {"PaperDtl", "YqDtl", "YhDtl"}
+            Assert.Equal(2, db.Scalar("SELECT count(*) FROM Idt_SaleIndent_" & dtl & " WHERE SelfNumber=@n", order("SelfNumber")))
+        Next
+        Assert.Equal(23.0, db.Scalar("SELECT UnitSum FROM Idt_SaleIndent_OtherDtl WHERE SelfNumber=@n", order("SelfNumber")))
+        Assert.Equal(1, db.Scalar("SELECT Tag1 FROM Idt_SaleCalc WHERE SelfNumber=@n", number))
+        f.Close()
+        Assert.Equal({"保存完毕！报价单号：" & number, "下单完毕！"}, Modal.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub MissingQuantityIsSaidAndNothingPriced()
+        Dim f = OpenBrochure()
+        f.txtShuliang.Text = ""
+        f.btnSuan.PerformClick()
+        Assert.Equal({"0", False}, {f.txtZongjia.Text, f.btnSave.Enabled})
+        f.Close()
+        Assert.Equal({"请输入计价数量！"}, Modal.Messages)
+    End Sub
+End Class
