@@ -130,9 +130,9 @@ Public Class frmIdtPrn
             End If
         Next
         Dim RowsArr() As DataRow
-        ' YhDtl rows with an empty UnitName belong to no unit. Only the first one is printed, as
-        ' the binding method.
-        RowsArr = calcIdtYhDt.Select("UnitName=''")
+        ' The binding row belongs to no paper unit: GetZhuangDingFeiAll names it 装订. Only the
+        ' first one is printed, as the binding method.
+        RowsArr = calcIdtYhDt.Select("UnitName='装订'")
         If RowsArr Is Nothing OrElse UBound(RowsArr) = -1 Then
         Else
             rGetMemo1 += "装订方式：" & CStr(RowsArr(0).Item("UnitItem"))

@@ -91,4 +91,45 @@ Public Class QuoteTests
         f.Close()
         Assert.Equal({"请输入计价数量！"}, Modal.Messages)
     End Sub
+
+    <Fact>
+    Public Sub QuoteIsFoundByDateAndClientAndPrintedWithItsOwnRows()
+        For Each q In {({"BJ2024030001", "华文出版社", "周明", New Date(2024, 3, 5), "128克进口大度铜版纸", "骑马钉"}),
+                       ({"BJ2024030002", "示例收付客户", "张三", New Date(2024, 3, 6), "157克国产正度铜版纸", "胶装"})}
+            db.Execute("INSERT INTO Idt_SaleCalc (SelfNumber, BillDate, ClientName, SalesPerson, GoodsName, GoodsAmount, GoodsPrice, GoodsSum) VALUES (@n, @d, @c, @s, @g, 1000, 4.5, 4500)",
+                       q(0), q(3), q(1), q(2), "画册")
+            db.Execute("INSERT INTO Idt_SaleCalc_PaperDtl (Sys_RecordNo, SelfNumber, UnitName, UnitPaperName, UnitPshu) VALUES ((SELECT count(*) FROM Idt_SaleCalc_PaperDtl) + 9001, @n, @u, @p, 16)", q(0), "内页", q(4))
+            db.Execute("INSERT INTO Idt_SaleCalc_YqDtl (Sys_RecordNo, SelfNumber, UnitName, UnitItem) VALUES ((SELECT count(*) FROM Idt_SaleCalc_YqDtl) + 9001, @n, @u, @i)", q(0), "内页", "PS版晒版")
+            db.Execute("INSERT INTO Idt_SaleCalc_YhDtl (Sys_RecordNo, SelfNumber, UnitName, UnitItem) VALUES ((SELECT count(*) FROM Idt_SaleCalc_YhDtl) + 9001, @n, @u, @i)", q(0), "装订", q(5))
+        Next
+        Dim f As New frmQueryFormBJ
+        f.tableIdtName = "Idt_SaleCalc"
+        f.Show()
+        f.DTPfrom.Value = New Date(2024, 3, 1) : f.DTPto.Value = New Date(2024, 3, 6)
+        Ui.ClickTool(f.ToolBar1, "List")
+        Assert.Equal({"BJ2024030001", "BJ2024030002"}, Column(f.DataGridView1, "SelfNumber"))
+        f.ComClientName.Text = "华文出版社"
+        Ui.ClickTool(f.ToolBar1, "List")
+        Assert.Equal({"BJ2024030001"}, Column(f.DataGridView1, "SelfNumber"))
+
+        Dim memo = "", printer = "", pages = 0
+        Modal.Drive(Of frmIdtPrn)(Sub(p)
+                                      memo = p.txtYaoqiu.Text
+                                      Modal.Drive(Of PrintPreviewDialog)(Sub(d)
+                                                                             AddHandler d.Document.PrintPage, Sub() pages += 1
+                                                                             printer = d.Document.PrinterSettings.PrinterName
+                                                                             d.Document.PrintController = New Drawing.Printing.StandardPrintController
+                                                                             d.Document.Print()
+                                                                             d.DialogResult = DialogResult.OK
+                                                                         End Sub)
+                                      p.btnPrint.PerformClick()
+                                      p.btnCancel.PerformClick()
+                                  End Sub)
+        Ui.ClickTool(f.ToolBar1, "Print")
+        f.Close()
+        ' The notes list the chosen quote's own paper, items and binding, none of the other's.
+        Assert.Equal("内页 16页，用128克进口大度铜版纸。PS版晒版 " & vbCrLf & "装订方式：骑马钉", memo)
+        Assert.Equal({"PDF", "1"}, {printer, CStr(pages)})
+        Assert.Empty(Modal.Messages)
+    End Sub
 End Class
