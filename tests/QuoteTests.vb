@@ -19,6 +19,11 @@ Public Class QuoteTests
         panel.Controls.Cast(Of Control)().SelectMany(Function(r) r.Controls.OfType(Of CheckBox)()).Single(Function(c) c.Text = group).Checked = True
     End Sub
 
+    ''' <summary>The number the next document of this month with the prefix gets.</summary>
+    Private Function NextNumber(prefix As String) As String
+        Return prefix & month & (CInt(db.Scalar("SELECT count(*) FROM " & If(prefix = "BJ", "Idt_SaleCalc", "Idt_SaleIndent") & " WHERE SelfNumber LIKE @p", prefix & month & "%")) + 1).ToString("0000")
+    End Function
+
     ''' <summary>
     ''' 1000 brochures of 16 leaves 大16开 (8 leaves to a 对开 sheet on the 对开机), 4+4 on 128克 paper, and a
     ''' cover 大8开 (2 to a 四开 sheet on the 四开机), 4+0 on 157克 paper with 光膜, saddle-stitched.
@@ -56,8 +61,14 @@ Public Class QuoteTests
                      {f.txtPaperfei.Text, f.txtYsFei.Text, f.txtYqFei.Text, f.txtYhFei.Text, f.txtZongjia.Text, f.txtDanJia.Text, f.txtGoodsSum.Text})
         Assert.False(f.BtnXd.Enabled)
 
+        Dim pinBan = f.TabFen.TabPages.Cast(Of TabPage)().Single(Function(p) p.Text = "拼版图")
+        f.TabFen.SelectedTab = pinBan
+        Dim pic As New Drawing.Bitmap(pinBan.Controls(0).Width, pinBan.Controls(0).Height)
+        pinBan.Controls(0).DrawToBitmap(pic, New Drawing.Rectangle(Drawing.Point.Empty, pic.Size))
+        Assert.Contains(Enumerable.Range(0, pic.Width).SelectMany(Function(x) Enumerable.Range(0, pic.Height).Select(Function(y) pic.GetPixel(x, y))), Function(c) c.ToArgb() = Drawing.Color.Blue.ToArgb())
+
+        Dim number = NextNumber("BJ")
         f.btnSave.PerformClick()
-        Dim number = "BJ" & month & "0001"
         Dim saved = db.Rows("SELECT * FROM Idt_SaleCalc WHERE SelfNumber=@n", number).Rows(0)
         Assert.Equal({"华文出版社", "周明", "画册", "画册大16开", "210X285", "骑马钉", "admin"},
                      {saved("ClientName"), saved("SalesPerson"), saved("GoodsName"), saved("GoodsVersion"), saved("GoodsCountry"), saved("ZhuangDingFs"), saved("WritePerson")})
@@ -68,9 +79,10 @@ Public Class QuoteTests
         Assert.True(f.BtnXd.Enabled)
 
         f.txtGoodsSum.Text = "4800"
+        Dim orderNumber = NextNumber("DD")
         f.BtnXd.PerformClick()
         Dim order = db.Rows("SELECT * FROM Idt_SaleIndent WHERE CalcNumber=@n", number).Rows(0)
-        Assert.Equal({"DD" & month & "0001", "华文出版社", "周明", "骑马钉"}, {order("SelfNumber"), order("ClientName"), order("SalesPerson"), order("GoodsPakMethod")})
+        Assert.Equal({orderNumber, "华文出版社", "周明", "骑马钉"}, {order("SelfNumber"), order("ClientName"), order("SalesPerson"), order("GoodsPakMethod")})
         Assert.Equal({4800.0, 4.8, 1627.0, 1400.0}, {order("GoodsSum"), order("GoodsPrice"), order("GoodsPaperSum"), order("GoodsYsSum")})
         Assert.True(CBool(order("IdtChecked")))
         For Each dtl In {"PaperDtl", "YqDtl", "YhDtl"}
@@ -90,6 +102,29 @@ Public Class QuoteTests
         Assert.Equal({"0", False}, {f.txtZongjia.Text, f.btnSave.Enabled})
         f.Close()
         Assert.Equal({"请输入计价数量！"}, Modal.Messages)
+    End Sub
+
+    ''' <summary>
+    ''' 20 leaves leave 4 over the two 8-leaf sheets. Saving paper puts them on a 四开 sheet, 4 colours a side: 8
+    ''' plates at 40. Saving plates puts them twice on a 对开 sheet printed work-and-turn, half the run: 4 plates at 60.
+    ''' </summary>
+    <Fact>
+    Public Sub LeftoverLeavesGoOnASmallerSheetOrAreWorkedAndTurned()
+        Dim f = OpenBrochure()
+        f.txtNei1YeSu.Text = "20"
+        For Each way In {0, 1}
+            f.comNei1Ltcl.SelectedIndex = way
+            f.txtGoodsNameIni.Text = "零帖" & way
+            f.btnSuan.PerformClick()
+            f.btnSave.PerformClick()
+        Next
+        f.Close()
+        Dim rest = "SELECT UnitPshu, UnitYZVersion, UnitYinshu, UnitYsFangshi FROM Idt_SaleCalc_PaperDtl p JOIN Idt_SaleCalc c ON p.SelfNumber=c.SelfNumber WHERE GoodsName=@g AND UnitName=@u ORDER BY UnitPshu"
+        Dim plates = "SELECT UnitAmount, UnitSum FROM Idt_SaleCalc_YqDtl q JOIN Idt_SaleCalc c ON q.SelfNumber=c.SelfNumber WHERE GoodsName=@g AND UnitName=@u ORDER BY UnitSum"
+        Assert.Equal({"4 4 1000 ", "16 2 1000 "}, db.Rows(rest, "零帖0", "内页").Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", r.ItemArray)))
+        Assert.Equal({"4 2 500 自翻/滚翻", "16 2 1000 "}, db.Rows(rest, "零帖1", "内页").Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", r.ItemArray)))
+        Assert.Equal({"8 320", "16 960"}, db.Rows(plates, "零帖0", "内页").Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", r.ItemArray)))
+        Assert.Equal({"4 240", "16 960"}, db.Rows(plates, "零帖1", "内页").Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", r.ItemArray)))
     End Sub
 
     <Fact>
