@@ -113,7 +113,7 @@ Partial Public Class frmJiaHua
     End Sub
 
     ''' <summary>A spec fills the part's size and the printing-sheet kai values its product kai allows.</summary>
-    Private Sub ComBenGuige_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComBenGuige.SelectedIndexChanged, ComFenGuige.SelectedIndexChanged
+    Private Sub Guige_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComBenGuige.SelectedIndexChanged, ComFenGuige.SelectedIndexChanged
         Dim gCbx As ComboBox = sender
         If gCbx.SelectedIndex < 0 Then Exit Sub
         Dim yj As MdlStruDef.LstProYjGuiGe = yjLst(gCbx.SelectedIndex)
@@ -192,10 +192,10 @@ Partial Public Class frmJiaHua
         Dim iniVer, yzVer, pieces As Integer
         If ComFenGuige.SelectedIndex >= 0 And IsNumeric(ComFenKaiZhi.Text) Then
             iniVer = yjLst(ComFenGuige.SelectedIndex).YJguige
-            yzVer = CInt(ComFenKaiZhi.Text)
-            pieces = Math.Max(1, iniVer \ Math.Max(1, yzVer))
+            yzVer = Math.Max(1, CInt(ComFenKaiZhi.Text))
+            pieces = Math.Max(1, iniVer \ yzVer)
             GetUnitFei(RstDs, TabPage1.Text, "", comFenYinji.SelectedIndex, yqPriceLst, yhPriceLst, iniVer, 1, yzVer, 1, _
-                CInt(Math.Ceiling(calcShuliang / pieces)), SheetMj(Math.Max(0, ComFenZhi.SelectedIndex), Math.Max(1, yzVer)), 1, ComFenZhi.Text, ChkFenZlz.Checked, ChkFen1.Checked, _
+                CInt(Math.Ceiling(calcShuliang / pieces)), SheetMj(Math.Max(0, ComFenZhi.SelectedIndex), yzVer), 1, ComFenZhi.Text, ChkFenZlz.Checked, ChkFen1.Checked, _
                 CInt(ComFenSe1.Text), CInt(ComFenSe2.Text), CInt(txtFenZhuanSe.Text), False, CInt(ComFenAddPer.Text), qFen, hFen)
         End If
 
@@ -218,17 +218,17 @@ Partial Public Class frmJiaHua
         Dim rest As Integer = yesu Mod pieces
         If rest > 0 Then
             Dim zifan As Boolean = comNei1Ltcl.SelectedIndex = 1
-            Dim restPieces As Integer = Math.Min(IIf(zifan, 2 * rest, rest), iniVer)
+            Dim restPieces As Integer = Math.Min(If(zifan, 2 * rest, rest), iniVer)
             Do While iniVer Mod restPieces <> 0
                 restPieces += 1
             Loop
             GetUnitFei(RstDs, TabPage2.Text, "", ComNei1Yinji.SelectedIndex, yqPriceLst, yhPriceLst, iniVer, rest, iniVer \ restPieces, 1, _
-                IIf(zifan, (calcShuliang + 1) \ 2, calcShuliang), SheetMj(zhiIndex, iniVer \ restPieces), 1, ComNei1Zhi.Text, ChkNei1Zlz.Checked, True, _
+                If(zifan, (calcShuliang + 1) \ 2, calcShuliang), SheetMj(zhiIndex, iniVer \ restPieces), 1, ComNei1Zhi.Text, ChkNei1Zlz.Checked, True, _
                 se1, se2, zhuanSe, zifan, addPer, qNei, hNei)
         End If
 
         ' GetZhuangDingFeiAll binds only on exactly 1, and CInt(True) is -1.
-        GetZhuangDingFeiAll(RstDs, "", IIf(Chkzhuangding.Checked, 1, 0), calcShuliang, iniVer, yesu, Comzhuangding.SelectedIndex, kindStr)
+        GetZhuangDingFeiAll(RstDs, "", If(Chkzhuangding.Checked, 1, 0), calcShuliang, iniVer, yesu, Comzhuangding.SelectedIndex, kindStr)
 
         ' Compute gives DBNull over no rows.
         Dim paperSum As Double = MayBeNullToDbl(paperDt.Compute("sum(UnitPaperSum)", ""))
@@ -289,7 +289,7 @@ Partial Public Class frmJiaHua
         hdr("GoodsComDate") = txtGoodsComDate.Text
         hdr("GoodsPakMethod") = comPack.Text
         hdr("GoodsTransMethod") = ComTrans.Text
-        hdr("ZhuangDingFs") = IIf(Chkzhuangding.Checked, Comzhuangding.Text, "")
+        hdr("ZhuangDingFs") = If(Chkzhuangding.Checked, Comzhuangding.Text, "")
         hdr("UsePaperLx") = 1
         hdr("Tag1") = 0
         hdrDt.Rows.Add(hdr)

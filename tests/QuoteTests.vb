@@ -25,19 +25,19 @@ Public Class QuoteTests
     End Function
 
     ''' <summary>
-    ''' 1000 brochures of 16 leaves 大16开 (8 leaves to a 对开 sheet on the 对开机), 4+4 on 128克 paper, and a
-    ''' cover 大8开 (2 to a 四开 sheet on the 四开机), 4+0 on 157克 paper with 光膜, saddle-stitched.
+    ''' 1000 brochures of 16 leaves 16开 (8 leaves to a 对开 sheet on the 对开机), 4+4 on 128克 paper, and a
+    ''' cover 8开 (2 to a 四开 sheet on the 四开机), 4+0 on 157克 paper with 光膜, saddle-stitched.
     ''' </summary>
     Private Shared Function OpenBrochure() As frmJiaHua
         Dim f As New frmJiaHua
         f.Show()
         Choose(f.ComClientName, "华文出版社")
         f.txtShuliang.Text = "1000"
-        Choose(f.ComBenGuige, "画册大16开")
+        Choose(f.ComBenGuige, "16开")
         f.txtNei1YeSu.Text = "16"
         Choose(f.ComNei1Zhi, "128克进口大度铜版纸")
         Choose(f.ComNei1Yinji, "对开机")
-        Choose(f.ComFenGuige, "画册封面大8开")
+        Choose(f.ComFenGuige, "8开")
         Choose(f.ComFenKaiZhi, "4")
         Choose(f.ComFenZhi, "157克国产正度铜版纸")
         Choose(f.comFenYinji, "四开机")
@@ -70,7 +70,7 @@ Public Class QuoteTests
         Dim number = NextNumber("BJ")
         f.btnSave.PerformClick()
         Dim saved = db.Rows("SELECT * FROM Idt_SaleCalc WHERE SelfNumber=@n", number).Rows(0)
-        Assert.Equal({"华文出版社", "周明", "画册", "画册大16开", "210X285", "骑马钉", "admin"},
+        Assert.Equal({"华文出版社", "周明", "画册", "16开", "185X260", "骑马钉", "admin"},
                      {saved("ClientName"), saved("SalesPerson"), saved("GoodsName"), saved("GoodsVersion"), saved("GoodsCountry"), saved("ZhuangDingFs"), saved("WritePerson")})
         Assert.Equal({1000.0, 4.777, 4777.0}, {saved("GoodsAmount"), saved("GoodsPrice"), saved("GoodsSum")})
         Assert.Equal({1483.0, 144.0}, db.Rows("SELECT UnitPaperSum FROM Idt_SaleCalc_PaperDtl WHERE SelfNumber=@n ORDER BY UnitPaperSum DESC", number).Rows.Cast(Of DataRow)().Select(Function(r) r(0)))
