@@ -164,9 +164,10 @@ GO
 CREATE TABLE Idt_YqPutOut_Dtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), UnitName nvarchar(50), UnitItem nvarchar(100), UnitMetering nvarchar(20),
  UnitPrice float, UnitAmount float, UnitBeizhu nvarchar(255), UnitSum float, CONSTRAINT PK_Idt_YqPutOut_Dtl PRIMARY KEY (Sys_RecordNo))
 GO
--- Documents whose windows are not in the source yet; only cleared by Module1.DelAlltableDate
+-- Daily piece work, one record per worker, order and process (frmDayWage writes it; frmQueryForm and frmReport read it)
 CREATE TABLE DayReport_Wage (SelfNumber nvarchar(30) NOT NULL, BillDate datetime NOT NULL DEFAULT getdate(), WritePerson nvarchar(50), idtMemo1 nvarchar(512),
- CONSTRAINT PK_DayReport_Wage PRIMARY KEY (SelfNumber))
+ EmployeName nvarchar(50), IndentNumber nvarchar(30), GoodsName nvarchar(100), ProcessName nvarchar(100), MachineName nvarchar(100), WorkAmount float, WorkPrice float,
+ WorkSum float, CONSTRAINT PK_DayReport_Wage PRIMARY KEY (SelfNumber))
 GO
 CREATE TABLE GoodsPanDian_Buy (SelfNumber nvarchar(30) NOT NULL, BillDate datetime NOT NULL DEFAULT getdate(), WritePerson nvarchar(50), idtMemo1 nvarchar(512),
  CONSTRAINT PK_GoodsPanDian_Buy PRIMARY KEY (SelfNumber))
@@ -711,6 +712,17 @@ CREATE TABLE Stru_Machine_Plan (FieldID int NOT NULL, FieldName nvarchar(50), Fi
  FieldEnable bit NOT NULL DEFAULT 1, FieldWhatPart nvarchar(50), FieldSourceFieldName nvarchar(50), FieldSourceTableName nvarchar(50), FieldExpress nvarchar(255),
  FieldDataKind nvarchar(50), FieldCreateSort int NOT NULL DEFAULT 0, FieldPrnFront bit NOT NULL DEFAULT 0,
  CONSTRAINT PK_Stru_Machine_Plan PRIMARY KEY (FieldID))
+GO
+CREATE TABLE Stru_DayReport_Wage (FieldID int NOT NULL, FieldName nvarchar(50), FieldCaption nvarchar(50), FieldColumnKind nvarchar(20) NOT NULL, FieldDefault nvarchar(100),
+ FieldVisible bit NOT NULL DEFAULT 1, FieldVisibleL1 bit NOT NULL DEFAULT 1, FieldVisibleL2 bit NOT NULL DEFAULT 1, FieldVisibleL3 bit NOT NULL DEFAULT 1,
+ FieldVisibleL4 bit NOT NULL DEFAULT 1, FieldVisibleL5 bit NOT NULL DEFAULT 1, FieldVisibleL6 bit NOT NULL DEFAULT 1, FieldVisibleL7 bit NOT NULL DEFAULT 1,
+ FieldWidth int NOT NULL DEFAULT 80, FieldWidthL1 int NOT NULL DEFAULT 80, FieldWidthL2 int NOT NULL DEFAULT 80, FieldWidthL3 int NOT NULL DEFAULT 80,
+ FieldWidthL4 int NOT NULL DEFAULT 80, FieldWidthL5 int NOT NULL DEFAULT 80, FieldWidthL6 int NOT NULL DEFAULT 80, FieldWidthL7 int NOT NULL DEFAULT 80,
+ FieldAlignment int NOT NULL DEFAULT 0, FieldFormatString nvarchar(20), FieldAllowModify bit NOT NULL DEFAULT 0, FieldAllowModifyL1 bit NOT NULL DEFAULT 0,
+ FieldAllowModifyL2 bit NOT NULL DEFAULT 0, FieldAllowModifyL3 bit NOT NULL DEFAULT 0, FieldAllowModifyL4 bit NOT NULL DEFAULT 0, FieldAllowModifyL5 bit NOT NULL DEFAULT 0,
+ FieldEnable bit NOT NULL DEFAULT 1, FieldWhatPart nvarchar(50), FieldSourceFieldName nvarchar(50), FieldSourceTableName nvarchar(50), FieldExpress nvarchar(255),
+ FieldDataKind nvarchar(50), FieldCreateSort int NOT NULL DEFAULT 0, FieldPrnFront bit NOT NULL DEFAULT 0,
+ CONSTRAINT PK_Stru_DayReport_Wage PRIMARY KEY (FieldID))
 GO
 CREATE TABLE Stru_YinQian_Process (FieldID int NOT NULL, FieldName nvarchar(50), FieldCaption nvarchar(50), FieldColumnKind nvarchar(20) NOT NULL, FieldDefault nvarchar(100),
  FieldVisible bit NOT NULL DEFAULT 1, FieldVisibleL1 bit NOT NULL DEFAULT 1, FieldVisibleL2 bit NOT NULL DEFAULT 1, FieldVisibleL3 bit NOT NULL DEFAULT 1,

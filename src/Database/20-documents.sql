@@ -147,3 +147,13 @@ GO
 INSERT INTO _EnumClass (EnumId, EnumName, EnumItem, FixName, Tag1) VALUES
  (2001, N'领料原因', N'工单', 1, 1), (2002, N'领料原因', N'车间领用', 0, 0), (2003, N'领料原因', N'其他', 0, 0)
 GO
+-- Daily piece work (生产日报表): one record per worker, order and process, numbered like a document
+INSERT INTO Stru_DayReport_Wage (FieldID, FieldName, FieldCaption, FieldColumnKind, FieldDefault, FieldWidth, FieldAlignment, FieldFormatString, FieldAllowModify, FieldSourceFieldName, FieldSourceTableName, FieldExpress) VALUES
+ (1, 'SelfNumber', N'单号', N'一般列', NULL, 100, 0, NULL, 0, NULL, NULL, NULL), (2, 'BillDate', N'日期', N'日期列', NULL, 90, 0, 'yyyy-MM-dd', 1, NULL, NULL, NULL),
+ (3, 'EmployeName', N'员工', N'档案列', NULL, 70, 0, NULL, 1, 'EmployeName', 'Arc_Employee_All', ' WHERE IsUsed=1 ORDER BY NameID'),
+ (4, 'IndentNumber', N'定单号', N'一般列', NULL, 100, 0, NULL, 1, NULL, NULL, NULL), (5, 'GoodsName', N'印件名称', N'一般列', NULL, 140, 0, NULL, 1, NULL, NULL, NULL),
+ (6, 'ProcessName', N'工序', N'一般列', NULL, 100, 0, NULL, 1, NULL, NULL, NULL), (7, 'MachineName', N'机台', N'档案列', NULL, 100, 0, NULL, 1, 'MachineName', 'Arc_MachineTop', ' ORDER BY MachineName'),
+ (8, 'WorkAmount', N'数量', N'数据列', '0', 70, 2, 'n0', 1, NULL, NULL, NULL), (9, 'WorkPrice', N'单价', N'数据列', '0', 70, 2, 'n4', 1, NULL, NULL, NULL),
+ (10, 'WorkSum', N'工资', N'数据列', '0', 80, 2, 'n2', 0, NULL, NULL, NULL), (11, 'idtMemo1', N'备注', N'备注列', NULL, 120, 0, NULL, 1, NULL, NULL, NULL),
+ (12, 'WritePerson', N'制单', N'一般列', NULL, 70, 0, NULL, 0, NULL, NULL, NULL)
+GO
