@@ -36,6 +36,16 @@ Module Module3
         bmb.EndCurrentEdit()
     End Sub
 
+    ''' <summary>
+    ''' Shows the current row's values in every bound control after code has written them into the
+    ''' row: what the .NET Framework's bindings do when the row changes, where Mono's do not.
+    ''' </summary>
+    Sub RefreshBindingsB(ByVal bmb As BindingManagerBase)
+        For Each b As Binding In bmb.Bindings
+            b.ReadValue()
+        Next
+    End Sub
+
 
     Function InstanceReadOnlyDt(ByVal sql As String) As DataTable
         Dim dt As DataTable

@@ -210,7 +210,7 @@ Public Class frmTypeINHt
                     End If
                     ' Pushes the edited memo into the bound row before the required-field checks
                     ' and the save.
-                    IndentIdtPubBmb.EndCurrentEdit()
+                    EndCurrentEditB(IndentIdtPubBmb)
                 End If
 
                 For Each anyCtrl In PalTop.Controls
@@ -256,7 +256,7 @@ Public Class frmTypeINHt
                             ' The real number is issued only at save time. The one built in
                             ' Cre_NewDan is provisional and uses counter 0.
                             txtSelfNumber.Text = Trim(idtTablePrdfix) & MayBeNullToString(Year(Now())) & CompleteString(MayBeNullToString(Month(Now())), 2) & CompleteString(MayBeNullToString(idtTableNumber), 4)
-                            IndentIdtPubBmb.EndCurrentEdit()
+                            EndCurrentEditB(IndentIdtPubBmb)
                         End If
                     End If
                 End If
@@ -383,7 +383,9 @@ Part_Exit:
         TextGoodsYaoqiu.DataBindings.Add("Text", IndentIdtDS, tableIdtName & ".GoodsYaoqiu")
         comFkyaoqiu.DataBindings.Add("Text", IndentIdtDS, tableIdtName & ".GoodsFkYaoqiu")
         txtGoodsComDate.DataBindings.Add("Text", IndentIdtDS, tableIdtName & ".GoodsComDate")
-        DTPBillDate.DataBindings.Add("Text", IndentIdtDS, tableIdtName & ".BillDate")
+        ' The date binds to Value: Mono's DateTimePicker cannot take the row's date as Text, and
+        ' that failure would stop the controls bound after it from showing the row.
+        DTPBillDate.DataBindings.Add("Value", IndentIdtDS, tableIdtName & ".BillDate")
         TextWritePerson.DataBindings.Add("Text", IndentIdtDS, tableIdtName & ".WritePerson")
         TextCheckPerson.DataBindings.Add("Text", IndentIdtDS, tableIdtName & ".CheckPerson")
         comGoodsSysID.DataBindings.Add("Text", IndentIdtDS, tableIdtName & ".GoodsSysID")
@@ -542,7 +544,7 @@ Part_Exit:
             If ex.Message.IndexOf("PK_Idt_SaleIndent") <> -1 Then
                 idtTableNumber = idtTableNumber + 1
                 txtSelfNumber.Text = Trim(idtTablePrdfix) & MayBeNullToString(Year(Now())) & CompleteString(MayBeNullToString(Month(Now())), 2) & CompleteString(MayBeNullToString(idtTableNumber), 4)
-                IndentIdtPubBmb.EndCurrentEdit()
+                EndCurrentEditB(IndentIdtPubBmb)
                 MsgBox("操作没有成功,请 7 秒后直接再试一次!", MsgBoxStyle.Exclamation, "提示")
                 System.Threading.Thread.Sleep(7000)
             Else
@@ -714,6 +716,8 @@ Part_Exit:
         ff = New frmFindProduct
         ff.usedIdtDs = IndentIdtDS
         ff.ShowDialog()
+        ' The copied values were written into the header row in code.
+        RefreshBindingsB(IndentIdtPubBmb)
 
         Me.Cursor = Cursors.Default
     End Sub
@@ -731,7 +735,7 @@ Part_Exit:
 
         ' Writes the computed unit price into the bound row, because txtGdsDj is read-only and is
         ' only set from code.
-        IndentIdtPubBmb.EndCurrentEdit()
+        EndCurrentEditB(IndentIdtPubBmb)
     End Sub
 
     Private Sub CompleteFieldItem(ByVal savIng As Boolean)
@@ -810,7 +814,7 @@ Part_Exit:
 
         ' Pending edits in every bound control are pushed into the DataSet before UpdAddedTable
         ' reads it.
-        IndentIdtPubBmb.EndCurrentEdit()
+        EndCurrentEditB(IndentIdtPubBmb)
         IndentIdtPaperBmb.EndCurrentEdit()
         IndentIdtYqBmb.EndCurrentEdit()
         IndentIdtYhBmb.EndCurrentEdit()

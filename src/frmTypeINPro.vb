@@ -210,7 +210,9 @@ Public Class frmTypeINPro
         LblMetering.DataBindings.Add("Text", IndentIdtDS, tableIdtName & ".GoodsMetering")
         TextWritePerson.DataBindings.Add("Text", IndentIdtDS, tableIdtName & ".WriteGDPerson")
         TextDDPerson.DataBindings.Add("Text", IndentIdtDS, tableIdtName & ".WritePerson")
-        DTPBillDate.DataBindings.Add("Text", IndentIdtDS, tableIdtName & ".BillDate")
+        ' The date binds to Value: Mono's DateTimePicker cannot take the row's date as Text, and
+        ' that failure would stop the controls bound after it from showing the row.
+        DTPBillDate.DataBindings.Add("Value", IndentIdtDS, tableIdtName & ".BillDate")
         TextGoodsYaoqiu.DataBindings.Add("Text", IndentIdtDS, tableIdtName & ".GoodsYaoqiu")
         txtMemo1.DataBindings.Add("Text", IndentIdtDS, tableIdtName & ".GoodsMemo1")
         txtYsMemo.DataBindings.Add("Text", IndentIdtDS, tableIdtName & ".GoodsMemoYs")
@@ -245,12 +247,13 @@ Public Class frmTypeINPro
             ' Rows(0) requires the chosen number to have a header row. If there is none, this line
             ' throws.
             SelfNdt.Rows(0)("WriteGDPerson") = CurrentUserName
+            RefreshBindingsB(IndentIdtPubBmb)
             If cliInfoAutoTogd = True Then
                 GetCltNameRel()
             End If
         End If
         ' Runs even when the dialog is cancelled.
-        IndentIdtPubBmb.EndCurrentEdit()
+        EndCurrentEditB(IndentIdtPubBmb)
     End Sub
     ''' <summary>
     ''' Clear keeps the tables and their columns, so the grid views and bindings made in
@@ -364,8 +367,13 @@ Public Class frmTypeINPro
         Dim i, j As Int32
         Me.Cursor = Cursors.WaitCursor
         ' Moving focus off the control being edited lets its bound value be written before the
-        ' action reads it.
+        ' action reads it. Mono keeps a grid's cell edit open when the focus moves, so the grids
+        ' leave their current cells as well (a window closed while a grid still edits leaves the
+        ' window that opened it disabled under Mono).
         txtSelfNumber.Focus()
+        CbxDataGridView1.UserDGView.CurrentCell = Nothing
+        CbxDataGridView2.UserDGView.CurrentCell = Nothing
+        CbxDataGridView3.UserDGView.CurrentCell = Nothing
         Dim SelectStr As String
         SelectStr = MayBeNullToString(e.Button.Tag)
         Select Case SelectStr
@@ -602,7 +610,7 @@ Public Class frmTypeINPro
 
         ' Pushes pending grid and text box edits into the rows before any value is read. Without
         ' this, the last typed cell would be calculated from its old value.
-        IndentIdtPubBmb.EndCurrentEdit()
+        EndCurrentEditB(IndentIdtPubBmb)
         IndentIdtPaperBmb.EndCurrentEdit()
         IndentIdtYqBmb.EndCurrentEdit()
         IndentIdtYhBmb.EndCurrentEdit()
@@ -1042,6 +1050,9 @@ Public Class frmTypeINPro
             paperDgv.CurrentRow.Cells("UnitPaperName").Value = fmGetPp.selPaperDgvRow.Cells("GoodsName").Value
             paperDgv.CurrentRow.Cells("UnitPaperPriceD").Value = fmGetPp.selPaperDgvRow.Cells("GoodsPriceD").Value
             paperDgv.CurrentRow.Cells("UnitPaperPrice").Value = fmGetPp.selPaperDgvRow.Cells("GoodsPrice").Value
+            ' The cell double-clicked is being edited: its editor takes the picked value, which it
+            ' would otherwise overwrite with the old one when the edit ends.
+            paperDgv.RefreshEdit()
             IndentIdtPaperBmb.EndCurrentEdit()
         End If
     End Sub
