@@ -44,7 +44,8 @@ Public Class OrderTests
         f.ShowDialog()
     End Sub
 
-    ''' <summary>The next modal T, which opens a dialog in its Load, is driven once that Load is done.</summary>
+    ''' <summary>The next modal T, which opens a dialog in its Load, is driven once that Load is done: T shows
+    ''' before that dialog and is handed the handler queued first, so queue this before the dialog's.</summary>
     Private Shared Sub DriveAfterLoad(Of T As Form)(handle As Action(Of T))
         Modal.Drive(Of T)(Sub(f) f.BeginInvoke(New Action(Sub()
                                                                Try
@@ -242,8 +243,8 @@ Public Class OrderTests
                                             Dim plate = ds.Tables("Idt_SaleIndent_YqDtl").Rows(0)
                                             plate("UnitItem") = "PS版晒版" : plate("UnitPsName") = "PS版1030" : plate("UnitAmount") = 8 : plate("UnitPrice") = 30
                                             p.btnAddYh.PerformClick()
-                                            Dim binding = ds.Tables("Idt_SaleIndent_YhDtl").Rows(0)
-                                            binding("UnitItem") = "骑马钉" : binding("UnitAmount") = 10000 : binding("UnitPrice") = 0.02
+                                            Dim finishing = ds.Tables("Idt_SaleIndent_YhDtl").Rows(0)
+                                            finishing("UnitItem") = "骑马钉" : finishing("UnitAmount") = 10000 : finishing("UnitPrice") = 0.02
                                             p.txtYsMemo.Text = "四色印刷"
                                             ClickTool(p.ToolBar1, "Save")
                                             ClickTool(p.ToolBar1, "Exit")
