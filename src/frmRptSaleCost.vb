@@ -1,0 +1,94 @@
+''' <summary>
+''' 订单成本分析表: each approved order of the range against what was spent on it. The costs are the
+''' documents and piece wages that name the order (IndentNumber); the profit is the order's sum less
+''' them (表达式列 of Stru_RptDtl_SaleCost).
+''' </summary>
+Public Class frmRptSaleCost
+    Public rptStruTblName As String
+
+    Dim rptStruDT As New DataTable
+    Dim Reportdt As DataTable
+    Dim rptPrnClass As New PrnArcClassB
+    ' Each cost column and a query of it by the order number @Key; a column named twice adds both.
+    ReadOnly costCols() As String = {"MaterialSum", "WjgSum", "WjgSum", "YqSum", "ShejiSum", "WageSum"}
+    ReadOnly costSqls() As String = {
+        "SELECT sum(Idt_GoodsOut_Dtl.GoodsSum) FROM Idt_GoodsOut_Dtl INNER JOIN Idt_GoodsOut ON Idt_GoodsOut_Dtl.SelfNumber=Idt_GoodsOut.SelfNumber WHERE IndentNumber=@Key",
+        "SELECT sum(Idt_Wjg_Ys_Dtl.UnitSum) FROM Idt_Wjg_Ys_Dtl INNER JOIN Idt_Wjg_Ys ON Idt_Wjg_Ys_Dtl.SelfNumber=Idt_Wjg_Ys.SelfNumber WHERE IndentNumber=@Key",
+        "SELECT sum(Idt_Wjg_Yh_Dtl.UnitSum) FROM Idt_Wjg_Yh_Dtl INNER JOIN Idt_Wjg_Yh ON Idt_Wjg_Yh_Dtl.SelfNumber=Idt_Wjg_Yh.SelfNumber WHERE IndentNumber=@Key",
+        "SELECT sum(Idt_YqPutOut_Dtl.UnitSum) FROM Idt_YqPutOut_Dtl INNER JOIN Idt_YqPutOut ON Idt_YqPutOut_Dtl.SelfNumber=Idt_YqPutOut.SelfNumber WHERE IndentNumber=@Key",
+        "SELECT sum(Idt_Sheji_Dtl.UnitSum) FROM Idt_Sheji_Dtl INNER JOIN Idt_Sheji ON Idt_Sheji_Dtl.SelfNumber=Idt_Sheji.SelfNumber WHERE IndentNumber=@Key",
+        "SELECT sum(WorkSum) FROM DayReport_Wage WHERE IndentNumber=@Key"}
+
+    Private Sub frmRptSaleCost_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' rptStruTblName must be set before the form loads.
+        rptStruDT = InstanceReadOnlyDt("SELECT * FROM " & rptStruTblName & " ORDER BY FieldCreateSort")
+        Reportdt = CreateRptTable(rptStruDT)
+        DTPfrom.Value = DateSerial(Year(Today), Month(Today), 1)
+        DTPto.Value = Today
+        FillRptClientTree(TreeView1)
+        DataGridView1.DataSource = Reportdt
+        SetAllGrdStyleB(0, 0, DataGridView1, rptStruDT)
+    End Sub
+
+    Private Sub btnList_Click()
+        If TreeView1.SelectedNode Is Nothing Then Exit Sub
+        Cursor = Cursors.WaitCursor
+        Reportdt.Clear()
+        Dim dateFrom As Date = DTPfrom.Value.Date
+        Dim dateTo As Date = DTPto.Value.Date.AddDays(1)
+        For Each client As String In RptNodeKeys(TreeView1.SelectedNode)
+            For Each r As DataRow In RptRows("SELECT SelfNumber, BillDate, ClientName, GoodsName, GoodsAmount, GoodsSum FROM Idt_SaleIndent WHERE IdtChecked=1 AND ClientName=@Key" & RptInRange & " ORDER BY BillDate, SelfNumber", client, dateFrom, dateTo).Rows
+                Dim dr As DataRow = Reportdt.NewRow
+                CopyRptValues(r, dr)
+                For i As Integer = 0 To costCols.Length - 1
+                    dr(costCols(i)) = MayBeNullToDbl(dr(costCols(i))) + RptSum(costSqls(i), CStr(r("SelfNumber")), dateFrom, dateTo)
+                Next
+                Reportdt.Rows.Add(dr)
+            Next
+        Next
+        AddRptTotalRow(Reportdt, rptStruDT)
+        StatusBarPanel1.Text = "共有 " & Reportdt.Rows.Count & " 条记录！"
+        Cursor = Cursors.Default
+    End Sub
+
+    Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
+        btnList_Click()
+    End Sub
+
+    Private Sub ToolBar1_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick
+        Select Case CStr(e.Button.Tag)
+            Case "List"
+                btnList_Click()
+            Case "Caption"
+                Dim fStyle As New frmStyle
+                fStyle.struTableName = rptStruTblName
+                If fStyle.ShowDialog = DialogResult.OK Then
+                    rptStruDT = InstanceReadOnlyDt("SELECT * FROM " & rptStruTblName & " ORDER BY FieldCreateSort")
+                    SetAllGrdStyleB(0, 0, DataGridView1, rptStruDT)
+                End If
+            Case "Excel"
+                Cursor = Cursors.WaitCursor
+                ExportToExcelByDgd2B(DataGridView1)
+                Cursor = Cursors.Default
+            Case "Exit"
+                Me.Close()
+        End Select
+    End Sub
+
+    Private Function ScopeText() As String
+        If TreeView1.SelectedNode Is Nothing Then Return ""
+        Return "查询范围：" & TreeView1.SelectedNode.Text
+    End Function
+
+    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
+        PrintRpt(rptPrnClass, DataGridView1, Text, ScopeText(), "日期：" & DTPfrom.Text & " 至 " & DTPto.Text, False)
+    End Sub
+
+    Private Sub mnuPrintView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintView.Click
+        PrintRpt(rptPrnClass, DataGridView1, Text, ScopeText(), "日期：" & DTPfrom.Text & " 至 " & DTPto.Text, True)
+    End Sub
+
+    Private Sub mnuPrintSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintSet.Click
+        rptPrnClass.ResultPageSet()
+    End Sub
+End Class
