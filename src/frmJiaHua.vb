@@ -4,7 +4,9 @@ Option Explicit On
 ''' 画册报价/下单: a brochure priced as two parts, the cover (封面) and the inner pages (内页), plus
 ''' binding. 计价 prices each part through GetUnitFei and the binding through GetZhuangDingFeiAll
 ''' into a quote DataSet, 保存 numbers and saves it, 下单 turns the saved quote into a sales order
-''' (MdlCalcIdt). The main window opens it with Show and sets nothing.
+''' (MdlCalcIdt). The main window opens it with Show and sets nothing. The other quote windows are
+''' this one with their own product (frmJiaDan, frmJiaLianDan, frmJiaTaiLi, frmJiaGuaLi, frmJiaHe,
+''' frmJiaDai, frmJiaXiang, frmJiaTeDan).
 ''' </summary>
 Partial Public Class frmJiaHua
     Inherits System.Windows.Forms.Form
@@ -13,7 +15,16 @@ Partial Public Class frmJiaHua
     ''' The parts are priced under this 部件类别: it picks the specs, post-press items and binding
     ''' kinds whose VerApply holds it.
     ''' </summary>
-    Private Const kindStr As String = "书刊/画册"
+    Protected kindStr As String = "书刊/画册"
+    ''' <summary>The unit of the quoted quantity.</summary>
+    Protected goodsMetering As String = "本"
+    ''' <summary>
+    ''' A product of one leaf a copy (单张, boxes, bags, labels) is the 内页 tab's part alone, laid
+    ''' out as the cover is (a printing sheet holds iniVer / yzVer copies): no cover, pages or binding.
+    ''' </summary>
+    Protected oneLeaf As Boolean = False
+    ''' <summary>1: sheet paper; 3: roll paper, the papers with no sheet length (GetUnitFei's ZhiLei).</summary>
+    Protected zhiLei As Integer = 1
     Private RstDs As DataSet
     ''' <summary>
     ''' The price lists the pick panels and combos were built from. GetUnitFei reads the panels'
@@ -69,7 +80,8 @@ Partial Public Class frmJiaHua
         ' YinShua_Process ORDER BY Sys_RecordNo.
         GetProzhiPrice(zhiPriceLst)
         GetProZhiDuData(zhiduLst)
-        If Not zhiPriceLst Is Nothing Then
+        If Not zhiPriceLst Is Nothing Then zhiPriceLst = Array.FindAll(zhiPriceLst, Function(z) (z.ZhiY = 0) = (zhiLei = 3))
+        If Not zhiPriceLst Is Nothing AndAlso zhiPriceLst.Length > 0 Then
             For i = 0 To UBound(zhiPriceLst)
                 ComFenZhi.Items.Add(zhiPriceLst(i).ZhiName)
                 ComNei1Zhi.Items.Add(zhiPriceLst(i).ZhiName)
@@ -102,12 +114,28 @@ Partial Public Class frmJiaHua
             firstCbx.SelectedIndex = 0
         Next
 
-        ' The layout drawing gets a page of its own beside the two parts.
-        Dim pinBanPage As New TabPage("拼版图")
-        palPinBan = New Panel
-        palPinBan.Dock = DockStyle.Fill
-        pinBanPage.Controls.Add(palPinBan)
-        TabFen.TabPages.Add(pinBanPage)
+        If oneLeaf Then
+            TabFen.TabPages.Remove(TabPage1)
+            ChkFen1.Checked = False
+            Chkzhuangding.Checked = False
+            txtNei1YeSu.Text = "1"
+            Label6.Text = "印张规格："
+            For Each neiCtl As Control In New Control() {Label111, Label37, txtNei1YeSu, Label104, comNei1Ltcl, Chkzhuangding, Comzhuangding}
+                neiCtl.Visible = False
+            Next
+        End If
+        ' The layout drawing gets a page of its own beside the parts; a roll is cut by the piece
+        ' (comJuankaidu), into no printing sheet of a kai.
+        If zhiLei = 3 Then
+            Label6.Visible = False
+            ComBenKaiZhi.Visible = False
+        Else
+            Dim pinBanPage As New TabPage("拼版图")
+            palPinBan = New Panel
+            palPinBan.Dock = DockStyle.Fill
+            pinBanPage.Controls.Add(palPinBan)
+            TabFen.TabPages.Add(pinBanPage)
+        End If
 
         RstDs = NewCalcIdtDs()
     End Sub
@@ -146,8 +174,9 @@ Partial Public Class frmJiaHua
         Dim missing As String = ""
         If Not IsNumeric(txtShuliang.Text) OrElse CDbl(txtShuliang.Text) < 1 Then
             missing = "请输入计价数量！"
-        ElseIf ComBenGuige.SelectedIndex < 0 OrElse Not IsNumeric(ComBenKaiZhi.Text) _
-            OrElse (ChkFen1.Checked And (ComFenGuige.SelectedIndex < 0 OrElse Not IsNumeric(ComFenKaiZhi.Text))) Then
+        ElseIf SizeMissing() <> "" Then
+            missing = SizeMissing()
+        ElseIf ChkFen1.Checked And (ComFenGuige.SelectedIndex < 0 OrElse Not IsNumeric(ComFenKaiZhi.Text)) Then
             missing = "请选择规格及印张规格！"
         ElseIf Not IsNumeric(txtNei1YeSu.Text) OrElse CInt(txtNei1YeSu.Text) < 1 Then
             missing = "请输入内页页（张）数！"
@@ -160,6 +189,46 @@ Partial Public Class frmJiaHua
         Return missing = ""
     End Function
 
+    ''' <summary>What the size of the product lacks: its spec and printing sheet, or on roll paper its piece size.</summary>
+    Protected Overridable Function SizeMissing() As String
+        If zhiLei = 3 Then
+            If Val(txtBenA.Text) > 0 And Val(txtBenB.Text) > 0 Then Return ""
+            Return "请输入印件尺寸！"
+        End If
+        If ComBenGuige.SelectedIndex >= 0 AndAlso IsNumeric(ComBenKaiZhi.Text) Then Return ""
+        Return "请选择规格及印张规格！"
+    End Function
+
+    ''' <summary>
+    ''' The one-leaf part's layout: the product kai iniVer, the printing-sheet kai yzVer and the
+    ''' printing sheet's area mj. A spec gives the kais. On roll paper the piece txtBenA x txtBenB is
+    ''' cut across the roll (comJuankaidu), the sheet as long as the paper's standard sheet allows:
+    ''' iniVer pieces to a sheet of mj. A piece of its own size on sheet paper takes the paper's best
+    ''' cut (comkaidu), the one the 拼版图 page draws. False when no piece fits.
+    ''' </summary>
+    Protected Overridable Function LeafLayout(ByVal zhiIndex As Integer, ByRef iniVer As Integer, ByRef yzVer As Integer, ByRef mj As Double) As Boolean
+        iniVer = 0
+        yzVer = 1
+        If zhiLei = 3 Then
+            Dim zd As Integer = zhiPriceLst(zhiIndex).ZhiGuige
+            If zhiduLst Is Nothing OrElse zd < 0 OrElse zd > UBound(zhiduLst) Then Return False
+            Dim zzlyl As Double, kaizhiStr As String = ""
+            ' 10 mm gripper, 5 mm trim at each edge of the roll.
+            comJuankaidu(Val(txtBenA.Text), Val(txtBenB.Text), 10, zhiPriceLst(zhiIndex).ZhiX, 5, Math.Max(zhiduLst(zd).ZhiDuX, zhiduLst(zd).ZhiDuY), _
+                Math.Min(zhiduLst(zd).ZhiDuX, zhiduLst(zd).ZhiDuY), iniVer, mj, zzlyl, kaizhiStr)
+        ElseIf ComBenGuige.SelectedIndex >= 0 Then
+            iniVer = yjLst(ComBenGuige.SelectedIndex).YJguige
+            yzVer = Math.Max(1, CInt(ComBenKaiZhi.Text))
+            mj = SheetMj(zhiIndex, yzVer)
+        Else
+            DrawPinBan(zhiIndex)
+            yzVer = Math.Max(1, pbKaizhi)
+            iniVer = pbKaizhi * pbLian
+            mj = SheetMj(zhiIndex, yzVer)
+        End If
+        Return iniVer >= yzVer
+    End Function
+
     ''' <summary>Area in m² of a printing sheet, the yzVer-th part of the paper's full sheet.</summary>
     Private Function SheetMj(ByVal zhiIndex As Integer, ByVal yzVer As Integer) As Double
         Dim zd As Integer = zhiPriceLst(zhiIndex).ZhiGuige
@@ -168,11 +237,18 @@ Partial Public Class frmJiaHua
     End Function
 
     ''' <summary>
-    ''' Prices the brochure from scratch: the detail tables are emptied first, since GetUnitFei
+    ''' Prices the product from scratch: the detail tables are emptied first, since GetUnitFei
     ''' and GetZhuangDingFeiAll only add rows.
     ''' </summary>
     Private Sub btnSuan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSuan.Click
         If Not CheckInput() Then Exit Sub
+        Dim iniVer, yzVer, pieces As Integer
+        Dim mj As Double
+        Dim zhiIndex As Integer = ComNei1Zhi.SelectedIndex
+        If oneLeaf AndAlso Not LeafLayout(zhiIndex, iniVer, yzVer, mj) Then
+            MsgBox("无法开纸，请修改尺寸或换纸！", MsgBoxStyle.Exclamation, "提示")
+            Exit Sub
+        End If
         Me.Cursor = Cursors.WaitCursor
         Dim paperDt As DataTable = RstDs.Tables("Idt_SaleCalc_PaperDtl")
         Dim yqDt As DataTable = RstDs.Tables("Idt_SaleCalc_YqDtl")
@@ -186,49 +262,53 @@ Partial Public Class frmJiaHua
         GetProYinHouSelItem(hFen, PaLHouItemFen)
         GetProYinQianSelItem(qNei, PaLQianNei1)
         GetProYinHouSelItem(hNei, PaLHouItemNei1)
-
-        ' Cover: one leaf; a printing sheet holds iniVer / yzVer covers, so the run is the
-        ' quantity over that.
-        Dim iniVer, yzVer, pieces As Integer
-        If ComFenGuige.SelectedIndex >= 0 And IsNumeric(ComFenKaiZhi.Text) Then
-            iniVer = yjLst(ComFenGuige.SelectedIndex).YJguige
-            yzVer = Math.Max(1, CInt(ComFenKaiZhi.Text))
-            pieces = Math.Max(1, iniVer \ yzVer)
-            GetUnitFei(RstDs, TabPage1.Text, "", comFenYinji.SelectedIndex, yqPriceLst, yhPriceLst, iniVer, 1, yzVer, 1, _
-                CInt(Math.Ceiling(calcShuliang / pieces)), SheetMj(Math.Max(0, ComFenZhi.SelectedIndex), yzVer), 1, ComFenZhi.Text, ChkFenZlz.Checked, ChkFen1.Checked, _
-                CInt(ComFenSe1.Text), CInt(ComFenSe2.Text), CInt(txtFenZhuanSe.Text), False, CInt(ComFenAddPer.Text), qFen, hFen)
-        End If
-
-        ' Inner pages: a printing sheet holds iniVer / yzVer leaves (2P make a leaf), so the
-        ' whole sheets are yesu \ that many, each run once per copy.
-        Dim yesu As Integer = CInt(txtNei1YeSu.Text)
-        iniVer = yjLst(ComBenGuige.SelectedIndex).YJguige
-        yzVer = Math.Max(1, CInt(ComBenKaiZhi.Text))
-        pieces = Math.Max(1, iniVer \ yzVer)
-        Dim zhiIndex As Integer = ComNei1Zhi.SelectedIndex
         Dim se1 As Integer = CInt(ComNei1Se1.Text), se2 As Integer = CInt(ComNei1Se2.Text)
         Dim zhuanSe As Integer = CInt(txtNei1ZhuanSe.Text), addPer As Integer = CInt(ComNei1AddPer.Text)
-        If yesu \ pieces > 0 Then
-            GetUnitFei(RstDs, TabPage2.Text, "", ComNei1Yinji.SelectedIndex, yqPriceLst, yhPriceLst, iniVer, (yesu \ pieces) * pieces, yzVer, yesu \ pieces, _
-                calcShuliang, SheetMj(zhiIndex, yzVer), 1, ComNei1Zhi.Text, ChkNei1Zlz.Checked, True, se1, se2, zhuanSe, False, addPer, qNei, hNei)
-        End If
-        ' The leaves left over (零帖) go on one more sheet: to save paper, the smallest sheet that
-        ' holds them; to save plates, a sheet holding them twice, printed work-and-turn (自翻) with
-        ' one set of plates, each sheet giving two copies.
-        Dim rest As Integer = yesu Mod pieces
-        If rest > 0 Then
-            Dim zifan As Boolean = comNei1Ltcl.SelectedIndex = 1
-            Dim restPieces As Integer = Math.Min(If(zifan, 2 * rest, rest), iniVer)
-            Do While iniVer Mod restPieces <> 0
-                restPieces += 1
-            Loop
-            GetUnitFei(RstDs, TabPage2.Text, "", ComNei1Yinji.SelectedIndex, yqPriceLst, yhPriceLst, iniVer, rest, iniVer \ restPieces, 1, _
-                If(zifan, (calcShuliang + 1) \ 2, calcShuliang), SheetMj(zhiIndex, iniVer \ restPieces), 1, ComNei1Zhi.Text, ChkNei1Zlz.Checked, True, _
-                se1, se2, zhuanSe, zifan, addPer, qNei, hNei)
-        End If
 
-        ' GetZhuangDingFeiAll binds only on exactly 1, and CInt(True) is -1.
-        GetZhuangDingFeiAll(RstDs, "", If(Chkzhuangding.Checked, 1, 0), calcShuliang, iniVer, yesu, Comzhuangding.SelectedIndex, kindStr)
+        If oneLeaf Then
+            ' One leaf a copy, laid out as the cover below.
+            GetUnitFei(RstDs, TabPage2.Text, "", ComNei1Yinji.SelectedIndex, yqPriceLst, yhPriceLst, iniVer, 1, yzVer, 1, _
+                CInt(Math.Ceiling(calcShuliang / (iniVer \ yzVer))), mj, zhiLei, ComNei1Zhi.Text, ChkNei1Zlz.Checked, True, se1, se2, zhuanSe, False, addPer, qNei, hNei)
+        Else
+            ' Cover: one leaf; a printing sheet holds iniVer / yzVer covers, so the run is the
+            ' quantity over that.
+            If ComFenGuige.SelectedIndex >= 0 And IsNumeric(ComFenKaiZhi.Text) Then
+                iniVer = yjLst(ComFenGuige.SelectedIndex).YJguige
+                yzVer = Math.Max(1, CInt(ComFenKaiZhi.Text))
+                pieces = Math.Max(1, iniVer \ yzVer)
+                GetUnitFei(RstDs, TabPage1.Text, "", comFenYinji.SelectedIndex, yqPriceLst, yhPriceLst, iniVer, 1, yzVer, 1, _
+                    CInt(Math.Ceiling(calcShuliang / pieces)), SheetMj(Math.Max(0, ComFenZhi.SelectedIndex), yzVer), 1, ComFenZhi.Text, ChkFenZlz.Checked, ChkFen1.Checked, _
+                    CInt(ComFenSe1.Text), CInt(ComFenSe2.Text), CInt(txtFenZhuanSe.Text), False, CInt(ComFenAddPer.Text), qFen, hFen)
+            End If
+
+            ' Inner pages: a printing sheet holds iniVer / yzVer leaves (2P make a leaf), so the
+            ' whole sheets are yesu \ that many, each run once per copy.
+            Dim yesu As Integer = CInt(txtNei1YeSu.Text)
+            iniVer = yjLst(ComBenGuige.SelectedIndex).YJguige
+            yzVer = Math.Max(1, CInt(ComBenKaiZhi.Text))
+            pieces = Math.Max(1, iniVer \ yzVer)
+            If yesu \ pieces > 0 Then
+                GetUnitFei(RstDs, TabPage2.Text, "", ComNei1Yinji.SelectedIndex, yqPriceLst, yhPriceLst, iniVer, (yesu \ pieces) * pieces, yzVer, yesu \ pieces, _
+                    calcShuliang, SheetMj(zhiIndex, yzVer), 1, ComNei1Zhi.Text, ChkNei1Zlz.Checked, True, se1, se2, zhuanSe, False, addPer, qNei, hNei)
+            End If
+            ' The leaves left over (零帖) go on one more sheet: to save paper, the smallest sheet that
+            ' holds them; to save plates, a sheet holding them twice, printed work-and-turn (自翻) with
+            ' one set of plates, each sheet giving two copies.
+            Dim rest As Integer = yesu Mod pieces
+            If rest > 0 Then
+                Dim zifan As Boolean = comNei1Ltcl.SelectedIndex = 1
+                Dim restPieces As Integer = Math.Min(If(zifan, 2 * rest, rest), iniVer)
+                Do While iniVer Mod restPieces <> 0
+                    restPieces += 1
+                Loop
+                GetUnitFei(RstDs, TabPage2.Text, "", ComNei1Yinji.SelectedIndex, yqPriceLst, yhPriceLst, iniVer, rest, iniVer \ restPieces, 1, _
+                    If(zifan, (calcShuliang + 1) \ 2, calcShuliang), SheetMj(zhiIndex, iniVer \ restPieces), 1, ComNei1Zhi.Text, ChkNei1Zlz.Checked, True, _
+                    se1, se2, zhuanSe, zifan, addPer, qNei, hNei)
+            End If
+
+            ' GetZhuangDingFeiAll binds only on exactly 1, and CInt(True) is -1.
+            GetZhuangDingFeiAll(RstDs, "", If(Chkzhuangding.Checked, 1, 0), calcShuliang, iniVer, yesu, Comzhuangding.SelectedIndex, kindStr)
+        End If
 
         ' Compute gives DBNull over no rows.
         Dim paperSum As Double = MayBeNullToDbl(paperDt.Compute("sum(UnitPaperSum)", ""))
@@ -244,15 +324,16 @@ Partial Public Class frmJiaHua
         txtDanJia.Text = Format(zongJia / calcShuliang, "0.0000")
         txtGoodsSum.Text = Format(zongJia, "0.00")
 
-        DrawPinBan(zhiIndex)
+        If zhiLei = 1 Then DrawPinBan(zhiIndex)
         btnSave.Enabled = True
         BtnXd.Enabled = False
         Me.Cursor = Cursors.Default
     End Sub
 
-    ''' <summary>The best cut of the paper for an inner page (comkaidu), shown on the 拼版图 page.</summary>
+    ''' <summary>The best cut of the paper for a page or piece txtBenA x txtBenB (comkaidu), shown on the 拼版图 page.</summary>
     Private Sub DrawPinBan(ByVal zhiIndex As Integer)
         pbKaizhiStr = ""
+        pbLian = 0
         pbZhiIndex = zhiPriceLst(zhiIndex).ZhiGuige
         If Not zhiduLst Is Nothing AndAlso pbZhiIndex >= 0 AndAlso pbZhiIndex <= UBound(zhiduLst) Then
             pbA = CInt(Val(txtBenA.Text)) : pbB = CInt(Val(txtBenB.Text))
@@ -283,14 +364,14 @@ Partial Public Class frmJiaHua
         hdr("GoodsVersion") = ComBenGuige.Text
         hdr("GoodsCountry") = txtBenA.Text & "X" & txtBenB.Text
         hdr("GoodsAmount") = calcShuliang
-        hdr("GoodsMetering") = "本"
+        hdr("GoodsMetering") = goodsMetering
         hdr("GoodsPrice") = CDbl(txtDanJia.Text)
         hdr("GoodsSum") = CDbl(txtZongjia.Text)
         hdr("GoodsComDate") = txtGoodsComDate.Text
         hdr("GoodsPakMethod") = comPack.Text
         hdr("GoodsTransMethod") = ComTrans.Text
         hdr("ZhuangDingFs") = If(Chkzhuangding.Checked, Comzhuangding.Text, "")
-        hdr("UsePaperLx") = 1
+        hdr("UsePaperLx") = zhiLei
         hdr("Tag1") = 0
         hdrDt.Rows.Add(hdr)
         curSelfNumber = SaveCalcIdt(RstDs)
