@@ -1,8 +1,8 @@
 Option Strict Off
 Option Explicit On
 ''' <summary>
-''' 单张报价/下单: a single sheet (flyer, poster), one leaf a copy laid out by its spec.
-''' The brochure window (frmJiaHua) with this product. The main window opens it with Show and sets nothing.
+''' 单张报价/下单: a single sheet (flyer, poster), one leaf a copy laid out by its spec: the brochure
+''' window (frmJiaHua) with this product alone. The main window opens it with Show and sets nothing.
 ''' </summary>
 Public Class frmJiaDan
     Inherits frmJiaHua

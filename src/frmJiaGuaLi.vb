@@ -1,8 +1,8 @@
 Option Strict Off
 Option Explicit On
 ''' <summary>
-''' 挂历报价/下单: a wall calendar, its cover, its month sheets and its binding.
-''' The brochure window (frmJiaHua) with this product. The main window opens it with Show and sets nothing.
+''' 挂历报价/下单: a wall calendar, its cover, its month sheets and its binding: the brochure window
+''' (frmJiaHua) with this product. The main window opens it with Show and sets nothing.
 ''' </summary>
 Public Class frmJiaGuaLi
     Inherits frmJiaHua

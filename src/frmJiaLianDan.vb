@@ -1,9 +1,8 @@
 Option Strict Off
 Option Explicit On
 ''' <summary>
-''' 联单报价/下单: multi-part form books, a cover, the leaves of the sets and the book's
-''' binding.
-''' The brochure window (frmJiaHua) with this product. The main window opens it with Show and sets nothing.
+''' 联单报价/下单: books of multi-part forms, a cover, the leaves of the sets and the book's binding:
+''' the brochure window (frmJiaHua) with this product. The main window opens it with Show and sets nothing.
 ''' </summary>
 Public Class frmJiaLianDan
     Inherits frmJiaHua

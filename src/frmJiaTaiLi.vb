@@ -1,8 +1,8 @@
 Option Strict Off
 Option Explicit On
 ''' <summary>
-''' 台历报价/下单: a desk calendar, its stand priced as the cover, its pages and its binding.
-''' The brochure window (frmJiaHua) with this product. The main window opens it with Show and sets nothing.
+''' 台历报价/下单: a desk calendar, its stand priced as the cover, its pages and its binding: the
+''' brochure window (frmJiaHua) with this product. The main window opens it with Show and sets nothing.
 ''' </summary>
 Public Class frmJiaTaiLi
     Inherits frmJiaHua

@@ -1,9 +1,9 @@
 Option Strict Off
 Option Explicit On
 ''' <summary>
-''' 不干胶报价/下单: self-adhesive labels of the size entered, cut across a roll
-''' (comJuankaidu) and the paper priced by area and weight (GetUnitFei's ZhiLei 3).
-''' The brochure window (frmJiaHua) with this product. The main window opens it with Show and sets nothing.
+''' 不干胶报价/下单: self-adhesive labels of the size entered, cut across a roll (comJuankaidu) and
+''' the paper priced by area and weight (GetUnitFei's ZhiLei 3): the brochure window (frmJiaHua) with
+''' this product alone. The main window opens it with Show and sets nothing.
 ''' </summary>
 Public Class frmJiaTeDan
     Inherits frmJiaHua
