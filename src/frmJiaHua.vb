@@ -80,6 +80,7 @@ Partial Public Class frmJiaHua
         ' YinShua_Process ORDER BY Sys_RecordNo.
         GetProzhiPrice(zhiPriceLst)
         GetProZhiDuData(zhiduLst)
+        ' A sheet paper has a length, a roll none: the window lists the papers of its own kind.
         If Not zhiPriceLst Is Nothing Then zhiPriceLst = Array.FindAll(zhiPriceLst, Function(z) (z.ZhiY = 0) = (zhiLei = 3))
         If Not zhiPriceLst Is Nothing AndAlso zhiPriceLst.Length > 0 Then
             For i = 0 To UBound(zhiPriceLst)

@@ -205,7 +205,7 @@ Public Class PriceTests
             Ui.ClickTool(f.ToolBar1, "Save")
         End Using
         Assert.Equal({"请先删除该工序下的‘工艺’，然后删除此工序！", "默认项或者已被使用，不能删除！", "试用版不允许修改工价！"}, Modal.Messages)
-        Assert.Equal(3, db.Scalar("SELECT count(*) FROM YinHou_Process"))
+        Assert.Equal(6, db.Scalar("SELECT count(*) FROM YinHou_Process"))
         Assert.Equal("单张 书刊/画册 ", db.Scalar("SELECT VerApply FROM YinHou_Process WHERE Sys_RecordNo=1"))
     End Sub
 
@@ -255,11 +255,11 @@ Public Class PriceTests
             f.btnApply.PerformClick()
             Pick(f.DataGridView1, "ProcessKind", "骑马钉")
             Ui.ClickTool(f.ToolBar1, "Del")
-            Assert.Equal({"骑马钉", "胶装", "装订1"}, Column(f.DataGridView1, "ProcessKind"))
-            Assert.Equal("书刊/画册 台历 ", CStr(f.DataGridView1.Rows(2).Cells("VerApply").Value))
+            Assert.Equal({"骑马钉", "胶装", "胶头", "双线圈", "装订1"}, Column(f.DataGridView1, "ProcessKind"))
+            Assert.Equal("书刊/画册 台历 ", CStr(f.DataGridView1.Rows(4).Cells("VerApply").Value))
             Ui.ClickTool(f.ToolBar1, "Save")
         End Using
         Assert.Equal({"默认项，不能删除！", "试用版不允许修改工价！"}, Modal.Messages)
-        Assert.Equal(2, db.Scalar("SELECT count(*) FROM ZhuangDing_Process"))
+        Assert.Equal(4, db.Scalar("SELECT count(*) FROM ZhuangDing_Process"))
     End Sub
 End Class

@@ -151,10 +151,13 @@ Public Class QuoteTests
         Modal.Drive(Of frmIdtPrn)(Sub(p)
                                       memo = p.txtYaoqiu.Text
                                       Modal.Drive(Of PrintPreviewDialog)(Sub(d)
-                                                                             AddHandler d.Document.PrintPage, Sub() pages += 1
+                                                                             ' Only the pages of this print: the preview draws its own when it paints.
+                                                                             Dim countPage As Drawing.Printing.PrintPageEventHandler = Sub() pages += 1
+                                                                             AddHandler d.Document.PrintPage, countPage
                                                                              printer = d.Document.PrinterSettings.PrinterName
                                                                              d.Document.PrintController = New Drawing.Printing.StandardPrintController
                                                                              d.Document.Print()
+                                                                             RemoveHandler d.Document.PrintPage, countPage
                                                                              d.DialogResult = DialogResult.OK
                                                                          End Sub)
                                       p.btnPrint.PerformClick()

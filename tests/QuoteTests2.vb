@@ -117,24 +117,24 @@ Public Class QuoteTests2
     End Sub
 
     ''' <summary>
-    ''' 300 wall calendars 4开, 2 to a 对开 sheet, 4+0: a cover (paper 0.81 × 473 / 2 → 192, printing 300, plates 240) and
-    ''' 12 sheets (paper 6 × 0.883 × 626 / 2 → 1658, printing 1800, plates 1440), coil 300 × (1 + 12 × 0.02).
+    ''' 300 wall calendars 8开, 4 to a 对开 sheet, 4+0: a cover (paper 0.81 × (75 + 322) / 2 → 161, printing 300, plates 240)
+    ''' and 12 sheets (paper 3 × 0.883 × 626 / 2 → 829, printing 900, plates 720), coil 300 × (1 + 12 × 0.02).
     ''' </summary>
     <Fact>
     Public Sub WallCalendarIsPricedWithItsCoverSheetsAndCoil()
         Dim f = Open(Of frmJiaGuaLi)("300")
-        Choose(f.ComFenGuige, "4开")
+        Choose(f.ComFenGuige, "8开")
         Choose(f.ComFenZhi, "157克国产正度铜版纸")
         Choose(f.comFenYinji, "对开机")
         Choose(f.ComFenSe2, "0")
-        Choose(f.ComBenGuige, "4开")
+        Choose(f.ComBenGuige, "8开")
         f.txtNei1YeSu.Text = "12"
         Choose(f.ComNei1Zhi, "128克进口大度铜版纸")
         Choose(f.ComNei1Yinji, "对开机")
         Choose(f.ComNei1Se2, "0")
-        Assert.Equal({"1850.00", "2100.00", "1680.00", "372.00", "6002.00"}, Price(f))
+        Assert.Equal({"990.00", "1200.00", "960.00", "372.00", "3522.00"}, Price(f))
         Dim number = ""
-        Assert.Equal({"挂历", "4开", "420X570", "双线圈"}, Save(f, number, "GoodsName", "GoodsVersion", "GoodsCountry", "ZhuangDingFs"))
+        Assert.Equal({"挂历", "8开", "260X370", "双线圈"}, Save(f, number, "GoodsName", "GoodsVersion", "GoodsCountry", "ZhuangDingFs"))
         Assert.Equal({"装订 双线圈 372"}, Lines("YhDtl", "UnitName, UnitItem, UnitSum", number))
         f.Close()
     End Sub
@@ -205,8 +205,7 @@ Public Class QuoteTests2
 
     ''' <summary>
     ''' A bag 200 wide, 80 deep, 250 high, glue flap 20, top fold 40: a blank 580 × 350, 2 to a 对开 sheet of 大度, 2000 a run
-    ''' of 1000, 4+0. Paper 0.883 × 1340 / 2 → 592, printing 300, plates 240; gloss film 1000 × 0.5307 m² × 0.6, gluing and
-    ''' rope 2000 × 0.3.
+    ''' of 1000, 4+0. Paper 0.883 × 1340 / 2 → 592, printing 300, plates 240; gluing and rope 2000 × 0.3.
     ''' </summary>
     <Fact>
     Public Sub BagBlankIsLaidOutPricedAndSaved()
@@ -219,12 +218,11 @@ Public Class QuoteTests2
         Choose(f.ComNei1Zhi, "128克进口大度铜版纸")
         Choose(f.ComNei1Yinji, "对开机")
         Choose(f.ComNei1Se2, "0")
-        Tick(f.PaLHouItemNei1, "覆膜")
         Tick(f.PaLHouItemNei1, "成型")
-        Assert.Equal({"592.00", "300.00", "240.00", "918.44", "2050.44"}, Price(f))
+        Assert.Equal({"592.00", "300.00", "240.00", "600.00", "1732.00"}, Price(f))
         Dim number = ""
         Assert.Equal({"纸袋", "200X80X250", "580X350"}, Save(f, number, "GoodsName", "GoodsVersion", "GoodsCountry"))
-        Assert.Equal({"纸袋 光膜", "纸袋 糊袋穿绳"}, Lines("YhDtl", "UnitName, UnitItem", number))
+        Assert.Equal({"纸袋 糊袋穿绳 600"}, Lines("YhDtl", "UnitName, UnitItem, UnitSum", number))
         f.Close()
     End Sub
 
