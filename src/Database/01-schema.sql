@@ -169,8 +169,10 @@ CREATE TABLE DayReport_Wage (SelfNumber nvarchar(30) NOT NULL, BillDate datetime
  EmployeName nvarchar(50), IndentNumber nvarchar(30), GoodsName nvarchar(100), ProcessName nvarchar(100), MachineName nvarchar(100), WorkAmount float, WorkPrice float,
  WorkSum float, CONSTRAINT PK_DayReport_Wage PRIMARY KEY (SelfNumber))
 GO
+-- Stocktake (frmReStock): one row per material counted, book and counted amounts; the rows of one count share its number
 CREATE TABLE GoodsPanDian_Buy (SelfNumber nvarchar(30) NOT NULL, BillDate datetime NOT NULL DEFAULT getdate(), WritePerson nvarchar(50), idtMemo1 nvarchar(512),
- CONSTRAINT PK_GoodsPanDian_Buy PRIMARY KEY (SelfNumber))
+ Sys_RecordNo int NOT NULL, GoodsTopID nvarchar(50), GoodsSysID nvarchar(50), GoodsName nvarchar(100), GoodsMetering nvarchar(20), GoodsPrice float,
+ GoodsKcAmount float, GoodsPdAmount float, GoodsYkAmount float, GoodsYkSum float, CONSTRAINT PK_GoodsPanDian_Buy PRIMARY KEY (Sys_RecordNo))
 GO
 -- Quotes (the quote windows save them) and sales/work orders (frmTypeINHt, frmTypeINPro, Module10)
 CREATE TABLE Idt_SaleCalc (SelfNumber nvarchar(30) NOT NULL, BillDate datetime NOT NULL DEFAULT getdate(), WritePerson nvarchar(50), SalesPerson nvarchar(50),
@@ -360,6 +362,17 @@ CREATE TABLE Stru_GoodsArc_Buy (FieldID int NOT NULL, FieldName nvarchar(50), Fi
  FieldEnable bit NOT NULL DEFAULT 1, FieldWhatPart nvarchar(50), FieldSourceFieldName nvarchar(50), FieldSourceTableName nvarchar(50), FieldExpress nvarchar(255),
  FieldDataKind nvarchar(50), FieldCreateSort int NOT NULL DEFAULT 0, FieldPrnFront bit NOT NULL DEFAULT 0,
  CONSTRAINT PK_Stru_GoodsArc_Buy PRIMARY KEY (FieldID))
+GO
+CREATE TABLE Stru_GoodsPanDian_Buy (FieldID int NOT NULL, FieldName nvarchar(50), FieldCaption nvarchar(50), FieldColumnKind nvarchar(20) NOT NULL, FieldDefault nvarchar(100),
+ FieldVisible bit NOT NULL DEFAULT 1, FieldVisibleL1 bit NOT NULL DEFAULT 1, FieldVisibleL2 bit NOT NULL DEFAULT 1, FieldVisibleL3 bit NOT NULL DEFAULT 1,
+ FieldVisibleL4 bit NOT NULL DEFAULT 1, FieldVisibleL5 bit NOT NULL DEFAULT 1, FieldVisibleL6 bit NOT NULL DEFAULT 1, FieldVisibleL7 bit NOT NULL DEFAULT 1,
+ FieldWidth int NOT NULL DEFAULT 80, FieldWidthL1 int NOT NULL DEFAULT 80, FieldWidthL2 int NOT NULL DEFAULT 80, FieldWidthL3 int NOT NULL DEFAULT 80,
+ FieldWidthL4 int NOT NULL DEFAULT 80, FieldWidthL5 int NOT NULL DEFAULT 80, FieldWidthL6 int NOT NULL DEFAULT 80, FieldWidthL7 int NOT NULL DEFAULT 80,
+ FieldAlignment int NOT NULL DEFAULT 0, FieldFormatString nvarchar(20), FieldAllowModify bit NOT NULL DEFAULT 0, FieldAllowModifyL1 bit NOT NULL DEFAULT 0,
+ FieldAllowModifyL2 bit NOT NULL DEFAULT 0, FieldAllowModifyL3 bit NOT NULL DEFAULT 0, FieldAllowModifyL4 bit NOT NULL DEFAULT 0, FieldAllowModifyL5 bit NOT NULL DEFAULT 0,
+ FieldEnable bit NOT NULL DEFAULT 1, FieldWhatPart nvarchar(50), FieldSourceFieldName nvarchar(50), FieldSourceTableName nvarchar(50), FieldExpress nvarchar(255),
+ FieldDataKind nvarchar(50), FieldCreateSort int NOT NULL DEFAULT 0, FieldPrnFront bit NOT NULL DEFAULT 0,
+ CONSTRAINT PK_Stru_GoodsPanDian_Buy PRIMARY KEY (FieldID))
 GO
 CREATE TABLE Stru_Idt_BuyForm (FieldID int NOT NULL, FieldName nvarchar(50), FieldCaption nvarchar(50), FieldColumnKind nvarchar(20) NOT NULL, FieldDefault nvarchar(100),
  FieldVisible bit NOT NULL DEFAULT 1, FieldVisibleL1 bit NOT NULL DEFAULT 1, FieldVisibleL2 bit NOT NULL DEFAULT 1, FieldVisibleL3 bit NOT NULL DEFAULT 1,
@@ -800,6 +813,28 @@ CREATE TABLE Stru_Rpt_ProductKc (FieldID int NOT NULL, FieldName nvarchar(50), F
  FieldEnable bit NOT NULL DEFAULT 1, FieldWhatPart nvarchar(50), FieldSourceFieldName nvarchar(50), FieldSourceTableName nvarchar(50), FieldExpress nvarchar(255),
  FieldDataKind nvarchar(50), FieldCreateSort int NOT NULL DEFAULT 0, FieldPrnFront bit NOT NULL DEFAULT 0,
  CONSTRAINT PK_Stru_Rpt_ProductKc PRIMARY KEY (FieldID))
+GO
+CREATE TABLE Stru_Rpt_GoodsKc (FieldID int NOT NULL, FieldName nvarchar(50), FieldCaption nvarchar(50), FieldColumnKind nvarchar(20) NOT NULL, FieldDefault nvarchar(100),
+ FieldVisible bit NOT NULL DEFAULT 1, FieldVisibleL1 bit NOT NULL DEFAULT 1, FieldVisibleL2 bit NOT NULL DEFAULT 1, FieldVisibleL3 bit NOT NULL DEFAULT 1,
+ FieldVisibleL4 bit NOT NULL DEFAULT 1, FieldVisibleL5 bit NOT NULL DEFAULT 1, FieldVisibleL6 bit NOT NULL DEFAULT 1, FieldVisibleL7 bit NOT NULL DEFAULT 1,
+ FieldWidth int NOT NULL DEFAULT 80, FieldWidthL1 int NOT NULL DEFAULT 80, FieldWidthL2 int NOT NULL DEFAULT 80, FieldWidthL3 int NOT NULL DEFAULT 80,
+ FieldWidthL4 int NOT NULL DEFAULT 80, FieldWidthL5 int NOT NULL DEFAULT 80, FieldWidthL6 int NOT NULL DEFAULT 80, FieldWidthL7 int NOT NULL DEFAULT 80,
+ FieldAlignment int NOT NULL DEFAULT 0, FieldFormatString nvarchar(20), FieldAllowModify bit NOT NULL DEFAULT 0, FieldAllowModifyL1 bit NOT NULL DEFAULT 0,
+ FieldAllowModifyL2 bit NOT NULL DEFAULT 0, FieldAllowModifyL3 bit NOT NULL DEFAULT 0, FieldAllowModifyL4 bit NOT NULL DEFAULT 0, FieldAllowModifyL5 bit NOT NULL DEFAULT 0,
+ FieldEnable bit NOT NULL DEFAULT 1, FieldWhatPart nvarchar(50), FieldSourceFieldName nvarchar(50), FieldSourceTableName nvarchar(50), FieldExpress nvarchar(255),
+ FieldDataKind nvarchar(50), FieldCreateSort int NOT NULL DEFAULT 0, FieldPrnFront bit NOT NULL DEFAULT 0,
+ CONSTRAINT PK_Stru_Rpt_GoodsKc PRIMARY KEY (FieldID))
+GO
+CREATE TABLE Stru_Rpt_SelfGoodsKc (FieldID int NOT NULL, FieldName nvarchar(50), FieldCaption nvarchar(50), FieldColumnKind nvarchar(20) NOT NULL, FieldDefault nvarchar(100),
+ FieldVisible bit NOT NULL DEFAULT 1, FieldVisibleL1 bit NOT NULL DEFAULT 1, FieldVisibleL2 bit NOT NULL DEFAULT 1, FieldVisibleL3 bit NOT NULL DEFAULT 1,
+ FieldVisibleL4 bit NOT NULL DEFAULT 1, FieldVisibleL5 bit NOT NULL DEFAULT 1, FieldVisibleL6 bit NOT NULL DEFAULT 1, FieldVisibleL7 bit NOT NULL DEFAULT 1,
+ FieldWidth int NOT NULL DEFAULT 80, FieldWidthL1 int NOT NULL DEFAULT 80, FieldWidthL2 int NOT NULL DEFAULT 80, FieldWidthL3 int NOT NULL DEFAULT 80,
+ FieldWidthL4 int NOT NULL DEFAULT 80, FieldWidthL5 int NOT NULL DEFAULT 80, FieldWidthL6 int NOT NULL DEFAULT 80, FieldWidthL7 int NOT NULL DEFAULT 80,
+ FieldAlignment int NOT NULL DEFAULT 0, FieldFormatString nvarchar(20), FieldAllowModify bit NOT NULL DEFAULT 0, FieldAllowModifyL1 bit NOT NULL DEFAULT 0,
+ FieldAllowModifyL2 bit NOT NULL DEFAULT 0, FieldAllowModifyL3 bit NOT NULL DEFAULT 0, FieldAllowModifyL4 bit NOT NULL DEFAULT 0, FieldAllowModifyL5 bit NOT NULL DEFAULT 0,
+ FieldEnable bit NOT NULL DEFAULT 1, FieldWhatPart nvarchar(50), FieldSourceFieldName nvarchar(50), FieldSourceTableName nvarchar(50), FieldExpress nvarchar(255),
+ FieldDataKind nvarchar(50), FieldCreateSort int NOT NULL DEFAULT 0, FieldPrnFront bit NOT NULL DEFAULT 0,
+ CONSTRAINT PK_Stru_Rpt_SelfGoodsKc PRIMARY KEY (FieldID))
 GO
 CREATE TABLE Stru_RptCom_Month (FieldID int NOT NULL, FieldName nvarchar(50), FieldCaption nvarchar(50), FieldColumnKind nvarchar(20) NOT NULL, FieldDefault nvarchar(100),
  FieldVisible bit NOT NULL DEFAULT 1, FieldVisibleL1 bit NOT NULL DEFAULT 1, FieldVisibleL2 bit NOT NULL DEFAULT 1, FieldVisibleL3 bit NOT NULL DEFAULT 1,

@@ -1,0 +1,193 @@
+Imports System.Data.SqlClient
+
+''' <summary>
+''' 自带料库存查询: each client's own material, received on 自带料入库单 (Idt_SelfGoodsIn_Dtl, by
+''' ClientName and GoodsName) less the client's paper used by its work orders (IdtKdEnd=1,
+''' UnitPaperZL=1, UnitPaperDaTotal sheets), up to the chosen date. The root or a client lists one
+''' row per client and material; a material lists its receipts and uses.
+''' </summary>
+Public Class frmCheckSelfKc
+    Public rptStruTblName As String = "Stru_Rpt_SelfGoodsKc"
+    Dim ReportDs As New DataSet
+    Dim Reportdt As DataTable
+    Dim rptStruDT As New DataTable
+    Dim rptPrnClass As New PrnArcClassB
+    Dim ListStructDt As DataTable
+
+    ''' <summary>Every client and material received or used, counted in sheets as the paper is taken in and used.</summary>
+    Private Const pairSql As String = "SELECT d.ClientName,d.GoodsName FROM Idt_SelfGoodsIn_Dtl d" _
+        & " UNION SELECT s.ClientName,p.UnitPaperName FROM Idt_SaleIndent_PaperDtl p INNER JOIN Idt_SaleIndent s ON p.SelfNumber=s.SelfNumber" _
+        & " WHERE s.IdtKdEnd=1 AND p.UnitPaperZL=1"
+
+    ''' <summary>The receipts and uses of one client's material up to @DateTo, by date.</summary>
+    Private Const moveSql As String = "SELECT h.SelfNumber,h.BillDate,N'自带料入库单' AS IdtKind,d.GoodsAmount AS InAmount,0 AS OutAmount" _
+        & " FROM Idt_SelfGoodsIn_Dtl d INNER JOIN Idt_SelfGoodsIn h ON d.SelfNumber=h.SelfNumber" _
+        & " WHERE d.ClientName=@ClientName AND d.GoodsName=@GoodsName AND h.BillDate<@DateTo" _
+        & " UNION ALL SELECT s.SelfNumber,s.BillDate,N'工单用纸',0,p.UnitPaperDaTotal FROM Idt_SaleIndent_PaperDtl p INNER JOIN Idt_SaleIndent s ON p.SelfNumber=s.SelfNumber" _
+        & " WHERE s.IdtKdEnd=1 AND p.UnitPaperZL=1 AND s.ClientName=@ClientName AND p.UnitPaperName=@GoodsName AND s.BillDate<@DateTo ORDER BY BillDate"
+
+    Private Sub frmCheckSelfKc_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ListStructDt = InstanceReadOnlyDt("SELECT * FROM " & rptStruTblName & " ORDER BY FieldID")
+        DTPto.Value = Today()
+        FillChildNode()
+        SetTableStru()
+        DataGridView1.DataSource = Reportdt
+        SetAllGrdStyleB(0, 0, DataGridView1, ListStructDt)
+        TreeView1.Nodes(0).Expand()
+    End Sub
+
+    ''' <summary>Clients under the root, their materials under each client.</summary>
+    Private Sub FillChildNode()
+        Dim pairDt As DataTable = InstanceReadOnlyDt(pairSql & " ORDER BY ClientName,GoodsName")
+        Dim cnode As TreeNode = Nothing
+        For Each pair As DataRow In pairDt.Rows
+            If cnode Is Nothing OrElse cnode.Text <> MayBeNullToString(pair("ClientName")) Then
+                cnode = New TreeNode(MayBeNullToString(pair("ClientName")))
+                TreeView1.Nodes(0).Nodes.Add(cnode)
+            End If
+            If cnode.Nodes.Cast(Of TreeNode)().All(Function(n) n.Text <> MayBeNullToString(pair("GoodsName"))) Then
+                cnode.Nodes.Add(New TreeNode(MayBeNullToString(pair("GoodsName"))))
+            End If
+        Next
+    End Sub
+
+    Private Sub SetTableStru()
+        rptStruDT = InstanceReadOnlyDt("SELECT * FROM " & rptStruTblName & " ORDER BY FieldCreateSort")
+        Reportdt = ReportDs.Tables.Add("Report")
+        For Each col As DataRow In rptStruDT.Rows
+            If CStr(col("FieldColumnKind")) = "表达式列" Then
+                Reportdt.Columns.Add(CStr(col("FieldName")), Type.GetType(CStr(col("FieldDataKind"))), CStr(col("FieldExpress")))
+            Else
+                Reportdt.Columns.Add(CStr(col("FieldName")), Type.GetType(CStr(col("FieldDataKind"))))
+            End If
+        Next
+    End Sub
+
+    Private Function Moves(ByVal clientName As String, ByVal goodsName As String) As DataTable
+        Dim da As New SqlDataAdapter(moveSql, PubConnString)
+        da.SelectCommand.Parameters.AddWithValue("@ClientName", clientName)
+        da.SelectCommand.Parameters.AddWithValue("@GoodsName", goodsName)
+        da.SelectCommand.Parameters.AddWithValue("@DateTo", DTPto.Value.Date.AddDays(1))
+        Dim dt As New DataTable
+        da.Fill(dt)
+        Return dt
+    End Function
+
+    ''' <summary>One row per material of the client (every client when empty).</summary>
+    Private Sub gClientReport(ByVal clientName As String)
+        Reportdt.Clear()
+        Dim da As New SqlDataAdapter("SELECT * FROM (" & pairSql & ") t WHERE ClientName=@ClientName OR @ClientName='' ORDER BY ClientName,GoodsName", PubConnString)
+        da.SelectCommand.Parameters.AddWithValue("@ClientName", clientName)
+        Dim pairDt As New DataTable
+        da.Fill(pairDt)
+        For i As Integer = 0 To pairDt.Rows.Count - 1
+            Dim moveDt As DataTable = Moves(MayBeNullToString(pairDt.Rows(i)("ClientName")), MayBeNullToString(pairDt.Rows(i)("GoodsName")))
+            Dim dr As DataRow = Reportdt.NewRow
+            dr("SelfNumber") = "No" & i
+            dr("ClientName") = pairDt.Rows(i)("ClientName")
+            dr("GoodsName") = pairDt.Rows(i)("GoodsName")
+            dr("GoodsMetering") = "张"
+            dr("GoodsInAmount") = MayBeNullToDbl(moveDt.Compute("sum(InAmount)", Nothing))
+            dr("GoodsOutAmount") = MayBeNullToDbl(moveDt.Compute("sum(OutAmount)", Nothing))
+            Reportdt.Rows.Add(dr)
+        Next
+    End Sub
+
+    Private Sub gKeyReport(ByVal clientName As String, ByVal goodsName As String)
+        Reportdt.Clear()
+        For Each move As DataRow In Moves(clientName, goodsName).Rows
+            Dim dr As DataRow = Reportdt.NewRow
+            dr("SelfNumber") = move("SelfNumber")
+            dr("BillDate") = move("BillDate")
+            dr("IdtKind") = move("IdtKind")
+            dr("ClientName") = clientName
+            dr("GoodsName") = goodsName
+            dr("GoodsMetering") = "张"
+            dr("GoodsInAmount") = MayBeNullToDbl(move("InAmount"))
+            dr("GoodsOutAmount") = MayBeNullToDbl(move("OutAmount"))
+            Reportdt.Rows.Add(dr)
+        Next
+    End Sub
+
+    Private Sub ListResult()
+        If Reportdt.Rows.Count <= 0 Then Exit Sub
+        Dim dr As DataRow = Reportdt.NewRow
+        For Each col As DataRow In rptStruDT.Rows
+            If CStr(col("FieldColumnKind")) = "主键列" Then
+                dr(CStr(col("FieldName"))) = "总计"
+            ElseIf CBool(col("FieldPrnFront")) Then
+                dr(CStr(col("FieldName"))) = CDbl(Reportdt.Compute("sum(" & CStr(col("FieldName")) & ")", Nothing))
+            End If
+        Next
+        Reportdt.Rows.Add(dr)
+    End Sub
+
+    ''' <summary>The root lists every client's materials, a client its own, a material its moves.</summary>
+    Private Sub btnList_Click()
+        If TreeView1.SelectedNode Is Nothing Then Exit Sub
+        Cursor = Cursors.WaitCursor
+        Select Case TreeView1.SelectedNode.Level
+            Case 0
+                gClientReport("")
+            Case 1
+                gClientReport(TreeView1.SelectedNode.Text)
+            Case Else
+                gKeyReport(TreeView1.SelectedNode.Parent.Text, TreeView1.SelectedNode.Text)
+        End Select
+        ListResult()
+        StatusBarPanel1.Text = "共有 " & Reportdt.Rows.Count & " 条记录！"
+        Cursor = Cursors.Default
+    End Sub
+
+    Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
+        btnList_Click()
+    End Sub
+
+    Private Sub ToolBar1_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick
+        Cursor = Cursors.WaitCursor
+        Select Case CStr(e.Button.Tag)
+            Case "List"
+                btnList_Click()
+            Case "Caption"
+                Dim fStyle As New frmStyle
+                fStyle.struTableName = rptStruTblName
+                If fStyle.ShowDialog = DialogResult.OK Then
+                    ListStructDt = InstanceReadOnlyDt("SELECT * FROM " & rptStruTblName & " ORDER BY FieldID")
+                    SetAllGrdStyleB(0, 0, DataGridView1, ListStructDt)
+                End If
+            Case "Excel"
+                ExportToExcelByDgd2B(DataGridView1)
+            Case "Exit"
+                Me.Close()
+        End Select
+        Cursor = Cursors.Default
+    End Sub
+
+    Private Function PrintStr() As String()
+        Dim txtPrintStr(4) As String
+        txtPrintStr(0) = pDanweiName
+        txtPrintStr(1) = Text
+        If Not TreeView1.SelectedNode Is Nothing Then txtPrintStr(2) = "查询范围：" & TreeView1.SelectedNode.Text
+        txtPrintStr(3) = "截至日期：" & DTPto.Text
+        txtPrintStr(4) = ""
+        Return txtPrintStr
+    End Function
+
+    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
+        rptPrnClass.prnGrd = DataGridView1
+        rptPrnClass.txtPrintStr = PrintStr()
+        rptPrnClass.initPaperHeng = True
+        rptPrnClass.PrnGrdResult()
+    End Sub
+
+    Private Sub mnuPrintView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintView.Click
+        rptPrnClass.prnGrd = DataGridView1
+        rptPrnClass.txtPrintStr = PrintStr()
+        rptPrnClass.initPaperHeng = True
+        rptPrnClass.PrnGrdResultView()
+    End Sub
+
+    Private Sub mnuPrintSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintSet.Click
+        rptPrnClass.ResultPageSet()
+    End Sub
+End Class
