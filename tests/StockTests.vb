@@ -59,6 +59,7 @@ Public Class MaintenancePlanTests
         Assert.Equal({1}, pages)
         Assert.Equal({"确实保存吗？", "确实进行吗？", "确实进行吗？"}, Modal.Messages)
     End Sub
+
     <Fact>
     Public Sub AMonthIsGeneratedFromTheItemsCyclesOnceOnly()
         ' A month two away from this one, so that the month before it holds no record of the other test.
