@@ -151,10 +151,13 @@ Public Class QuoteTests
         Modal.Drive(Of frmIdtPrn)(Sub(p)
                                       memo = p.txtYaoqiu.Text
                                       Modal.Drive(Of PrintPreviewDialog)(Sub(d)
-                                                                             AddHandler d.Document.PrintPage, Sub() pages += 1
+                                                                             ' Only the pages printed here count, not the preview's own.
+                                                                             Dim count As Drawing.Printing.PrintPageEventHandler = Sub() pages += 1
+                                                                             AddHandler d.Document.PrintPage, count
                                                                              printer = d.Document.PrinterSettings.PrinterName
                                                                              d.Document.PrintController = New Drawing.Printing.StandardPrintController
                                                                              d.Document.Print()
+                                                                             RemoveHandler d.Document.PrintPage, count
                                                                              d.DialogResult = DialogResult.OK
                                                                          End Sub)
                                       p.btnPrint.PerformClick()
