@@ -98,7 +98,9 @@ Public Class CbxDataGridView
         End If
     End Sub
     Private Sub Usecbx_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Usecbx.Validating
-        If Not UserDGView.CurrentCell Is Nothing Then
+        ' Only while the dropdown is shown over its cell: a window that closes validates its hidden
+        ' controls too (Mono), and the hidden dropdown's empty text would go into the current cell.
+        If Usecbx.Visible AndAlso Not UserDGView.CurrentCell Is Nothing Then
             ' This also catches typed text that never changed the selected index.
             UserDGView.CurrentCell.Value = Usecbx.Text
         End If

@@ -702,6 +702,62 @@ CREATE TABLE Stru_Idt_SaleIndent_OtherDtl (FieldID int NOT NULL, FieldName nvarc
  FieldDataKind nvarchar(50), FieldCreateSort int NOT NULL DEFAULT 0, FieldPrnFront bit NOT NULL DEFAULT 0,
  CONSTRAINT PK_Stru_Idt_SaleIndent_OtherDtl PRIMARY KEY (FieldID))
 GO
+-- Layouts of the payment and expense vouchers as frmQueryForm lists them
+CREATE TABLE Stru_Pay_Sale (FieldID int NOT NULL, FieldName nvarchar(50), FieldCaption nvarchar(50), FieldColumnKind nvarchar(20) NOT NULL, FieldDefault nvarchar(100),
+ FieldVisible bit NOT NULL DEFAULT 1, FieldVisibleL1 bit NOT NULL DEFAULT 1, FieldVisibleL2 bit NOT NULL DEFAULT 1, FieldVisibleL3 bit NOT NULL DEFAULT 1,
+ FieldVisibleL4 bit NOT NULL DEFAULT 1, FieldVisibleL5 bit NOT NULL DEFAULT 1, FieldVisibleL6 bit NOT NULL DEFAULT 1, FieldVisibleL7 bit NOT NULL DEFAULT 1,
+ FieldWidth int NOT NULL DEFAULT 80, FieldWidthL1 int NOT NULL DEFAULT 80, FieldWidthL2 int NOT NULL DEFAULT 80, FieldWidthL3 int NOT NULL DEFAULT 80,
+ FieldWidthL4 int NOT NULL DEFAULT 80, FieldWidthL5 int NOT NULL DEFAULT 80, FieldWidthL6 int NOT NULL DEFAULT 80, FieldWidthL7 int NOT NULL DEFAULT 80,
+ FieldAlignment int NOT NULL DEFAULT 0, FieldFormatString nvarchar(20), FieldAllowModify bit NOT NULL DEFAULT 0, FieldAllowModifyL1 bit NOT NULL DEFAULT 0,
+ FieldAllowModifyL2 bit NOT NULL DEFAULT 0, FieldAllowModifyL3 bit NOT NULL DEFAULT 0, FieldAllowModifyL4 bit NOT NULL DEFAULT 0, FieldAllowModifyL5 bit NOT NULL DEFAULT 0,
+ FieldEnable bit NOT NULL DEFAULT 1, FieldWhatPart nvarchar(50), FieldSourceFieldName nvarchar(50), FieldSourceTableName nvarchar(50), FieldExpress nvarchar(255),
+ FieldDataKind nvarchar(50), FieldCreateSort int NOT NULL DEFAULT 0, FieldPrnFront bit NOT NULL DEFAULT 0,
+ CONSTRAINT PK_Stru_Pay_Sale PRIMARY KEY (FieldID))
+GO
+CREATE TABLE Stru_Pay_Buy (FieldID int NOT NULL, FieldName nvarchar(50), FieldCaption nvarchar(50), FieldColumnKind nvarchar(20) NOT NULL, FieldDefault nvarchar(100),
+ FieldVisible bit NOT NULL DEFAULT 1, FieldVisibleL1 bit NOT NULL DEFAULT 1, FieldVisibleL2 bit NOT NULL DEFAULT 1, FieldVisibleL3 bit NOT NULL DEFAULT 1,
+ FieldVisibleL4 bit NOT NULL DEFAULT 1, FieldVisibleL5 bit NOT NULL DEFAULT 1, FieldVisibleL6 bit NOT NULL DEFAULT 1, FieldVisibleL7 bit NOT NULL DEFAULT 1,
+ FieldWidth int NOT NULL DEFAULT 80, FieldWidthL1 int NOT NULL DEFAULT 80, FieldWidthL2 int NOT NULL DEFAULT 80, FieldWidthL3 int NOT NULL DEFAULT 80,
+ FieldWidthL4 int NOT NULL DEFAULT 80, FieldWidthL5 int NOT NULL DEFAULT 80, FieldWidthL6 int NOT NULL DEFAULT 80, FieldWidthL7 int NOT NULL DEFAULT 80,
+ FieldAlignment int NOT NULL DEFAULT 0, FieldFormatString nvarchar(20), FieldAllowModify bit NOT NULL DEFAULT 0, FieldAllowModifyL1 bit NOT NULL DEFAULT 0,
+ FieldAllowModifyL2 bit NOT NULL DEFAULT 0, FieldAllowModifyL3 bit NOT NULL DEFAULT 0, FieldAllowModifyL4 bit NOT NULL DEFAULT 0, FieldAllowModifyL5 bit NOT NULL DEFAULT 0,
+ FieldEnable bit NOT NULL DEFAULT 1, FieldWhatPart nvarchar(50), FieldSourceFieldName nvarchar(50), FieldSourceTableName nvarchar(50), FieldExpress nvarchar(255),
+ FieldDataKind nvarchar(50), FieldCreateSort int NOT NULL DEFAULT 0, FieldPrnFront bit NOT NULL DEFAULT 0,
+ CONSTRAINT PK_Stru_Pay_Buy PRIMARY KEY (FieldID))
+GO
+CREATE TABLE Stru_Pay_Other (FieldID int NOT NULL, FieldName nvarchar(50), FieldCaption nvarchar(50), FieldColumnKind nvarchar(20) NOT NULL, FieldDefault nvarchar(100),
+ FieldVisible bit NOT NULL DEFAULT 1, FieldVisibleL1 bit NOT NULL DEFAULT 1, FieldVisibleL2 bit NOT NULL DEFAULT 1, FieldVisibleL3 bit NOT NULL DEFAULT 1,
+ FieldVisibleL4 bit NOT NULL DEFAULT 1, FieldVisibleL5 bit NOT NULL DEFAULT 1, FieldVisibleL6 bit NOT NULL DEFAULT 1, FieldVisibleL7 bit NOT NULL DEFAULT 1,
+ FieldWidth int NOT NULL DEFAULT 80, FieldWidthL1 int NOT NULL DEFAULT 80, FieldWidthL2 int NOT NULL DEFAULT 80, FieldWidthL3 int NOT NULL DEFAULT 80,
+ FieldWidthL4 int NOT NULL DEFAULT 80, FieldWidthL5 int NOT NULL DEFAULT 80, FieldWidthL6 int NOT NULL DEFAULT 80, FieldWidthL7 int NOT NULL DEFAULT 80,
+ FieldAlignment int NOT NULL DEFAULT 0, FieldFormatString nvarchar(20), FieldAllowModify bit NOT NULL DEFAULT 0, FieldAllowModifyL1 bit NOT NULL DEFAULT 0,
+ FieldAllowModifyL2 bit NOT NULL DEFAULT 0, FieldAllowModifyL3 bit NOT NULL DEFAULT 0, FieldAllowModifyL4 bit NOT NULL DEFAULT 0, FieldAllowModifyL5 bit NOT NULL DEFAULT 0,
+ FieldEnable bit NOT NULL DEFAULT 1, FieldWhatPart nvarchar(50), FieldSourceFieldName nvarchar(50), FieldSourceTableName nvarchar(50), FieldExpress nvarchar(255),
+ FieldDataKind nvarchar(50), FieldCreateSort int NOT NULL DEFAULT 0, FieldPrnFront bit NOT NULL DEFAULT 0,
+ CONSTRAINT PK_Stru_Pay_Other PRIMARY KEY (FieldID))
+GO
+CREATE TABLE Stru_Pay_Cost (FieldID int NOT NULL, FieldName nvarchar(50), FieldCaption nvarchar(50), FieldColumnKind nvarchar(20) NOT NULL, FieldDefault nvarchar(100),
+ FieldVisible bit NOT NULL DEFAULT 1, FieldVisibleL1 bit NOT NULL DEFAULT 1, FieldVisibleL2 bit NOT NULL DEFAULT 1, FieldVisibleL3 bit NOT NULL DEFAULT 1,
+ FieldVisibleL4 bit NOT NULL DEFAULT 1, FieldVisibleL5 bit NOT NULL DEFAULT 1, FieldVisibleL6 bit NOT NULL DEFAULT 1, FieldVisibleL7 bit NOT NULL DEFAULT 1,
+ FieldWidth int NOT NULL DEFAULT 80, FieldWidthL1 int NOT NULL DEFAULT 80, FieldWidthL2 int NOT NULL DEFAULT 80, FieldWidthL3 int NOT NULL DEFAULT 80,
+ FieldWidthL4 int NOT NULL DEFAULT 80, FieldWidthL5 int NOT NULL DEFAULT 80, FieldWidthL6 int NOT NULL DEFAULT 80, FieldWidthL7 int NOT NULL DEFAULT 80,
+ FieldAlignment int NOT NULL DEFAULT 0, FieldFormatString nvarchar(20), FieldAllowModify bit NOT NULL DEFAULT 0, FieldAllowModifyL1 bit NOT NULL DEFAULT 0,
+ FieldAllowModifyL2 bit NOT NULL DEFAULT 0, FieldAllowModifyL3 bit NOT NULL DEFAULT 0, FieldAllowModifyL4 bit NOT NULL DEFAULT 0, FieldAllowModifyL5 bit NOT NULL DEFAULT 0,
+ FieldEnable bit NOT NULL DEFAULT 1, FieldWhatPart nvarchar(50), FieldSourceFieldName nvarchar(50), FieldSourceTableName nvarchar(50), FieldExpress nvarchar(255),
+ FieldDataKind nvarchar(50), FieldCreateSort int NOT NULL DEFAULT 0, FieldPrnFront bit NOT NULL DEFAULT 0,
+ CONSTRAINT PK_Stru_Pay_Cost PRIMARY KEY (FieldID))
+GO
+CREATE TABLE Stru_Pay_InCome (FieldID int NOT NULL, FieldName nvarchar(50), FieldCaption nvarchar(50), FieldColumnKind nvarchar(20) NOT NULL, FieldDefault nvarchar(100),
+ FieldVisible bit NOT NULL DEFAULT 1, FieldVisibleL1 bit NOT NULL DEFAULT 1, FieldVisibleL2 bit NOT NULL DEFAULT 1, FieldVisibleL3 bit NOT NULL DEFAULT 1,
+ FieldVisibleL4 bit NOT NULL DEFAULT 1, FieldVisibleL5 bit NOT NULL DEFAULT 1, FieldVisibleL6 bit NOT NULL DEFAULT 1, FieldVisibleL7 bit NOT NULL DEFAULT 1,
+ FieldWidth int NOT NULL DEFAULT 80, FieldWidthL1 int NOT NULL DEFAULT 80, FieldWidthL2 int NOT NULL DEFAULT 80, FieldWidthL3 int NOT NULL DEFAULT 80,
+ FieldWidthL4 int NOT NULL DEFAULT 80, FieldWidthL5 int NOT NULL DEFAULT 80, FieldWidthL6 int NOT NULL DEFAULT 80, FieldWidthL7 int NOT NULL DEFAULT 80,
+ FieldAlignment int NOT NULL DEFAULT 0, FieldFormatString nvarchar(20), FieldAllowModify bit NOT NULL DEFAULT 0, FieldAllowModifyL1 bit NOT NULL DEFAULT 0,
+ FieldAllowModifyL2 bit NOT NULL DEFAULT 0, FieldAllowModifyL3 bit NOT NULL DEFAULT 0, FieldAllowModifyL4 bit NOT NULL DEFAULT 0, FieldAllowModifyL5 bit NOT NULL DEFAULT 0,
+ FieldEnable bit NOT NULL DEFAULT 1, FieldWhatPart nvarchar(50), FieldSourceFieldName nvarchar(50), FieldSourceTableName nvarchar(50), FieldExpress nvarchar(255),
+ FieldDataKind nvarchar(50), FieldCreateSort int NOT NULL DEFAULT 0, FieldPrnFront bit NOT NULL DEFAULT 0,
+ CONSTRAINT PK_Stru_Pay_InCome PRIMARY KEY (FieldID))
+GO
 CREATE TABLE Stru_Machine_Plan (FieldID int NOT NULL, FieldName nvarchar(50), FieldCaption nvarchar(50), FieldColumnKind nvarchar(20) NOT NULL, FieldDefault nvarchar(100),
  FieldVisible bit NOT NULL DEFAULT 1, FieldVisibleL1 bit NOT NULL DEFAULT 1, FieldVisibleL2 bit NOT NULL DEFAULT 1, FieldVisibleL3 bit NOT NULL DEFAULT 1,
  FieldVisibleL4 bit NOT NULL DEFAULT 1, FieldVisibleL5 bit NOT NULL DEFAULT 1, FieldVisibleL6 bit NOT NULL DEFAULT 1, FieldVisibleL7 bit NOT NULL DEFAULT 1,
