@@ -186,6 +186,8 @@ Public Class ReportTests
         Order("DD-KC-01", "库存客户", 900, True, Today)
         db.Execute("UPDATE Idt_SaleIndent SET IdtKdEnd=1 WHERE SelfNumber=N'DD-KC-01'")
         db.Execute("INSERT INTO Idt_SaleIndent_PaperDtl (Sys_RecordNo, SelfNumber, UnitPaperName, UnitPaperDaTotal) VALUES (@r, N'DD-KC-01', N'库存测试纸', 50)", TableMaxRecord("Idt_SaleIndent_PaperDtl", "Sys_RecordNo") + 1)
+        ' As the login sets it from the seeded setting: work orders' own paper counts as used.
+        kchxFangshi = 0
         Dim f = Open("Stru_Rpt_GoodsStore_Buy", goods:=True)
         Choose(f.TreeView1, "库存纸类")
         Assert.Equal({"库存测试纸 库存纸类 张 0.5 600 300 260 640 320", "总计        320"},
