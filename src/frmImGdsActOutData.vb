@@ -5,33 +5,23 @@
 ''' marks IdtLlEnd).
 ''' </summary>
 Public Class frmImGdsActOutData
-    Public idtDtlDt As DataTable
-    Public idtPubDt As DataTable
-    Private lineDt As DataTable
+    Inherits frmImDtlLines
 
     Private Sub frmImGdsActOutData_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        FillSourceList(DataGridView2, "SELECT SelfNumber,ClientName,GoodsName FROM Idt_SaleIndent WHERE IdtKdEnd=1 AND IdtLlEnd=0 ORDER BY SelfNumber", "工单号", "客户名称", "印件名称")
-        refLines()
+        Me.Text = "导入工单用料"
+        ListSources("SELECT SelfNumber,ClientName,GoodsName FROM Idt_SaleIndent WHERE IdtKdEnd=1 AND IdtLlEnd=0 ORDER BY SelfNumber", "工单号", "客户名称", "印件名称")
     End Sub
 
-    Private Sub DataGridView2_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellClick
-        refLines()
-    End Sub
-
-    Private Sub refLines()
-        If DataGridView2.CurrentRow Is Nothing Then Exit Sub
-        lineDt = FillImportRows(DataGridView1, "SELECT p.UnitPaperName AS GoodsName,g.GoodsMetering," _
+    Protected Overrides Function LineSql() As String
+        Return "SELECT p.UnitPaperName AS GoodsName,g.GoodsMetering," _
             & "CASE WHEN g.GoodsMetering=N'令' THEN FLOOR(p.UnitPaperDaTotal*2)/1000 ELSE p.UnitPaperDaTotal END AS GoodsAmount,g.GoodsPrice" _
             & " FROM Idt_SaleIndent_PaperDtl p INNER JOIN GoodsArc_Buy g ON p.UnitPaperName=g.GoodsName WHERE p.SelfNumber=@Key AND UnitPaperZL=0 AND UnitPaperWjg=0" _
             & " UNION ALL SELECT y.UnitPsName,g.GoodsMetering,y.UnitAmount,g.GoodsPrice" _
-            & " FROM Idt_SaleIndent_YqDtl y INNER JOIN GoodsArc_Buy g ON y.UnitPsName=g.GoodsName WHERE y.SelfNumber=@Key AND UnitWjg=0", CStr(DataGridView2.CurrentRow.Cells(0).Value), idtDtlDt.TableName)
-    End Sub
+            & " FROM Idt_SaleIndent_YqDtl y INNER JOIN GoodsArc_Buy g ON y.UnitPsName=g.GoodsName WHERE y.SelfNumber=@Key AND UnitWjg=0"
+    End Function
 
-    Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        DataGridView1.EndEdit()
-        If AddSelectedRows(lineDt, idtDtlDt) > 0 Then
-            idtPubDt.Rows(0)("IndentNumber") = DataGridView2.CurrentRow.Cells(0).Value
-            idtPubDt.Rows(0)("OutReason") = "工单"
-        End If
+    Protected Overrides Sub TakeHeader(ByVal source As DataGridViewRow)
+        MyBase.TakeHeader(source)
+        idtPubDt.Rows(0)("OutReason") = "工单"
     End Sub
 End Class

@@ -5,31 +5,17 @@
 ''' The amount is the order's full sheets, in reams where the material is counted in 令.
 ''' </summary>
 Public Class frmImInfoBuy
-    Public idtDtlDt As DataTable
-    Public idtPubDt As DataTable
-    Private lineDt As DataTable
+    Inherits frmImDtlLines
 
     Private Sub frmImInfoBuy_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        FillSourceList(DataGridView2, "SELECT SelfNumber,ClientName,GoodsName FROM Idt_SaleIndent WHERE IdtChecked=1 AND IdtKcgdEnd=0 ORDER BY SelfNumber", "定单号", "客户名称", "印件名称")
-        refLines()
+        Me.Text = "导入定单用纸"
+        ListSources("SELECT SelfNumber,ClientName,GoodsName FROM Idt_SaleIndent WHERE IdtChecked=1 AND IdtKcgdEnd=0 ORDER BY SelfNumber", "定单号", "客户名称", "印件名称")
     End Sub
 
-    Private Sub DataGridView2_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellClick
-        refLines()
-    End Sub
-
-    Private Sub refLines()
-        If DataGridView2.CurrentRow Is Nothing Then Exit Sub
-        lineDt = FillImportRows(DataGridView1, "SELECT p.UnitPaperName AS GoodsName,g.GoodsMetering," _
+    Protected Overrides Function LineSql() As String
+        Return "SELECT p.UnitPaperName AS GoodsName,g.GoodsMetering," _
             & "CASE WHEN g.GoodsMetering=N'令' THEN FLOOR(p.UnitPaperDaTotal*2)/1000 ELSE p.UnitPaperDaTotal END AS GoodsAmount,g.GoodsPrice,0 AS GoodsTransSum" _
             & " FROM Idt_SaleIndent_PaperDtl p INNER JOIN GoodsArc_Buy g ON p.UnitPaperName=g.GoodsName" _
-            & " WHERE p.SelfNumber=@Key AND UnitPaperZL=0 AND UnitPaperWjg=0 ORDER BY p.Sys_RecordNo", CStr(DataGridView2.CurrentRow.Cells(0).Value), idtDtlDt.TableName)
-    End Sub
-
-    Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        DataGridView1.EndEdit()
-        If AddSelectedRows(lineDt, idtDtlDt) > 0 Then
-            idtPubDt.Rows(0)("IndentNumber") = DataGridView2.CurrentRow.Cells(0).Value
-        End If
-    End Sub
+            & " WHERE p.SelfNumber=@Key AND UnitPaperZL=0 AND UnitPaperWjg=0 ORDER BY p.Sys_RecordNo"
+    End Function
 End Class

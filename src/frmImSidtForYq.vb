@@ -4,29 +4,14 @@
 ''' number in the header (saving marks IdtKscEnd).
 ''' </summary>
 Public Class frmImSidtForYq
-    Public idtDtlDt As DataTable
-    Public idtPubDt As DataTable
-    Private lineDt As DataTable
+    Inherits frmImDtlLines
 
     Private Sub frmImSidtForYq_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        FillSourceList(DataGridView2, "SELECT SelfNumber,ClientName,GoodsName FROM Idt_SaleIndent WHERE IdtChecked=1 AND IdtKscEnd=0 ORDER BY SelfNumber", "定单号", "客户名称", "印件名称")
-        refLines()
+        Me.Text = "导入定单印前项目"
+        ListSources("SELECT SelfNumber,ClientName,GoodsName FROM Idt_SaleIndent WHERE IdtChecked=1 AND IdtKscEnd=0 ORDER BY SelfNumber", "定单号", "客户名称", "印件名称")
     End Sub
 
-    Private Sub DataGridView2_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellClick
-        refLines()
-    End Sub
-
-    Private Sub refLines()
-        If DataGridView2.CurrentRow Is Nothing Then Exit Sub
-        lineDt = FillImportRows(DataGridView1, "SELECT UnitName,UnitItem,UnitAmount,UnitMetering,UnitPrice,UnitBeizhu FROM Idt_SaleIndent_YqDtl WHERE SelfNumber=@Key AND UnitWjg=1 ORDER BY Sys_RecordNo", _
-            CStr(DataGridView2.CurrentRow.Cells(0).Value), idtDtlDt.TableName)
-    End Sub
-
-    Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        DataGridView1.EndEdit()
-        If AddSelectedRows(lineDt, idtDtlDt) > 0 Then
-            idtPubDt.Rows(0)("IndentNumber") = DataGridView2.CurrentRow.Cells(0).Value
-        End If
-    End Sub
+    Protected Overrides Function LineSql() As String
+        Return "SELECT UnitName,UnitItem,UnitAmount,UnitMetering,UnitPrice,UnitBeizhu FROM Idt_SaleIndent_YqDtl WHERE SelfNumber=@Key AND UnitWjg=1 ORDER BY Sys_RecordNo"
+    End Function
 End Class

@@ -1,4 +1,4 @@
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class frmImItemForSheji
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> Partial Class frmImDtlLines
     Inherits System.Windows.Forms.Form
 
     'Form 重写 Dispose，以清理组件列表。
@@ -65,7 +65,7 @@
         Me.btnCancel.TabIndex = 3
         Me.btnCancel.Text = "取消"
         '
-        'frmImItemForSheji
+        'frmImDtlLines
         '
         Me.CancelButton = Me.btnCancel
         Me.AutoScaleBaseSize = New System.Drawing.Size(6, 14)
@@ -77,10 +77,10 @@
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "frmImItemForSheji"
+        Me.Name = "frmImDtlLines"
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "导入定单设计项目"
+        Me.Text = "导入"
         CType(Me.DataGridView2, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
