@@ -6,26 +6,14 @@ Imports System.Data.SqlClient
 ''' (kchxFangshi 0: work orders' own paper and plates, and issues for other reasons; 1: all issues).
 ''' </summary>
 Public Class frmCheckKc
-    Public rptStruTblName As String = "Stru_Rpt_GoodsKc"
-    Dim ReportDs As New DataSet
-    Dim Reportdt As DataTable
-    Dim rptStruDT As New DataTable
-    Dim rptPrnClass As New PrnArcClassB
-    Dim ListStructDt As DataTable
     Private ReadOnly paperKinds() As String = {"普通单张纸", "普通卷筒纸", "特种单张纸", "特种卷筒纸"}
 
     Private Sub frmCheckKc_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ListStructDt = InstanceReadOnlyDt("SELECT * FROM " & rptStruTblName & " ORDER BY FieldID")
-        DTPto.Value = Today()
-        FillChildNode()
-        SetTableStru()
-        DataGridView1.DataSource = Reportdt
-        SetAllGrdStyleB(0, 0, DataGridView1, ListStructDt)
-        TreeView1.Nodes(0).Expand()
+        InitReport("Stru_Rpt_GoodsKc")
     End Sub
 
     ''' <summary>Classes under the root, their materials under each class.</summary>
-    Private Sub FillChildNode()
+    Protected Overrides Sub FillChildNode()
         Dim kindDt As DataTable = InstanceReadOnlyDt("SELECT GoodsSysID FROM GoodsKind_Buy ORDER BY GoodsTopID,GoodsSysID")
         Dim goodsDt As DataTable = InstanceReadOnlyDt("SELECT GoodsSysID,GoodsName FROM GoodsArc_Buy ORDER BY GoodsName")
         For Each kind As DataRow In kindDt.Rows
@@ -34,18 +22,6 @@ Public Class frmCheckKc
             For Each goods As DataRow In goodsDt.Select("GoodsSysID='" & CStr(kind("GoodsSysID")).Replace("'", "''") & "'")
                 cnode.Nodes.Add(New TreeNode(CStr(goods("GoodsName"))))
             Next
-        Next
-    End Sub
-
-    Private Sub SetTableStru()
-        rptStruDT = InstanceReadOnlyDt("SELECT * FROM " & rptStruTblName & " ORDER BY FieldCreateSort")
-        Reportdt = ReportDs.Tables.Add("Report")
-        For Each col As DataRow In rptStruDT.Rows
-            If CStr(col("FieldColumnKind")) = "表达式列" Then
-                Reportdt.Columns.Add(CStr(col("FieldName")), Type.GetType(CStr(col("FieldDataKind"))), CStr(col("FieldExpress")))
-            Else
-                Reportdt.Columns.Add(CStr(col("FieldName")), Type.GetType(CStr(col("FieldDataKind"))))
-            End If
         Next
     End Sub
 
@@ -133,85 +109,15 @@ Public Class frmCheckKc
         Next
     End Sub
 
-    Private Sub ListResult()
-        If Reportdt.Rows.Count <= 0 Then Exit Sub
-        Dim dr As DataRow = Reportdt.NewRow
-        For Each col As DataRow In rptStruDT.Rows
-            If CStr(col("FieldColumnKind")) = "主键列" Then
-                dr(CStr(col("FieldName"))) = "总计"
-            ElseIf CBool(col("FieldPrnFront")) Then
-                dr(CStr(col("FieldName"))) = CDbl(Reportdt.Compute("sum(" & CStr(col("FieldName")) & ")", Nothing))
-            End If
-        Next
-        Reportdt.Rows.Add(dr)
-    End Sub
-
     ''' <summary>The root lists every material, a class its materials, a material its moves.</summary>
-    Private Sub btnList_Click()
-        If TreeView1.SelectedNode Is Nothing Then Exit Sub
-        Cursor = Cursors.WaitCursor
-        Select Case TreeView1.SelectedNode.Level
+    Protected Overrides Sub ListNode(ByVal node As TreeNode)
+        Select Case node.Level
             Case 0
                 gGoodsReport("")
             Case 1
-                gGoodsReport(TreeView1.SelectedNode.Text)
+                gGoodsReport(node.Text)
             Case Else
-                gKeyReport(TreeView1.SelectedNode.Text)
+                gKeyReport(node.Text)
         End Select
-        ListResult()
-        StatusBarPanel1.Text = "共有 " & Reportdt.Rows.Count & " 条记录！"
-        Cursor = Cursors.Default
-    End Sub
-
-    Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
-        btnList_Click()
-    End Sub
-
-    Private Sub ToolBar1_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick
-        Cursor = Cursors.WaitCursor
-        Select Case CStr(e.Button.Tag)
-            Case "List"
-                btnList_Click()
-            Case "Caption"
-                Dim fStyle As New frmStyle
-                fStyle.struTableName = rptStruTblName
-                If fStyle.ShowDialog = DialogResult.OK Then
-                    ListStructDt = InstanceReadOnlyDt("SELECT * FROM " & rptStruTblName & " ORDER BY FieldID")
-                    SetAllGrdStyleB(0, 0, DataGridView1, ListStructDt)
-                End If
-            Case "Excel"
-                ExportToExcelByDgd2B(DataGridView1)
-            Case "Exit"
-                Me.Close()
-        End Select
-        Cursor = Cursors.Default
-    End Sub
-
-    Private Function PrintStr() As String()
-        Dim txtPrintStr(4) As String
-        txtPrintStr(0) = pDanweiName
-        txtPrintStr(1) = Text
-        If Not TreeView1.SelectedNode Is Nothing Then txtPrintStr(2) = "查询范围：" & TreeView1.SelectedNode.Text
-        txtPrintStr(3) = "截至日期：" & DTPto.Text
-        txtPrintStr(4) = ""
-        Return txtPrintStr
-    End Function
-
-    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
-        rptPrnClass.prnGrd = DataGridView1
-        rptPrnClass.txtPrintStr = PrintStr()
-        rptPrnClass.initPaperHeng = True
-        rptPrnClass.PrnGrdResult()
-    End Sub
-
-    Private Sub mnuPrintView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintView.Click
-        rptPrnClass.prnGrd = DataGridView1
-        rptPrnClass.txtPrintStr = PrintStr()
-        rptPrnClass.initPaperHeng = True
-        rptPrnClass.PrnGrdResultView()
-    End Sub
-
-    Private Sub mnuPrintSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintSet.Click
-        rptPrnClass.ResultPageSet()
     End Sub
 End Class

@@ -7,12 +7,6 @@ Imports System.Data.SqlClient
 ''' row per client and material; a material lists its receipts and uses.
 ''' </summary>
 Public Class frmCheckSelfKc
-    Public rptStruTblName As String = "Stru_Rpt_SelfGoodsKc"
-    Dim ReportDs As New DataSet
-    Dim Reportdt As DataTable
-    Dim rptStruDT As New DataTable
-    Dim rptPrnClass As New PrnArcClassB
-    Dim ListStructDt As DataTable
 
     ''' <summary>Every client and material received or used, counted in sheets as the paper is taken in and used.</summary>
     Private Const pairSql As String = "SELECT d.ClientName,d.GoodsName FROM Idt_SelfGoodsIn_Dtl d" _
@@ -27,17 +21,11 @@ Public Class frmCheckSelfKc
         & " WHERE s.IdtKdEnd=1 AND p.UnitPaperZL=1 AND s.ClientName=@ClientName AND p.UnitPaperName=@GoodsName AND s.BillDate<@DateTo ORDER BY BillDate"
 
     Private Sub frmCheckSelfKc_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ListStructDt = InstanceReadOnlyDt("SELECT * FROM " & rptStruTblName & " ORDER BY FieldID")
-        DTPto.Value = Today()
-        FillChildNode()
-        SetTableStru()
-        DataGridView1.DataSource = Reportdt
-        SetAllGrdStyleB(0, 0, DataGridView1, ListStructDt)
-        TreeView1.Nodes(0).Expand()
+        InitReport("Stru_Rpt_SelfGoodsKc")
     End Sub
 
     ''' <summary>Clients under the root, their materials under each client.</summary>
-    Private Sub FillChildNode()
+    Protected Overrides Sub FillChildNode()
         Dim pairDt As DataTable = InstanceReadOnlyDt(pairSql & " ORDER BY ClientName,GoodsName")
         Dim cnode As TreeNode = Nothing
         For Each pair As DataRow In pairDt.Rows
@@ -47,18 +35,6 @@ Public Class frmCheckSelfKc
             End If
             If cnode.Nodes.Cast(Of TreeNode)().All(Function(n) n.Text <> MayBeNullToString(pair("GoodsName"))) Then
                 cnode.Nodes.Add(New TreeNode(MayBeNullToString(pair("GoodsName"))))
-            End If
-        Next
-    End Sub
-
-    Private Sub SetTableStru()
-        rptStruDT = InstanceReadOnlyDt("SELECT * FROM " & rptStruTblName & " ORDER BY FieldCreateSort")
-        Reportdt = ReportDs.Tables.Add("Report")
-        For Each col As DataRow In rptStruDT.Rows
-            If CStr(col("FieldColumnKind")) = "表达式列" Then
-                Reportdt.Columns.Add(CStr(col("FieldName")), Type.GetType(CStr(col("FieldDataKind"))), CStr(col("FieldExpress")))
-            Else
-                Reportdt.Columns.Add(CStr(col("FieldName")), Type.GetType(CStr(col("FieldDataKind"))))
             End If
         Next
     End Sub
@@ -109,85 +85,15 @@ Public Class frmCheckSelfKc
         Next
     End Sub
 
-    Private Sub ListResult()
-        If Reportdt.Rows.Count <= 0 Then Exit Sub
-        Dim dr As DataRow = Reportdt.NewRow
-        For Each col As DataRow In rptStruDT.Rows
-            If CStr(col("FieldColumnKind")) = "主键列" Then
-                dr(CStr(col("FieldName"))) = "总计"
-            ElseIf CBool(col("FieldPrnFront")) Then
-                dr(CStr(col("FieldName"))) = CDbl(Reportdt.Compute("sum(" & CStr(col("FieldName")) & ")", Nothing))
-            End If
-        Next
-        Reportdt.Rows.Add(dr)
-    End Sub
-
     ''' <summary>The root lists every client's materials, a client its own, a material its moves.</summary>
-    Private Sub btnList_Click()
-        If TreeView1.SelectedNode Is Nothing Then Exit Sub
-        Cursor = Cursors.WaitCursor
-        Select Case TreeView1.SelectedNode.Level
+    Protected Overrides Sub ListNode(ByVal node As TreeNode)
+        Select Case node.Level
             Case 0
                 gClientReport("")
             Case 1
-                gClientReport(TreeView1.SelectedNode.Text)
+                gClientReport(node.Text)
             Case Else
-                gKeyReport(TreeView1.SelectedNode.Parent.Text, TreeView1.SelectedNode.Text)
+                gKeyReport(node.Parent.Text, node.Text)
         End Select
-        ListResult()
-        StatusBarPanel1.Text = "共有 " & Reportdt.Rows.Count & " 条记录！"
-        Cursor = Cursors.Default
-    End Sub
-
-    Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
-        btnList_Click()
-    End Sub
-
-    Private Sub ToolBar1_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick
-        Cursor = Cursors.WaitCursor
-        Select Case CStr(e.Button.Tag)
-            Case "List"
-                btnList_Click()
-            Case "Caption"
-                Dim fStyle As New frmStyle
-                fStyle.struTableName = rptStruTblName
-                If fStyle.ShowDialog = DialogResult.OK Then
-                    ListStructDt = InstanceReadOnlyDt("SELECT * FROM " & rptStruTblName & " ORDER BY FieldID")
-                    SetAllGrdStyleB(0, 0, DataGridView1, ListStructDt)
-                End If
-            Case "Excel"
-                ExportToExcelByDgd2B(DataGridView1)
-            Case "Exit"
-                Me.Close()
-        End Select
-        Cursor = Cursors.Default
-    End Sub
-
-    Private Function PrintStr() As String()
-        Dim txtPrintStr(4) As String
-        txtPrintStr(0) = pDanweiName
-        txtPrintStr(1) = Text
-        If Not TreeView1.SelectedNode Is Nothing Then txtPrintStr(2) = "查询范围：" & TreeView1.SelectedNode.Text
-        txtPrintStr(3) = "截至日期：" & DTPto.Text
-        txtPrintStr(4) = ""
-        Return txtPrintStr
-    End Function
-
-    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
-        rptPrnClass.prnGrd = DataGridView1
-        rptPrnClass.txtPrintStr = PrintStr()
-        rptPrnClass.initPaperHeng = True
-        rptPrnClass.PrnGrdResult()
-    End Sub
-
-    Private Sub mnuPrintView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintView.Click
-        rptPrnClass.prnGrd = DataGridView1
-        rptPrnClass.txtPrintStr = PrintStr()
-        rptPrnClass.initPaperHeng = True
-        rptPrnClass.PrnGrdResultView()
-    End Sub
-
-    Private Sub mnuPrintSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintSet.Click
-        rptPrnClass.ResultPageSet()
     End Sub
 End Class
