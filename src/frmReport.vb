@@ -4,14 +4,10 @@
 ''' columns, its rows (the tree) and the sums that fill them.
 ''' </summary>
 Public Class frmReport
-    Public rptStruTblName As String
     ' Set for the two material reports: the rows are materials, chosen by class in the tree.
     Public isGoodRelReport As Boolean = False
 
-    Dim rptStruDT As New DataTable
-    Dim Reportdt As DataTable
     Dim keyColName As String
-    Dim rptPrnClass As New PrnArcClassB
     ' The archive values of a row: a query by @Key whose columns are named as the report's.
     Dim arcSql As String = ""
     ' The summed columns: the column, its query (by @Key, with {0} for the dates) and what it does
@@ -20,18 +16,6 @@ Public Class frmReport
     Dim sumSqls As New List(Of String)
     Dim sumSigns As New List(Of Integer)
 
-    Private Sub frmReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' rptStruTblName must be set before the form loads.
-        rptStruDT = InstanceReadOnlyDt("SELECT * FROM " & rptStruTblName & " ORDER BY FieldCreateSort")
-        Reportdt = CreateRptTable(rptStruDT)
-        keyColName = RptKeyColumn(rptStruDT)
-        DTPfrom.Value = DateSerial(Year(Today), Month(Today), 1)
-        DTPto.Value = Today
-        SetReportKind()
-        DataGridView1.DataSource = Reportdt
-        SetAllGrdStyleB(0, 0, DataGridView1, rptStruDT)
-    End Sub
-
     Private Sub AddSumCol(ByVal colName As String, ByVal sqlStr As String, ByVal debtSign As Integer)
         sumCols.Add(colName)
         sumSqls.Add(sqlStr)
@@ -39,7 +23,8 @@ Public Class frmReport
     End Sub
 
     ''' <summary>The title, the tree and the queries of the report rptStruTblName names; the debt formulas are Module7's.</summary>
-    Private Sub SetReportKind()
+    Protected Overrides Sub SetReportKind()
+        keyColName = RptKeyColumn(rptStruDT)
         If isGoodRelReport Then
             FillRptTree(TreeView1, "所有材料", "SELECT GoodsSysID, GoodsName FROM GoodsArc_Buy ORDER BY GoodsSysID, GoodsName")
             arcSql = "SELECT GoodsSysID, GoodsMetering, GoodsPrice FROM GoodsArc_Buy WHERE GoodsName=@Key"
@@ -98,7 +83,7 @@ Public Class frmReport
         End Select
     End Sub
 
-    Private Sub btnList_Click()
+    Protected Overrides Sub btnList_Click()
         If TreeView1.SelectedNode Is Nothing Then Exit Sub
         Cursor = Cursors.WaitCursor
         Reportdt.Clear()
@@ -153,47 +138,5 @@ Public Class frmReport
             dr("OutAmount") = atEnd.Rows(i)("GoodsOutAmount") - atStart.Rows(i)("GoodsOutAmount")
             Reportdt.Rows.Add(dr)
         Next
-    End Sub
-
-    Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
-        btnList_Click()
-    End Sub
-
-    Private Sub ToolBar1_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick
-        Select Case CStr(e.Button.Tag)
-            Case "List"
-                btnList_Click()
-            Case "Caption"
-                Dim fStyle As New frmStyle
-                fStyle.struTableName = rptStruTblName
-                If fStyle.ShowDialog = DialogResult.OK Then
-                    ' Only the grid style is reapplied; a changed column set shows when the form is reopened.
-                    rptStruDT = InstanceReadOnlyDt("SELECT * FROM " & rptStruTblName & " ORDER BY FieldCreateSort")
-                    SetAllGrdStyleB(0, 0, DataGridView1, rptStruDT)
-                End If
-            Case "Excel"
-                Cursor = Cursors.WaitCursor
-                ExportToExcelByDgd2B(DataGridView1)
-                Cursor = Cursors.Default
-            Case "Exit"
-                Me.Close()
-        End Select
-    End Sub
-
-    Private Function ScopeText() As String
-        If TreeView1.SelectedNode Is Nothing Then Return ""
-        Return "查询范围：" & TreeView1.SelectedNode.Text
-    End Function
-
-    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
-        PrintRpt(rptPrnClass, DataGridView1, Text, ScopeText(), "日期：" & DTPfrom.Text & " 至 " & DTPto.Text, False)
-    End Sub
-
-    Private Sub mnuPrintView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintView.Click
-        PrintRpt(rptPrnClass, DataGridView1, Text, ScopeText(), "日期：" & DTPfrom.Text & " 至 " & DTPto.Text, True)
-    End Sub
-
-    Private Sub mnuPrintSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintSet.Click
-        rptPrnClass.ResultPageSet()
     End Sub
 End Class

@@ -1,6 +1,74 @@
 ''' <summary>
-''' The window of the period reports frmReport, frmRptDtl and frmRptSaleCost: the toolbar (list,
-''' layout, print, Excel, exit), the tree that chooses what is reported, the period and the grid.
+''' The window of the period reports frmReport, frmRptDtl and frmRptSaleCost: the report of the
+''' structure table rptStruTblName over a period (the month so far when it opens), with a tree of
+''' what it is run for; each report sets its kind and lists the chosen node. Layout, print and Excel.
 ''' </summary>
 Public Class frmRptBase
+    Public rptStruTblName As String
+    Protected rptStruDT As DataTable
+    Protected Reportdt As DataTable
+    ''' <summary>The caption of the tree node in the printed scope.</summary>
+    Protected scopeCaption As String = "查询范围："
+    Private rptPrnClass As New PrnArcClassB
+
+    Private Sub frmRptBase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' rptStruTblName must be set before the form loads.
+        rptStruDT = InstanceReadOnlyDt("SELECT * FROM " & rptStruTblName & " ORDER BY FieldCreateSort")
+        Reportdt = CreateRptTable(rptStruDT)
+        DTPfrom.Value = DateSerial(Year(Today), Month(Today), 1)
+        DTPto.Value = Today
+        SetReportKind()
+        DataGridView1.DataSource = Reportdt
+        SetAllGrdStyleB(0, 0, DataGridView1, rptStruDT)
+    End Sub
+
+    ''' <summary>The report's title, tree and queries.</summary>
+    Protected Overridable Sub SetReportKind()
+    End Sub
+
+    ''' <summary>Lists the report of the chosen node over the period.</summary>
+    Protected Overridable Sub btnList_Click()
+    End Sub
+
+    Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
+        btnList_Click()
+    End Sub
+
+    Private Sub ToolBar1_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick
+        Select Case CStr(e.Button.Tag)
+            Case "List"
+                btnList_Click()
+            Case "Caption"
+                Dim fStyle As New frmStyle
+                fStyle.struTableName = rptStruTblName
+                If fStyle.ShowDialog = DialogResult.OK Then
+                    ' Only the grid style is reapplied; a changed column set shows when the form is reopened.
+                    rptStruDT = InstanceReadOnlyDt("SELECT * FROM " & rptStruTblName & " ORDER BY FieldCreateSort")
+                    SetAllGrdStyleB(0, 0, DataGridView1, rptStruDT)
+                End If
+            Case "Excel"
+                Cursor = Cursors.WaitCursor
+                ExportToExcelByDgd2B(DataGridView1)
+                Cursor = Cursors.Default
+            Case "Exit"
+                Me.Close()
+        End Select
+    End Sub
+
+    Private Function ScopeText() As String
+        If TreeView1.SelectedNode Is Nothing Then Return ""
+        Return scopeCaption & TreeView1.SelectedNode.Text
+    End Function
+
+    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
+        PrintRpt(rptPrnClass, DataGridView1, Text, ScopeText(), "日期：" & DTPfrom.Text & " 至 " & DTPto.Text, False)
+    End Sub
+
+    Private Sub mnuPrintView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintView.Click
+        PrintRpt(rptPrnClass, DataGridView1, Text, ScopeText(), "日期：" & DTPfrom.Text & " 至 " & DTPto.Text, True)
+    End Sub
+
+    Private Sub mnuPrintSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintSet.Click
+        rptPrnClass.ResultPageSet()
+    End Sub
 End Class

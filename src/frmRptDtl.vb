@@ -5,21 +5,9 @@
 ''' the same ledger of a supplier.
 ''' </summary>
 Public Class frmRptDtl
-    Public rptStruTblName As String
-
-    Dim rptStruDT As New DataTable
-    Dim Reportdt As DataTable
-    Dim rptPrnClass As New PrnArcClassB
-
-    Private Sub frmRptDtl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' rptStruTblName must be set before the form loads.
-        rptStruDT = InstanceReadOnlyDt("SELECT * FROM " & rptStruTblName & " ORDER BY FieldCreateSort")
-        Reportdt = CreateRptTable(rptStruDT)
-        DTPfrom.Value = DateSerial(Year(Today), Month(Today), 1)
-        DTPto.Value = Today
+    Protected Overrides Sub SetReportKind()
+        scopeCaption = "单位："
         FillTree()
-        DataGridView1.DataSource = Reportdt
-        SetAllGrdStyleB(0, 0, DataGridView1, rptStruDT)
     End Sub
 
     ''' <summary>The tree whose leaves are the names a ledger is kept for.</summary>
@@ -47,7 +35,7 @@ Public Class frmRptDtl
         Return MayBeNullToDbl(r("AddSum")) - MayBeNullToDbl(r("SubSum")) - MayBeNullToDbl(r("PaySum"))
     End Function
 
-    Private Sub btnList_Click()
+    Protected Overrides Sub btnList_Click()
         Reportdt.Clear()
         Dim node As TreeNode = TreeView1.SelectedNode
         ' A ledger is one name's: a leaf below a root.
@@ -78,46 +66,5 @@ Public Class frmRptDtl
         Reportdt.Rows(Reportdt.Rows.Count - 1)("DebtSum") = debt
         StatusBarPanel1.Text = "共有 " & Reportdt.Rows.Count & " 条记录！"
         Cursor = Cursors.Default
-    End Sub
-
-    Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
-        btnList_Click()
-    End Sub
-
-    Private Sub ToolBar1_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick
-        Select Case CStr(e.Button.Tag)
-            Case "List"
-                btnList_Click()
-            Case "Caption"
-                Dim fStyle As New frmStyle
-                fStyle.struTableName = rptStruTblName
-                If fStyle.ShowDialog = DialogResult.OK Then
-                    rptStruDT = InstanceReadOnlyDt("SELECT * FROM " & rptStruTblName & " ORDER BY FieldCreateSort")
-                    SetAllGrdStyleB(0, 0, DataGridView1, rptStruDT)
-                End If
-            Case "Excel"
-                Cursor = Cursors.WaitCursor
-                ExportToExcelByDgd2B(DataGridView1)
-                Cursor = Cursors.Default
-            Case "Exit"
-                Me.Close()
-        End Select
-    End Sub
-
-    Private Function ScopeText() As String
-        If TreeView1.SelectedNode Is Nothing Then Return ""
-        Return "单位：" & TreeView1.SelectedNode.Text
-    End Function
-
-    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
-        PrintRpt(rptPrnClass, DataGridView1, Text, ScopeText(), "日期：" & DTPfrom.Text & " 至 " & DTPto.Text, False)
-    End Sub
-
-    Private Sub mnuPrintView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintView.Click
-        PrintRpt(rptPrnClass, DataGridView1, Text, ScopeText(), "日期：" & DTPfrom.Text & " 至 " & DTPto.Text, True)
-    End Sub
-
-    Private Sub mnuPrintSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintSet.Click
-        rptPrnClass.ResultPageSet()
     End Sub
 End Class

@@ -4,11 +4,6 @@
 ''' them (表达式列 of Stru_RptDtl_SaleCost).
 ''' </summary>
 Public Class frmRptSaleCost
-    Public rptStruTblName As String
-
-    Dim rptStruDT As New DataTable
-    Dim Reportdt As DataTable
-    Dim rptPrnClass As New PrnArcClassB
     ' Each cost column and a query of it by the order number @Key; a column named twice adds both.
     ReadOnly costCols() As String = {"MaterialSum", "WjgSum", "WjgSum", "YqSum", "ShejiSum", "WageSum"}
     ReadOnly costSqls() As String = {
@@ -19,18 +14,11 @@ Public Class frmRptSaleCost
         "SELECT sum(Idt_Sheji_Dtl.UnitSum) FROM Idt_Sheji_Dtl INNER JOIN Idt_Sheji ON Idt_Sheji_Dtl.SelfNumber=Idt_Sheji.SelfNumber WHERE IndentNumber=@Key",
         "SELECT sum(WorkSum) FROM DayReport_Wage WHERE IndentNumber=@Key"}
 
-    Private Sub frmRptSaleCost_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' rptStruTblName must be set before the form loads.
-        rptStruDT = InstanceReadOnlyDt("SELECT * FROM " & rptStruTblName & " ORDER BY FieldCreateSort")
-        Reportdt = CreateRptTable(rptStruDT)
-        DTPfrom.Value = DateSerial(Year(Today), Month(Today), 1)
-        DTPto.Value = Today
+    Protected Overrides Sub SetReportKind()
         FillRptClientTree(TreeView1)
-        DataGridView1.DataSource = Reportdt
-        SetAllGrdStyleB(0, 0, DataGridView1, rptStruDT)
     End Sub
 
-    Private Sub btnList_Click()
+    Protected Overrides Sub btnList_Click()
         If TreeView1.SelectedNode Is Nothing Then Exit Sub
         Cursor = Cursors.WaitCursor
         Reportdt.Clear()
@@ -49,46 +37,5 @@ Public Class frmRptSaleCost
         AddRptTotalRow(Reportdt, rptStruDT)
         StatusBarPanel1.Text = "共有 " & Reportdt.Rows.Count & " 条记录！"
         Cursor = Cursors.Default
-    End Sub
-
-    Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
-        btnList_Click()
-    End Sub
-
-    Private Sub ToolBar1_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick
-        Select Case CStr(e.Button.Tag)
-            Case "List"
-                btnList_Click()
-            Case "Caption"
-                Dim fStyle As New frmStyle
-                fStyle.struTableName = rptStruTblName
-                If fStyle.ShowDialog = DialogResult.OK Then
-                    rptStruDT = InstanceReadOnlyDt("SELECT * FROM " & rptStruTblName & " ORDER BY FieldCreateSort")
-                    SetAllGrdStyleB(0, 0, DataGridView1, rptStruDT)
-                End If
-            Case "Excel"
-                Cursor = Cursors.WaitCursor
-                ExportToExcelByDgd2B(DataGridView1)
-                Cursor = Cursors.Default
-            Case "Exit"
-                Me.Close()
-        End Select
-    End Sub
-
-    Private Function ScopeText() As String
-        If TreeView1.SelectedNode Is Nothing Then Return ""
-        Return "查询范围：" & TreeView1.SelectedNode.Text
-    End Function
-
-    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
-        PrintRpt(rptPrnClass, DataGridView1, Text, ScopeText(), "日期：" & DTPfrom.Text & " 至 " & DTPto.Text, False)
-    End Sub
-
-    Private Sub mnuPrintView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintView.Click
-        PrintRpt(rptPrnClass, DataGridView1, Text, ScopeText(), "日期：" & DTPfrom.Text & " 至 " & DTPto.Text, True)
-    End Sub
-
-    Private Sub mnuPrintSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintSet.Click
-        rptPrnClass.ResultPageSet()
     End Sub
 End Class
