@@ -124,10 +124,6 @@ Public Class frmFindToChk
                 End If
                 order = curOrder()
                 If order Is Nothing Then Exit Select
-                If CBool(order("IdtChecked")) Then
-                    MsgBox("该定单已经审核！", MsgBoxStyle.Exclamation, "提示")
-                    Exit Select
-                End If
                 Dim fr As New frmTypeINHt
                 fr.tableIdtName = tableIdtName
                 fr.isNewAdd = False
@@ -153,10 +149,6 @@ Public Class frmFindToChk
                 End If
                 order = curOrder()
                 If order Is Nothing Then Exit Select
-                If curIssaleIdt AndAlso CBool(order("IdtChecked")) Then
-                    MsgBox("该定单已经审核，不能修改！", MsgBoxStyle.Exclamation, "提示")
-                    Exit Select
-                End If
                 openOrder(CStr(order("SelfNumber")), False)
             Case "List"
                 refList()

@@ -122,18 +122,15 @@ Public Class OrderTests
                                                             End Sub)
                                 ClickTool(w.ToolBar1, "Chk")
                             Next
-                            Pick(w.DataGridView1, "SelfNumber", "DD2024060001")
-                            ClickTool(w.ToolBar1, "Chk")
                         End Sub)
-        Assert.Equal({"您没有此操作权限！", "已执行操作！", "不能由自己审核或者您没有审核权限！", "该定单已经审核！"}, Modal.Messages)
+        Assert.Equal({"您没有此操作权限！", "已执行操作！", "不能由自己审核或者您没有审核权限！"}, Modal.Messages)
         Assert.Equal(New Object() {True, "admin", Today}, Header("IdtChecked, CheckPerson, IdtChkTime", "DD2024060001").Select(Function(v) If(TypeOf v Is Date, CDate(v).Date, v)))
         Assert.Equal(New Object() {False, DBNull.Value}, Header("IdtChecked, CheckPerson", "DD2024060002"))
     End Sub
 
     <Fact>
-    Public Sub ALookCannotSaveAModifySavesAndAnApprovedOrderStaysAsItIs()
+    Public Sub ALookCannotSaveAndAModifySaves()
         Order("DD2024060003", "admin")
-        Order("DD2024060004", "admin", checked:=True)
         Dim lookState As Boolean() = Nothing
         OrderList(True, Sub(w)
                             Pick(w.DataGridView1, "SelfNumber", "DD2024060003")
@@ -151,13 +148,10 @@ Public Class OrderTests
                                                             ClickTool(h.ToolBar1, "Exit")
                                                         End Sub)
                             ClickTool(w.ToolBar1, "Modify")
-                            Pick(w.DataGridView1, "SelfNumber", "DD2024060004")
-                            ClickTool(w.ToolBar1, "Modify")
                         End Sub)
         Assert.Equal({False, False}, lookState)
-        Assert.Equal({"确实保存吗？", "保存完毕！", "该定单已经审核，不能修改！"}, Modal.Messages)
+        Assert.Equal({"确实保存吗？", "保存完毕！"}, Modal.Messages)
         Assert.Equal(New Object() {"再版画册", "  [最后修改：]admin", 5000.0}, Header("GoodsName, GoodsMemo1, GoodsSum", "DD2024060003"))
-        Assert.Equal("产品画册", Header("GoodsName", "DD2024060004")(0))
     End Sub
 
     <Fact>
