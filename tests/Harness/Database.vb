@@ -13,12 +13,17 @@ Public Class DatabaseFixture
     Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "jalriMex-" & Guid.NewGuid().ToString("N"))
 
     Public Sub New()
+        Me.New(0)
+    End Sub
+
+    ''' <summary>The stand-in on this port (0: a free one).</summary>
+    Friend Sub New(port As Integer)
         Dim root = AppDomain.CurrentDomain.BaseDirectory
         While Not Directory.Exists(Path.Combine(root, "stubs"))
             root = Path.GetDirectoryName(root.TrimEnd(Path.DirectorySeparatorChar))
         End While
-        Dim start As New ProcessStartInfo("dotnet", String.Format("""{0}"" --port 0 --data ""{1}"" --login ""sa:<password>"" --create ""{2}={3}""",
-            Path.Combine(root, "stubs", "SqlServer", "bin", "Release", "net10.0", "SqlServer.dll"), folder, DatabaseName, Path.Combine(root, "src", "Database"))) With {
+        Dim start As New ProcessStartInfo("dotnet", String.Format("""{0}"" --port {4} --data ""{1}"" --login ""sa:<password>"" --create ""{2}={3}""",
+            Path.Combine(root, "stubs", "SqlServer", "bin", "Release", "net10.0", "SqlServer.dll"), folder, DatabaseName, Path.Combine(root, "src", "Database"), port)) With {
             .UseShellExecute = False, .RedirectStandardOutput = True}
         server = Process.Start(start)
         Dim line = server.StandardOutput.ReadLine()
