@@ -209,6 +209,40 @@ Public Class MainTests
         Next
         Assert.Equal({"请退出所有其他客户端，并且此操作可能需要几分钟，确实进行吗？", "清理完毕！"}, Modal.Messages.Skip(1))
     End Sub
+    ''' <summary>The command lines of the running processes that contain text, by process id.</summary>
+    Private Shared Function Running(text As String) As Dictionary(Of Integer, String)
+        Dim found As New Dictionary(Of Integer, String)
+        For Each d In Directory.GetDirectories("/proc").Where(Function(p) Path.GetFileName(p).All(AddressOf Char.IsDigit))
+            Try
+                Dim line = File.ReadAllText(Path.Combine(d, "cmdline")).Replace(ChrW(0), " ")
+                If line.Contains(text) Then found.Add(CInt(Path.GetFileName(d)), line)
+            Catch ex As IOException
+            End Try
+        Next
+        Return found
+    End Function
+
+    <Fact>
+    Public Sub HelpOpensTheHelpFileAndTheSmsPlatformStarts()
+        Dim main As New frmMain
+        For Each handler In {"MsMenuI71_Click", "MsMenuIM10_Click"}
+            GetType(frmMain).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, {main, EventArgs.Empty})
+        Next
+        main.Dispose()
+        Dim help As Dictionary(Of Integer, String) = Nothing, sms As Dictionary(Of Integer, String) = Nothing
+        For i = 1 To 100
+            help = Running("hh.exe")
+            sms = Running("WypdsTools.exe")
+            If help.Count > 0 And sms.Count > 0 Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        For Each id In help.Keys.Concat(sms.Keys)
+            Process.GetProcessById(id).Kill()
+        Next
+        Assert.EndsWith("JPE3Help.chm ", help.Values.Single())
+        Assert.Single(sms)
+        Assert.Empty(Modal.Messages)
+    End Sub
 End Class
 
 ''' <summary>The start as ./start runs it: the SQL Server stand-in on port 1433, and the program under Mono from its folder.</summary>
