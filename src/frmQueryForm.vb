@@ -6,6 +6,7 @@ Imports System.Data.SqlClient
 ''' (layouts Stru_T and Stru_T_Dtl); the vouchers (isPayIdt) and the daily report have no detail and
 ''' give one row each (layout Stru_T). The last row totals the columns whose layout row has
 ''' FieldPrnFront set; a double-click opens the document read-only where its window offers that.
+''' frmQueryGdData shows the lines of one of an order's detail tables in the same way.
 ''' </summary>
 Public Class frmQueryForm
     Public tableIdtName As String
@@ -15,6 +16,9 @@ Public Class frmQueryForm
     Private totalRow As DataRow
     Private struDt, struDtlDt As DataTable
     Private rptPrnClass As New PrnArcClassB
+    ' The detail table (tableIdtName & "_Dtl" unless set) and how its lines join their headers.
+    Protected dtlTableName As String
+    Protected dtlJoin As String = "LEFT JOIN"
 
     Private Sub frmQueryForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim cmd As New SqlCommand("SELECT TableCaption FROM _AllTables WHERE TableEnName=@TableEnName", New SqlConnection(PubConnString))
@@ -38,8 +42,9 @@ Public Class frmQueryForm
 
     ''' <summary>The layouts; a table with no detail table has no detail layout either.</summary>
     Private Sub ReadStru()
+        If dtlTableName Is Nothing Then dtlTableName = tableIdtName & "_Dtl"
         struDt = InstanceReadOnlyDt("SELECT * FROM Stru_" & tableIdtName & " ORDER BY FieldID")
-        If Not isPayIdt Then struDtlDt = InstanceReadOnlyDt("SELECT * FROM Stru_" & tableIdtName & "_Dtl ORDER BY FieldID")
+        If Not isPayIdt Then struDtlDt = InstanceReadOnlyDt("SELECT * FROM Stru_" & dtlTableName & " ORDER BY FieldID")
     End Sub
 
     Private Sub SetGrdStyle()
@@ -62,7 +67,7 @@ Public Class frmQueryForm
             For Each r As DataRow In struDtlDt.Rows
                 If struDt.Select("FieldName='" & CStr(r("FieldName")) & "'").Length = 0 Then sql &= ", d." & CStr(r("FieldName"))
             Next
-            sql &= " FROM " & tableIdtName & " h LEFT JOIN " & tableIdtName & "_Dtl d ON h.SelfNumber=d.SelfNumber" &
+            sql &= " FROM " & tableIdtName & " h " & dtlJoin & " " & dtlTableName & " d ON h.SelfNumber=d.SelfNumber" &
                    " WHERE h.BillDate>=@DateFrom AND h.BillDate<@DateTo ORDER BY h.SelfNumber, d.Sys_RecordNo"
         End If
         Dim da As New SqlDataAdapter(sql, PubConnString)
@@ -106,6 +111,14 @@ Public Class frmQueryForm
             fPay.modifySelfNumber = CStr(curRow("SelfNumber"))
             fPay.onlyLook = True
             fPay.ShowDialog()
+        ElseIf tableIdtName = "Idt_SaleIndent" Then
+            ' The lines of an order (frmQueryGdData): its work order.
+            Dim fPro As New frmTypeINPro
+            fPro.tableIdtName = tableIdtName
+            fPro.isNewAdd = False
+            fPro.modifySelfNumber = CStr(curRow("SelfNumber"))
+            fPro.onlyLook = True
+            fPro.ShowDialog()
         ElseIf Not struDtlDt Is Nothing Then
             Dim fIdt As New frmTypeINx
             fIdt.tableIdtName = tableIdtName
@@ -148,7 +161,7 @@ Public Class frmQueryForm
     End Sub
 
     Private Sub MenuCptXi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuCptXi.Click
-        SetLayout("Stru_" & tableIdtName & "_Dtl")
+        SetLayout("Stru_" & dtlTableName)
     End Sub
 
     Private Sub DataGridView1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView1.CellDoubleClick

@@ -205,7 +205,7 @@ CREATE TABLE Idt_SaleIndent (SelfNumber nvarchar(30) NOT NULL, CalcNumber nvarch
  GoodsOutAmount float, IdtChecked bit NOT NULL DEFAULT 0, IdtIsJiaJi bit NOT NULL DEFAULT 0, IdtIsJIaYin bit NOT NULL DEFAULT 0, IdtNeedHeBan bit NOT NULL DEFAULT 0,
  IdtAllFw bit NOT NULL DEFAULT 0, IdtKdEnd bit NOT NULL DEFAULT 0, IdtKcgdEnd bit NOT NULL DEFAULT 0, IdtLlEnd bit NOT NULL DEFAULT 0, IdtFwKd bit NOT NULL DEFAULT 0,
  IdtKdsjEnd bit NOT NULL DEFAULT 0, IdtKscEnd bit NOT NULL DEFAULT 0, IdtJiaoHuoEnd bit NOT NULL DEFAULT 0, idtJZFinish bit NOT NULL DEFAULT 0,
- IsSelect bit NOT NULL DEFAULT 0, CONSTRAINT PK_Idt_SaleIndent PRIMARY KEY (SelfNumber))
+ IsSelect bit NOT NULL DEFAULT 0, IdtJdMark nvarchar(50), IdtJdPerson nvarchar(50), IdtJdTime datetime, CONSTRAINT PK_Idt_SaleIndent PRIMARY KEY (SelfNumber))
 GO
 CREATE TABLE Idt_SaleIndent_PaperDtl (Sys_RecordNo int NOT NULL, SelfNumber nvarchar(30), IsSelect bit NOT NULL DEFAULT 0, UnitBillDate datetime, UnitName nvarchar(50),
  GoodsTopID nvarchar(50), UnitPaperName nvarchar(100), UnitIniSize int, UnitPaperSizeX float, UnitPaperSizeY float, UnitPaperWeight float, UnitPaperPriceD float,
@@ -1023,4 +1023,49 @@ CREATE TABLE Stru_Rpt_Saleidt_Client (FieldID int NOT NULL, FieldName nvarchar(5
  FieldEnable bit NOT NULL DEFAULT 1, FieldWhatPart nvarchar(50), FieldSourceFieldName nvarchar(50), FieldSourceTableName nvarchar(50), FieldExpress nvarchar(255),
  FieldDataKind nvarchar(50), FieldCreateSort int NOT NULL DEFAULT 0, FieldPrnFront bit NOT NULL DEFAULT 0,
  CONSTRAINT PK_Stru_Rpt_Saleidt_Client PRIMARY KEY (FieldID))
+GO
+-- The order statistics and production reports (frmSaleIdtTj, frmSaleDtlTj, frmQueryJitaiTime, frmGdJdque)
+CREATE TABLE Stru_Rpt_SaleIdtTj (FieldID int NOT NULL, FieldName nvarchar(50), FieldCaption nvarchar(50), FieldColumnKind nvarchar(20) NOT NULL, FieldDefault nvarchar(100),
+ FieldVisible bit NOT NULL DEFAULT 1, FieldVisibleL1 bit NOT NULL DEFAULT 1, FieldVisibleL2 bit NOT NULL DEFAULT 1, FieldVisibleL3 bit NOT NULL DEFAULT 1,
+ FieldVisibleL4 bit NOT NULL DEFAULT 1, FieldVisibleL5 bit NOT NULL DEFAULT 1, FieldVisibleL6 bit NOT NULL DEFAULT 1, FieldVisibleL7 bit NOT NULL DEFAULT 1,
+ FieldWidth int NOT NULL DEFAULT 80, FieldWidthL1 int NOT NULL DEFAULT 80, FieldWidthL2 int NOT NULL DEFAULT 80, FieldWidthL3 int NOT NULL DEFAULT 80,
+ FieldWidthL4 int NOT NULL DEFAULT 80, FieldWidthL5 int NOT NULL DEFAULT 80, FieldWidthL6 int NOT NULL DEFAULT 80, FieldWidthL7 int NOT NULL DEFAULT 80,
+ FieldAlignment int NOT NULL DEFAULT 0, FieldFormatString nvarchar(20), FieldAllowModify bit NOT NULL DEFAULT 0, FieldAllowModifyL1 bit NOT NULL DEFAULT 0,
+ FieldAllowModifyL2 bit NOT NULL DEFAULT 0, FieldAllowModifyL3 bit NOT NULL DEFAULT 0, FieldAllowModifyL4 bit NOT NULL DEFAULT 0, FieldAllowModifyL5 bit NOT NULL DEFAULT 0,
+ FieldEnable bit NOT NULL DEFAULT 1, FieldWhatPart nvarchar(50), FieldSourceFieldName nvarchar(50), FieldSourceTableName nvarchar(50), FieldExpress nvarchar(255),
+ FieldDataKind nvarchar(50), FieldCreateSort int NOT NULL DEFAULT 0, FieldPrnFront bit NOT NULL DEFAULT 0,
+ CONSTRAINT PK_Stru_Rpt_SaleIdtTj PRIMARY KEY (FieldID))
+GO
+CREATE TABLE Stru_Rpt_SaleDtlTj (FieldID int NOT NULL, FieldName nvarchar(50), FieldCaption nvarchar(50), FieldColumnKind nvarchar(20) NOT NULL, FieldDefault nvarchar(100),
+ FieldVisible bit NOT NULL DEFAULT 1, FieldVisibleL1 bit NOT NULL DEFAULT 1, FieldVisibleL2 bit NOT NULL DEFAULT 1, FieldVisibleL3 bit NOT NULL DEFAULT 1,
+ FieldVisibleL4 bit NOT NULL DEFAULT 1, FieldVisibleL5 bit NOT NULL DEFAULT 1, FieldVisibleL6 bit NOT NULL DEFAULT 1, FieldVisibleL7 bit NOT NULL DEFAULT 1,
+ FieldWidth int NOT NULL DEFAULT 80, FieldWidthL1 int NOT NULL DEFAULT 80, FieldWidthL2 int NOT NULL DEFAULT 80, FieldWidthL3 int NOT NULL DEFAULT 80,
+ FieldWidthL4 int NOT NULL DEFAULT 80, FieldWidthL5 int NOT NULL DEFAULT 80, FieldWidthL6 int NOT NULL DEFAULT 80, FieldWidthL7 int NOT NULL DEFAULT 80,
+ FieldAlignment int NOT NULL DEFAULT 0, FieldFormatString nvarchar(20), FieldAllowModify bit NOT NULL DEFAULT 0, FieldAllowModifyL1 bit NOT NULL DEFAULT 0,
+ FieldAllowModifyL2 bit NOT NULL DEFAULT 0, FieldAllowModifyL3 bit NOT NULL DEFAULT 0, FieldAllowModifyL4 bit NOT NULL DEFAULT 0, FieldAllowModifyL5 bit NOT NULL DEFAULT 0,
+ FieldEnable bit NOT NULL DEFAULT 1, FieldWhatPart nvarchar(50), FieldSourceFieldName nvarchar(50), FieldSourceTableName nvarchar(50), FieldExpress nvarchar(255),
+ FieldDataKind nvarchar(50), FieldCreateSort int NOT NULL DEFAULT 0, FieldPrnFront bit NOT NULL DEFAULT 0,
+ CONSTRAINT PK_Stru_Rpt_SaleDtlTj PRIMARY KEY (FieldID))
+GO
+CREATE TABLE Stru_Rpt_JitaiTime (FieldID int NOT NULL, FieldName nvarchar(50), FieldCaption nvarchar(50), FieldColumnKind nvarchar(20) NOT NULL, FieldDefault nvarchar(100),
+ FieldVisible bit NOT NULL DEFAULT 1, FieldVisibleL1 bit NOT NULL DEFAULT 1, FieldVisibleL2 bit NOT NULL DEFAULT 1, FieldVisibleL3 bit NOT NULL DEFAULT 1,
+ FieldVisibleL4 bit NOT NULL DEFAULT 1, FieldVisibleL5 bit NOT NULL DEFAULT 1, FieldVisibleL6 bit NOT NULL DEFAULT 1, FieldVisibleL7 bit NOT NULL DEFAULT 1,
+ FieldWidth int NOT NULL DEFAULT 80, FieldWidthL1 int NOT NULL DEFAULT 80, FieldWidthL2 int NOT NULL DEFAULT 80, FieldWidthL3 int NOT NULL DEFAULT 80,
+ FieldWidthL4 int NOT NULL DEFAULT 80, FieldWidthL5 int NOT NULL DEFAULT 80, FieldWidthL6 int NOT NULL DEFAULT 80, FieldWidthL7 int NOT NULL DEFAULT 80,
+ FieldAlignment int NOT NULL DEFAULT 0, FieldFormatString nvarchar(20), FieldAllowModify bit NOT NULL DEFAULT 0, FieldAllowModifyL1 bit NOT NULL DEFAULT 0,
+ FieldAllowModifyL2 bit NOT NULL DEFAULT 0, FieldAllowModifyL3 bit NOT NULL DEFAULT 0, FieldAllowModifyL4 bit NOT NULL DEFAULT 0, FieldAllowModifyL5 bit NOT NULL DEFAULT 0,
+ FieldEnable bit NOT NULL DEFAULT 1, FieldWhatPart nvarchar(50), FieldSourceFieldName nvarchar(50), FieldSourceTableName nvarchar(50), FieldExpress nvarchar(255),
+ FieldDataKind nvarchar(50), FieldCreateSort int NOT NULL DEFAULT 0, FieldPrnFront bit NOT NULL DEFAULT 0,
+ CONSTRAINT PK_Stru_Rpt_JitaiTime PRIMARY KEY (FieldID))
+GO
+CREATE TABLE Stru_Rpt_GdJd (FieldID int NOT NULL, FieldName nvarchar(50), FieldCaption nvarchar(50), FieldColumnKind nvarchar(20) NOT NULL, FieldDefault nvarchar(100),
+ FieldVisible bit NOT NULL DEFAULT 1, FieldVisibleL1 bit NOT NULL DEFAULT 1, FieldVisibleL2 bit NOT NULL DEFAULT 1, FieldVisibleL3 bit NOT NULL DEFAULT 1,
+ FieldVisibleL4 bit NOT NULL DEFAULT 1, FieldVisibleL5 bit NOT NULL DEFAULT 1, FieldVisibleL6 bit NOT NULL DEFAULT 1, FieldVisibleL7 bit NOT NULL DEFAULT 1,
+ FieldWidth int NOT NULL DEFAULT 80, FieldWidthL1 int NOT NULL DEFAULT 80, FieldWidthL2 int NOT NULL DEFAULT 80, FieldWidthL3 int NOT NULL DEFAULT 80,
+ FieldWidthL4 int NOT NULL DEFAULT 80, FieldWidthL5 int NOT NULL DEFAULT 80, FieldWidthL6 int NOT NULL DEFAULT 80, FieldWidthL7 int NOT NULL DEFAULT 80,
+ FieldAlignment int NOT NULL DEFAULT 0, FieldFormatString nvarchar(20), FieldAllowModify bit NOT NULL DEFAULT 0, FieldAllowModifyL1 bit NOT NULL DEFAULT 0,
+ FieldAllowModifyL2 bit NOT NULL DEFAULT 0, FieldAllowModifyL3 bit NOT NULL DEFAULT 0, FieldAllowModifyL4 bit NOT NULL DEFAULT 0, FieldAllowModifyL5 bit NOT NULL DEFAULT 0,
+ FieldEnable bit NOT NULL DEFAULT 1, FieldWhatPart nvarchar(50), FieldSourceFieldName nvarchar(50), FieldSourceTableName nvarchar(50), FieldExpress nvarchar(255),
+ FieldDataKind nvarchar(50), FieldCreateSort int NOT NULL DEFAULT 0, FieldPrnFront bit NOT NULL DEFAULT 0,
+ CONSTRAINT PK_Stru_Rpt_GdJd PRIMARY KEY (FieldID))
 GO

@@ -1,0 +1,45 @@
+''' <summary>
+''' 定单明细统计报表: each order placed in the range by the clients of the chosen node against what
+''' its lines add up to by class (paper and printing, pre-press, post-press, other), their total
+''' (a 表达式列 of Stru_Rpt_SaleDtlTj) beside the order's amount, and the 总计 row.
+''' </summary>
+Public Class frmSaleDtlTj
+    ' Each class column and the sum of its lines for the order @Key.
+    ReadOnly dtlCols() As String = {"PaperSum", "YsSum", "YqSum", "YhSum", "OtherSum"}
+    ReadOnly dtlSqls() As String = {
+        "SELECT sum(UnitPaperSum) FROM Idt_SaleIndent_PaperDtl WHERE SelfNumber=@Key",
+        "SELECT sum(UnitSum) FROM Idt_SaleIndent_PaperDtl WHERE SelfNumber=@Key",
+        "SELECT sum(UnitSum) FROM Idt_SaleIndent_YqDtl WHERE SelfNumber=@Key",
+        "SELECT sum(UnitSum) FROM Idt_SaleIndent_YhDtl WHERE SelfNumber=@Key",
+        "SELECT sum(UnitSum) FROM Idt_SaleIndent_OtherDtl WHERE SelfNumber=@Key"}
+
+    Public Sub New()
+        InitializeComponent()
+        rptStruTblName = "Stru_Rpt_SaleDtlTj"
+    End Sub
+
+    Protected Overrides Sub SetReportKind()
+        FillRptClientTree(TreeView1)
+    End Sub
+
+    Protected Overrides Sub btnList_Click()
+        If TreeView1.SelectedNode Is Nothing Then Exit Sub
+        Cursor = Cursors.WaitCursor
+        Reportdt.Clear()
+        Dim dateFrom As Date = DTPfrom.Value.Date
+        Dim dateTo As Date = DTPto.Value.Date.AddDays(1)
+        For Each client As String In RptNodeKeys(TreeView1.SelectedNode)
+            For Each r As DataRow In RptRows("SELECT SelfNumber, BillDate, ClientName, GoodsName, GoodsAmount, GoodsSum FROM Idt_SaleIndent WHERE ClientName=@Key" & RptInRange & " ORDER BY BillDate, SelfNumber", client, dateFrom, dateTo).Rows
+                Dim dr As DataRow = Reportdt.NewRow
+                CopyRptValues(r, dr)
+                For i As Integer = 0 To dtlCols.Length - 1
+                    dr(dtlCols(i)) = RptSum(dtlSqls(i), CStr(r("SelfNumber")), dateFrom, dateTo)
+                Next
+                Reportdt.Rows.Add(dr)
+            Next
+        Next
+        AddRptTotalRow(Reportdt, rptStruDT)
+        StatusBarPanel1.Text = "共有 " & Reportdt.Rows.Count & " 条记录！"
+        Cursor = Cursors.Default
+    End Sub
+End Class
