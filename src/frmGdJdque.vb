@@ -6,8 +6,8 @@
 ''' printing). What is left is a 表达式列 of Stru_Rpt_GdJd. Read-only.
 ''' </summary>
 Public Class frmGdJdque
-    ' One part of the steps query: the class, its order within an order, the table, the process and
-    ' the quantity of its lines.
+    ' One part of the steps query: the class, its place among an order's steps, the line table, and the
+    ' process, quantity and schedule date of its lines.
     Private Shared Function StepSql(ByVal kind As String, ByVal stepNo As Integer, ByVal dtlTable As String, ByVal stepName As String, ByVal amount As String, ByVal billDate As String) As String
         Dim groupBy As String = " GROUP BY h.SelfNumber, h.ClientName, h.GoodsName, h.GoodsComDate"
         If stepName.StartsWith("d.") Then groupBy &= ", " & stepName
