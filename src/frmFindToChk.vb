@@ -188,27 +188,10 @@ Public Class frmFindToChk
     End Sub
 
 #Region "打印"
-    Private Function printStrings() As String()
-        Dim tStr(4) As String
-        tStr(0) = pDanweiName
-        tStr(1) = Me.Text
-        If Not TreeView1.SelectedNode Is Nothing Then tStr(2) = "查询范围：" & TreeView1.SelectedNode.Text
-        tStr(3) = "日期：" & DTPfrom.Text & " 至 " & DTPto.Text
-        Return tStr
-    End Function
-
-    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
-        rptPrnClass.prnGrd = DataGridView1
-        rptPrnClass.txtPrintStr = printStrings()
-        rptPrnClass.initPaperHeng = True
-        rptPrnClass.PrnGrdResult()
-    End Sub
-
-    Private Sub mnuPrintView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintView.Click
-        rptPrnClass.prnGrd = DataGridView1
-        rptPrnClass.txtPrintStr = printStrings()
-        rptPrnClass.initPaperHeng = True
-        rptPrnClass.PrnGrdResultView()
+    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click, mnuPrintView.Click
+        Dim scope As String = ""
+        If Not TreeView1.SelectedNode Is Nothing Then scope = "查询范围：" & TreeView1.SelectedNode.Text
+        PrintRpt(rptPrnClass, DataGridView1, Text, scope, "日期：" & DTPfrom.Text & " 至 " & DTPto.Text, sender Is mnuPrintView)
     End Sub
 
     Private Sub mnuPrintSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintSet.Click

@@ -64,28 +64,10 @@ Public Class frmKcBase
         Cursor = Cursors.Default
     End Sub
 
-    Private Function PrintStr() As String()
-        Dim txtPrintStr(4) As String
-        txtPrintStr(0) = pDanweiName
-        txtPrintStr(1) = Text
-        If Not TreeView1.SelectedNode Is Nothing Then txtPrintStr(2) = "查询范围：" & TreeView1.SelectedNode.Text
-        txtPrintStr(3) = "截至日期：" & DTPto.Text
-        txtPrintStr(4) = ""
-        Return txtPrintStr
-    End Function
-
-    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
-        rptPrnClass.prnGrd = DataGridView1
-        rptPrnClass.txtPrintStr = PrintStr()
-        rptPrnClass.initPaperHeng = True
-        rptPrnClass.PrnGrdResult()
-    End Sub
-
-    Private Sub mnuPrintView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintView.Click
-        rptPrnClass.prnGrd = DataGridView1
-        rptPrnClass.txtPrintStr = PrintStr()
-        rptPrnClass.initPaperHeng = True
-        rptPrnClass.PrnGrdResultView()
+    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click, mnuPrintView.Click
+        Dim scope As String = ""
+        If Not TreeView1.SelectedNode Is Nothing Then scope = "查询范围：" & TreeView1.SelectedNode.Text
+        PrintRpt(rptPrnClass, DataGridView1, Text, scope, "截至日期：" & DTPto.Text, sender Is mnuPrintView)
     End Sub
 
     Private Sub mnuPrintSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintSet.Click
