@@ -95,6 +95,7 @@ Public Class CbxDataGridView
     Private Sub Usecbx_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Usecbx.SelectedIndexChanged
         If Not UserDGView.CurrentCell Is Nothing Then
             UserDGView.CurrentCell.Value = Usecbx.Text
+            UserDGView.RefreshEdit()
         End If
     End Sub
     Private Sub Usecbx_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Usecbx.Validating
@@ -103,6 +104,7 @@ Public Class CbxDataGridView
         If Usecbx.Visible AndAlso Not UserDGView.CurrentCell Is Nothing Then
             ' This also catches typed text that never changed the selected index.
             UserDGView.CurrentCell.Value = Usecbx.Text
+            UserDGView.RefreshEdit()
         End If
     End Sub
     ''' <summary>

@@ -99,6 +99,11 @@ Public Class frmProduceBase
         If Not CanSave() Then Exit Sub
         CbxDataGridView1.UserDGView.EndEdit()
         BindingContext(listDt).EndCurrentEdit()
+        ' A line whose values did not change (an edit Mono's grid held open, then ended, leaving an
+        ' empty cell empty) is no change.
+        For Each r As DataRow In listDt.Rows
+            If r.RowState = DataRowState.Modified AndAlso listDt.Columns.Cast(Of DataColumn)().All(Function(c) Convert.ToString(r(c, DataRowVersion.Original)) = Convert.ToString(r(c))) Then r.AcceptChanges()
+        Next
         If listDt.GetChanges() Is Nothing Then
             MsgBox("没有需要保存的修改！", MsgBoxStyle.Exclamation, "提示")
             Exit Sub

@@ -584,7 +584,8 @@ Part_Exit:
             End If
 
             ' The approval fields are written to the header row and saved through the same
-            ' transaction as a normal save.
+            ' transaction as a normal save, once the edit a bound box left open has ended.
+            EndCurrentEditB(IndentIdtPubBmb)
             tblTemp.Rows(0)("IdtChecked") = True
             tblTemp.Rows(0)("CheckPerson") = CurrentUserName
             tblTemp.Rows(0)("IdtChkTime") = Now()

@@ -160,9 +160,6 @@ Public Class frmTypeINPro
             End If
             chkAutoZs.Checked = False
         End If
-        ' This raises SelectedIndexChanged and styles the grids. It must come after
-        ' FillAndBandTable has bound them.
-        comDisLx.SelectedIndex = 1 ' 默认工单模式
         '-------------------------------------------------
         BindingPubControls()
         '--------------------------------
@@ -175,6 +172,10 @@ Public Class frmTypeINPro
         yqDgv = CbxDataGridView2.UserDGView
         yhDgv = CbxDataGridView3.UserDGView
         Panel1.Visible = True
+        ' This raises SelectedIndexChanged and styles the grids. It must come after
+        ' FillAndBandTable has bound them and Panel1 has shown them: Mono's grids bind again,
+        ' and lose their styles, when they are first shown.
+        comDisLx.SelectedIndex = 1 ' 默认工单模式
         '----------------------------------------------------------------------------
         If isNewAdd = True Then
             importDD()
@@ -999,10 +1000,9 @@ Public Class frmTypeINPro
                 If CbxDataGridView1.UserDGView.CurrentRow Is Nothing Then
                 Else
                     Try
-                        ' Removing through the grid deletes the underlying DataRow. A saved row is
-                        ' then deleted from the database on save, and an unsaved row simply
-                        ' disappears.
-                        CbxDataGridView1.UserDGView.Rows.RemoveAt(CbxDataGridView1.UserDGView.CurrentRow.Index)
+                        ' Deleting the DataRow behind the grid line: a saved row is then deleted from
+                        ' the database on save, and an unsaved row simply disappears.
+                        CType(CbxDataGridView1.UserDGView.CurrentRow.DataBoundItem, DataRowView).Delete()
                     Catch ex As Exception
                         MsgBox(ex.Message, MsgBoxStyle.Exclamation, "提示")
                     End Try
@@ -1011,7 +1011,7 @@ Public Class frmTypeINPro
                 If CbxDataGridView2.UserDGView.CurrentRow Is Nothing Then
                 Else
                     Try
-                        CbxDataGridView2.UserDGView.Rows.RemoveAt(CbxDataGridView2.UserDGView.CurrentRow.Index)
+                        CType(CbxDataGridView2.UserDGView.CurrentRow.DataBoundItem, DataRowView).Delete()
                     Catch ex As Exception
                         MsgBox(ex.Message, MsgBoxStyle.Exclamation, "提示")
                     End Try
@@ -1020,7 +1020,7 @@ Public Class frmTypeINPro
                 If CbxDataGridView3.UserDGView.CurrentRow Is Nothing Then
                 Else
                     Try
-                        CbxDataGridView3.UserDGView.Rows.RemoveAt(CbxDataGridView3.UserDGView.CurrentRow.Index)
+                        CType(CbxDataGridView3.UserDGView.CurrentRow.DataBoundItem, DataRowView).Delete()
                     Catch ex As Exception
                         MsgBox(ex.Message, MsgBoxStyle.Exclamation, "提示")
                     End Try

@@ -68,6 +68,12 @@ Public Class OrderTests
         h.TextGoodsName.Focus()
     End Sub
 
+    ''' <summary>Clicks a button with the mouse: it takes the focus (which a grid's open edit may keep under Mono), then clicks.</summary>
+    Private Shared Sub Press(button As Button)
+        button.Focus()
+        button.PerformClick()
+    End Sub
+
     Private Shared Sub DoubleClickCell(grid As DataGridView, row As Integer, col As String)
         grid.CurrentCell = grid.Rows(row).Cells(col)
         GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(grid.Columns(col).Index, row)})
@@ -117,7 +123,7 @@ Public Class OrderTests
                             For Each no In {"DD2024060001", "DD2024060002"}
                                 Pick(w.DataGridView1, "SelfNumber", no)
                                 Modal.Drive(Of frmTypeINHt)(Sub(h)
-                                                                h.btnChkYes.PerformClick()
+                                                                Press(h.btnChkYes)
                                                                 ClickTool(h.ToolBar1, "Exit")
                                                             End Sub)
                                 ClickTool(w.ToolBar1, "Chk")
@@ -279,5 +285,54 @@ Public Class OrderTests
         Assert.Equal(New Object() {100.0, 3554.0}, Header("GoodsYhSum, GoodsBanSum", "DD2024060006"))
         Assert.Equal({New Object() {"平衡", 3554.0}}, Lines("Idt_SaleIndent_OtherDtl", "UnitItem, UnitSum", "DD2024060006"))
         Assert.Equal({"确实保存吗？", "保存完毕！", "确实保存吗？", "保存完毕！"}, Modal.Messages)
+    End Sub
+
+    ''' <summary>A saved work order with one paper line, opened from the work order list to modify (or look).</summary>
+    Private Sub WorkOrder(no As String, drive As Action(Of frmTypeINPro), Optional look As Boolean = False)
+        Order(no, "admin", checked:=True)
+        db.Execute("UPDATE Idt_SaleIndent SET IdtKdEnd=1 WHERE SelfNumber=@n", no)
+        Line("Idt_SaleIndent_PaperDtl", "SelfNumber, UnitName, GoodsTopID, UnitPaperName, UnitIniSize, UnitPaperSizeX, UnitPaperSizeY, UnitPaperWeight, UnitPaperPriceD, UnitPaperPrice, UnitVersion, UnitPshu," &
+             " UnitYZVersion, UnitPaperAmount, UnitPaperFang, UnitPaperTotal, UnitPaperDaTotal, UnitPaperDaZhang, UnitPaperSum, UnitPSTaoShu, UnitYSZdsf, UnitSum",
+             no, "封面", "普通单张纸", "157克国产正度铜版纸", 2, 787.0, 1092.0, 157.0, 6000.0, 0.81, 16.0, 1, 2, 1250.0, 50.0, 1300.0, 650.0, 1.3, 526.5, 2.0, 300.0, 600.0)
+        OrderList(False, Sub(w)
+                             Pick(w.DataGridView1, "SelfNumber", no)
+                             Modal.Drive(Of frmTypeINPro)(Sub(p)
+                                                              drive(p)
+                                                              ClickTool(p.ToolBar1, "Exit")
+                                                          End Sub)
+                             ClickTool(w.ToolBar1, If(look, "Look", "Modify"))
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AMachinePickedFromTheListIsSavedInTheWorkOrder()
+        WorkOrder("DD2024060008", Sub(p)
+                      Dim grid = p.CbxDataGridView1.UserDGView
+                      grid.Focus()
+                      grid.CurrentCell = grid.Rows(0).Cells("UnitJiTai")
+                      p.CbxDataGridView1.Usecbx.SelectedIndex = p.CbxDataGridView1.Usecbx.FindStringExact("海德堡四色机")
+                      ClickTool(p.ToolBar1, "Save")
+                  End Sub)
+        Assert.Equal({"确实保存吗？", "保存完毕！"}, Modal.Messages)
+        Assert.Equal({New Object() {"海德堡四色机"}}, Lines("Idt_SaleIndent_PaperDtl", "UnitJiTai", "DD2024060008"))
+    End Sub
+
+    <Fact>
+    Public Sub ALineAddedThenDeletedWithTheButtonIsNotSaved()
+        WorkOrder("DD2024060009", Sub(p)
+                      Press(p.btnAddPaper)
+                      Press(p.btnDelPaper)
+                      ClickTool(p.ToolBar1, "Save")
+                  End Sub)
+        Assert.Equal({"确实保存吗？", "保存完毕！"}, Modal.Messages)
+        Assert.Equal({New Object() {"封面"}}, Lines("Idt_SaleIndent_PaperDtl", "UnitName", "DD2024060009"))
+    End Sub
+
+    <Fact>
+    Public Sub AWorkOrderOpenedFromTheListShowsItsLinesInTheWorkOrderLayout()
+        Dim headers As String()() = Nothing
+        WorkOrder("DD2024060010", Sub(p) headers = {p.CbxDataGridView1, p.CbxDataGridView2, p.CbxDataGridView3}.Select(
+                      Function(c) c.UserDGView.Columns.Cast(Of DataGridViewColumn)().Where(Function(x) x.Visible).Select(Function(x) x.HeaderText).Take(2).ToArray()).ToArray(), look:=True)
+        Assert.Equal({New String() {"部件", "纸张名称"}, New String() {"部件", "项目"}, New String() {"部件", "项目"}}, headers)
     End Sub
 End Class

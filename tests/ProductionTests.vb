@@ -233,4 +233,18 @@ Public Class ProductionTests
         Assert.Equal(New Object() {"印刷", "admin", True}, {saved(0), saved(1), saved(3)})
         Assert.Equal(Today, CDate(saved(2)).Date)
     End Sub
+
+    <Fact>
+    Public Sub AnUnchangedProgressListIsNotSaved()
+        Order("DD-BJ-02", "未改客户", 2000, Today, kd:=True)
+        Dim f As New frmGdJdSetQue With {.tableIdtName = "Idt_SaleIndent", .allowBj = havePermit("P92", CurrentUserName)}
+        f.Show()
+        Dim grid = f.CbxDataGridView1.UserDGView
+        grid.Focus()
+        grid.CurrentCell = grid.Rows(Array.IndexOf(CType(grid.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) r("SelfNumber")).ToArray(), "DD-BJ-02")).Cells("IdtJdMark")
+        ClickTool(f.ToolBar1, "Save")
+        f.Close()
+        Assert.Equal({"没有需要保存的修改！"}, Modal.Messages)
+        Assert.Equal(DBNull.Value, db.Scalar("SELECT IdtJdPerson FROM Idt_SaleIndent WHERE SelfNumber='DD-BJ-02'"))
+    End Sub
 End Class
