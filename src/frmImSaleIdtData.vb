@@ -36,6 +36,8 @@ Public Class frmImSaleIdtData
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         DataGridView1.EndEdit()
+        ' The row's edit too: Select sees only the rows' committed values.
+        If lineDt IsNot Nothing Then BindingContext(lineDt).EndCurrentEdit()
         Dim picked() As DataRow = {}
         If lineDt IsNot Nothing Then picked = lineDt.Select("IsSelect=True")
         If picked.Length = 0 Then

@@ -117,6 +117,8 @@ Partial Public Class frmJiaHua
 
         If oneLeaf Then
             TabFen.TabPages.Remove(TabPage1)
+            ' Mono's TabControl selects the page left but does not show it.
+            TabFen.SelectedTab.Show()
             ChkFen1.Checked = False
             Chkzhuangding.Checked = False
             txtNei1YeSu.Text = "1"

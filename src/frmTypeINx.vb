@@ -652,6 +652,14 @@ EndSub:
 
         CbxDataGridView1.structDt = ListStructDt1
         CbxDataGridView1.UserDGView.DataSource = usedIdtDtlDt
+        ' Mono's bound cells report Object: each cell, and each line added later, reports its
+        ' column's type, which cbxDgv_CellValueChanged reads.
+        For Each c As DataGridViewColumn In CbxDataGridView1.UserDGView.Columns
+            c.CellTemplate.ValueType = c.ValueType
+            For Each r As DataGridViewRow In CbxDataGridView1.UserDGView.Rows
+                r.Cells(c.Index).ValueType = c.ValueType
+            Next
+        Next
 
         SetAllGrdStyleB(0, 0, CbxDataGridView1.UserDGView, ListStructDt1)
 

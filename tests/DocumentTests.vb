@@ -270,4 +270,37 @@ Public Class DocumentTests
         Assert.Equal(0, db.Scalar("SELECT count(*) FROM Idt_ProductIn"))
         Assert.Equal({"明细项目中品名不能为空，数量不能为零！", "明细项目中品名不能为空，数量不能为零！"}, Modal.Messages)
     End Sub
+
+    <Fact>
+    Public Sub OneOrderTickedByAClickOpensItsDeliveryNote()
+        Order("DD2024050041", "单选客户")
+        Dim list = OpenOrders("Idt_ProductOut", "单选客户")
+        Dim grid = list.DataGridView1
+        grid.Focus()
+        ' A click on the order's tick box.
+        Dim b = grid.GetCellDisplayRectangle(grid.Columns("IsSelect").Index, 0, False)
+        For Each handler In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            GetType(DataGridView).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New MouseEventArgs(MouseButtons.Left, 1, b.X + b.Width \ 2, b.Y + b.Height \ 2, 0)})
+        Next
+        ClickButton(list.btnOk)
+        Dim f = list.OwnedForms.OfType(Of frmTypeINx)().Single()
+        f.Close()
+        list.Close()
+        Assert.Empty(Modal.Messages)
+        Assert.Equal({"DD2024050041"}, f.usedIdtDtlDt.Rows.Cast(Of DataRow)().Select(Function(r) r("IndentNumber")).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub ADocumentsTotalFollowsAQuantityTypedIntoALine()
+        db.Execute("INSERT INTO Idt_GoodsIn (SelfNumber, ClientName, GoodsTotalSum) VALUES (@n, N'示例收付纸业公司', 450)", "RK2024050019")
+        db.Execute("INSERT INTO Idt_GoodsIn_Dtl (Sys_RecordNo, SelfNumber, GoodsName, GoodsMetering, GoodsPrice, GoodsDiscount, GoodsAmount, GoodsTransSum, GoodsSum) VALUES (@r, @n, N'PS版1030', N'块', 10, 0.9, 50, 0, 450)", NextNo("Idt_GoodsIn_Dtl"), "RK2024050019")
+        Dim f = NewDocument(Of frmImBuyData)("Idt_GoodsInOut", Sub(d) Take(d, "RK2024050019", 0))
+        Dim grid = f.CbxDataGridView1.UserDGView
+        grid.Focus()
+        grid.CurrentCell = grid.Rows(0).Cells("GoodsAmount")
+        grid.EditingControl.Text = "5"
+        grid.CurrentCell = grid.Rows(0).Cells("GoodsName")
+        f.Close()
+        Assert.Equal(FormatCurrency(45.0, 2, TriState.True), f.LblSum.Text)
+    End Sub
 End Class

@@ -68,12 +68,6 @@ Public Class OrderTests
         h.TextGoodsName.Focus()
     End Sub
 
-    ''' <summary>Clicks a button with the mouse: it takes the focus (which a grid's open edit may keep under Mono), then clicks.</summary>
-    Private Shared Sub Press(button As Button)
-        button.Focus()
-        button.PerformClick()
-    End Sub
-
     Private Shared Sub DoubleClickCell(grid As DataGridView, row As Integer, col As String)
         grid.CurrentCell = grid.Rows(row).Cells(col)
         GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(grid.Columns(col).Index, row)})
@@ -123,7 +117,7 @@ Public Class OrderTests
                             For Each no In {"DD2024060001", "DD2024060002"}
                                 Pick(w.DataGridView1, "SelfNumber", no)
                                 Modal.Drive(Of frmTypeINHt)(Sub(h)
-                                                                Press(h.btnChkYes)
+                                                                ClickButton(h.btnChkYes)
                                                                 ClickTool(h.ToolBar1, "Exit")
                                                             End Sub)
                                 ClickTool(w.ToolBar1, "Chk")
@@ -320,8 +314,8 @@ Public Class OrderTests
     <Fact>
     Public Sub ALineAddedThenDeletedWithTheButtonIsNotSaved()
         WorkOrder("DD2024060009", Sub(p)
-                      Press(p.btnAddPaper)
-                      Press(p.btnDelPaper)
+                      ClickButton(p.btnAddPaper)
+                      ClickButton(p.btnDelPaper)
                       ClickTool(p.ToolBar1, "Save")
                   End Sub)
         Assert.Equal({"确实保存吗？", "保存完毕！"}, Modal.Messages)

@@ -270,4 +270,13 @@ Public Class QuoteTests2
         Assert.Equal({"不干胶 170 59"}, Lines("PaperDtl", "UnitName, UnitVersion, UnitYinshu", number))
         f.Close()
     End Sub
+
+    <Fact>
+    Public Sub AOnePartQuoteShowsItsPartsInputsOnOpening()
+        Dim f = Open(Of frmJiaTeDan)("10000")
+        Dim inputs As Control() = {f.ComNei1Zhi, f.ComNei1Yinji, f.ComNei1Se1, f.PaLQianNei1, f.PaLHouItemNei1}
+        Dim shown = inputs.Select(Function(c) c.Visible).ToArray()
+        f.Close()
+        Assert.Equal({True, True, True, True, True}, shown)
+    End Sub
 End Class

@@ -6,6 +6,12 @@ Public Module Ui
         GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(bar, {New ToolBarButtonClickEventArgs(button)})
     End Sub
 
+    ''' <summary>Clicks a button with the mouse: it takes the focus (which a grid's open edit may keep under Mono), then clicks.</summary>
+    Public Sub ClickButton(button As Button)
+        button.Focus()
+        button.PerformClick()
+    End Sub
+
     ''' <summary>The edit control that CreateControlsFromStru made for a column.</summary>
     Public Function Field(f As Form, name As String) As Control
         Return f.Controls.Find(name, True).Single()
