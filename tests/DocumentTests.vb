@@ -67,7 +67,7 @@ Public Class DocumentTests
     Public Sub PurchaseNoticeTakesAnOrdersOwnPaperInItsUnitsAndPrints()
         Order("DD2024050001", "华文出版社")
         Paper("DD2024050001", "封面", "157克国产正度铜版纸", 1200, False, False)
-        Paper("DD2024050001", "内文", "128克进口大度铜版纸", 1500, False, False)
+        Paper("DD2024050001", "内文", "128克进口大度铜版纸", 1250, False, False)
         Paper("DD2024050001", "插页", "157克国产正度铜版纸", 300, True, False)
         Dim f = NewDocument(Of frmImInfoBuy)("Idt_BuyForm", Sub(d) Take(d, "DD2024050001", 0, 1))
         Field(f, "ClientName").Text = "华光纸业"
@@ -77,9 +77,9 @@ Public Class DocumentTests
         Preview.Render(pages)
         f.mnuPrintView.PerformClick()
         f.Close()
-        Assert.Equal({New Object() {"157克国产正度铜版纸", "张", 1200.0, 972.0}, New Object() {"128克进口大度铜版纸", "令", 3.0, 1324.5}},
+        Assert.Equal({New Object() {"157克国产正度铜版纸", "张", 1200.0, 972.0}, New Object() {"128克进口大度铜版纸", "令", 2.5, 1103.75}},
                      Lines("Idt_BuyForm_Dtl", "GoodsName, GoodsMetering, GoodsAmount, ROUND(GoodsSum, 2)", "CG" & month & "0001"))
-        Assert.Equal(New Object() {"CG" & month & "0001", "华光纸业", "0731-8888001", 2296.5},
+        Assert.Equal(New Object() {"CG" & month & "0001", "华光纸业", "0731-8888001", 2075.75},
                      db.Rows("SELECT SelfNumber, ClientName, ClientPhone, GoodsTotalSum FROM Idt_BuyForm WHERE IndentNumber=@n", "DD2024050001").Rows(0).ItemArray)
         Assert.True(Flag("IdtKcgdEnd", "DD2024050001"))
         Assert.Equal({1}, pages)

@@ -368,7 +368,7 @@ Public Module TSql
                 Dim f = ts.Find(Function(x) x.Kind = kind)
                 If f IsNot Nothing Then Return f
             Next
-            Return If(ts.Count > 0, SqlType.Of_(SqlKind.Int), Nothing)
+            Return If(ts.Count = parts.Count, SqlType.Of_(SqlKind.Int), Nothing)
         End If
         Dim h = e(0)
         If h.Kind = TokKind.Str Then Return SqlType.Of_(SqlKind.NVarChar, Math.Max(1, h.Text.Length))
