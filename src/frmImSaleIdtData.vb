@@ -36,10 +36,12 @@ Public Class frmImSaleIdtData
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         DataGridView1.EndEdit()
-        ' The row's edit too: Select sees only the rows' committed values.
-        If lineDt IsNot Nothing Then BindingContext(lineDt).EndCurrentEdit()
         Dim picked() As DataRow = {}
-        If lineDt IsNot Nothing Then picked = lineDt.Select("IsSelect=True")
+        If lineDt IsNot Nothing Then
+            ' The row's edit too: Select sees only the rows' committed values.
+            BindingContext(lineDt).EndCurrentEdit()
+            picked = lineDt.Select("IsSelect=True")
+        End If
         If picked.Length = 0 Then
             MsgBox("请选择定单！", MsgBoxStyle.Exclamation, "提示")
             Exit Sub

@@ -241,7 +241,7 @@ Public Class ProductionTests
         f.Show()
         Dim grid = f.CbxDataGridView1.UserDGView
         grid.Focus()
-        grid.CurrentCell = grid.Rows(Array.IndexOf(CType(grid.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) r("SelfNumber")).ToArray(), "DD-BJ-02")).Cells("IdtJdMark")
+        grid.CurrentCell = grid.Rows(Array.IndexOf(Column(grid, "SelfNumber"), "DD-BJ-02")).Cells("IdtJdMark")
         ClickTool(f.ToolBar1, "Save")
         f.Close()
         Assert.Equal({"没有需要保存的修改！"}, Modal.Messages)
