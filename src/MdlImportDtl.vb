@@ -26,13 +26,10 @@ Module MdlImportDtl
     ''' </summary>
     Function FillImportRows(ByVal grid As DataGridView, ByVal sql As String, ByVal key As String, ByVal dtlName As String) As DataTable
         Dim dt As New DataTable
-        dt.Columns.Add("IsSelect", GetType(Boolean))
+        dt.Columns.Add("IsSelect", GetType(Boolean)).DefaultValue = False
         Dim da As New SqlClient.SqlDataAdapter(sql, Module1.PubConnString)
         da.SelectCommand.Parameters.AddWithValue("@Key", key)
         da.Fill(dt)
-        For Each dr As DataRow In dt.Rows
-            dr("IsSelect") = False
-        Next
         grid.DataSource = dt
         SetAllGrdStyleB(0, 0, grid, InstanceReadOnlyDt("SELECT * FROM Stru_" & dtlName & " ORDER BY FieldID"))
         grid.Columns("IsSelect").HeaderText = "选择"

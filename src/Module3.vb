@@ -65,6 +65,18 @@ Module Module3
         Return dt
     End Function
 
+    ''' <summary>A column of the table's row in _AllTables (its caption, numbering prefix, settings); Nothing without a row.</summary>
+    Function AllTablesValue(ByVal tableEnName As String, ByVal column As String) As Object
+        Dim cmd As New SqlClient.SqlCommand("SELECT " & column & " FROM _AllTables WHERE TableEnName=@TableEnName", New SqlClient.SqlConnection(Module1.PubConnString))
+        cmd.Parameters.AddWithValue("@TableEnName", tableEnName)
+        cmd.Connection.Open()
+        Try
+            Return cmd.ExecuteScalar()
+        Finally
+            cmd.Connection.Close()
+        End Try
+    End Function
+
     Sub AddIniRowFromStrDt(ByVal dr As DataRow, ByVal strDt As DataTable)
 
         Dim FieldColumnKind As String = ""

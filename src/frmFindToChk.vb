@@ -93,15 +93,7 @@ Public Class frmFindToChk
 
     ''' <summary>Whether the document settings (单据属性) let a writer check his own orders.</summary>
     Private Function selfCheckAllowed() As Boolean
-        Dim conn As New SqlConnection(PubConnString)
-        conn.Open()
-        Try
-            Dim cmd As New SqlCommand("SELECT TableSelfCheck FROM _AllTables WHERE TableEnName=@TableEnName", conn)
-            cmd.Parameters.AddWithValue("@TableEnName", tableIdtName)
-            Return MayBeNullToBoll(cmd.ExecuteScalar())
-        Finally
-            conn.Close()
-        End Try
+        Return MayBeNullToBoll(AllTablesValue(tableIdtName, "TableSelfCheck"))
     End Function
 
     Private Sub ToolBar1_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick

@@ -10,11 +10,7 @@ Public Class frmFindToModify
     Private listDt As New DataTable
 
     Private Sub frmFindToModify_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim cmd As New SqlCommand("SELECT TableCaption FROM _AllTables WHERE TableEnName=@TableEnName", New SqlConnection(PubConnString))
-        cmd.Parameters.AddWithValue("@TableEnName", tableIdtName)
-        cmd.Connection.Open()
-        Dim caption As Object = cmd.ExecuteScalar()
-        cmd.Connection.Close()
+        Dim caption As Object = AllTablesValue(tableIdtName, "TableCaption")
         If Not caption Is Nothing Then Me.Text = "修改" & CStr(caption)
 
         DTPfrom.Value = Today.AddDays(-ListIdtNumberScope)

@@ -213,8 +213,8 @@ Partial Public Class frmJiaHua
         iniVer = 0
         yzVer = 1
         If zhiLei = 3 Then
-            Dim zd As Integer = zhiPriceLst(zhiIndex).ZhiGuige
-            If zhiduLst Is Nothing OrElse zd < 0 OrElse zd > UBound(zhiduLst) Then Return False
+            Dim zd As Integer = SheetOf(zhiIndex)
+            If zd < 0 Then Return False
             Dim zzlyl As Double, kaizhiStr As String = ""
             ' 10 mm gripper, 5 mm trim at each edge of the roll.
             comJuankaidu(Val(txtBenA.Text), Val(txtBenB.Text), 10, zhiPriceLst(zhiIndex).ZhiX, 5, Math.Max(zhiduLst(zd).ZhiDuX, zhiduLst(zd).ZhiDuY), _
@@ -234,9 +234,16 @@ Partial Public Class frmJiaHua
 
     ''' <summary>Area in m² of a printing sheet, the yzVer-th part of the paper's full sheet.</summary>
     Private Function SheetMj(ByVal zhiIndex As Integer, ByVal yzVer As Integer) As Double
-        Dim zd As Integer = zhiPriceLst(zhiIndex).ZhiGuige
-        If zhiduLst Is Nothing OrElse zd < 0 OrElse zd > UBound(zhiduLst) Then Return 0
+        Dim zd As Integer = SheetOf(zhiIndex)
+        If zd < 0 Then Return 0
         Return zhiduLst(zd).ZhiDuX * zhiduLst(zd).ZhiDuY / yzVer / 1000000
+    End Function
+
+    ''' <summary>The paper's standard sheet in zhiduLst, or -1 when it has none.</summary>
+    Private Function SheetOf(ByVal zhiIndex As Integer) As Integer
+        Dim zd As Integer = zhiPriceLst(zhiIndex).ZhiGuige
+        If zhiduLst Is Nothing OrElse zd < 0 OrElse zd > UBound(zhiduLst) Then Return -1
+        Return zd
     End Function
 
     ''' <summary>
@@ -337,8 +344,8 @@ Partial Public Class frmJiaHua
     Private Sub DrawPinBan(ByVal zhiIndex As Integer)
         pbKaizhiStr = ""
         pbLian = 0
-        pbZhiIndex = zhiPriceLst(zhiIndex).ZhiGuige
-        If Not zhiduLst Is Nothing AndAlso pbZhiIndex >= 0 AndAlso pbZhiIndex <= UBound(zhiduLst) Then
+        pbZhiIndex = SheetOf(zhiIndex)
+        If pbZhiIndex >= 0 Then
             pbA = CInt(Val(txtBenA.Text)) : pbB = CInt(Val(txtBenB.Text))
             ' 10 mm gripper, no trim; the full sheet may be used, the 丁 cut not.
             comkaidu(True, False, pbA, pbB, 10, CInt(zhiduLst(pbZhiIndex).ZhiDuX), CInt(zhiduLst(pbZhiIndex).ZhiDuY), 0, _

@@ -21,11 +21,7 @@ Public Class frmQueryForm
     Protected dtlJoin As String = "LEFT JOIN"
 
     Private Sub frmQueryForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim cmd As New SqlCommand("SELECT TableCaption FROM _AllTables WHERE TableEnName=@TableEnName", New SqlConnection(PubConnString))
-        cmd.Parameters.AddWithValue("@TableEnName", tableIdtName)
-        cmd.Connection.Open()
-        Dim caption As Object = cmd.ExecuteScalar()
-        cmd.Connection.Close()
+        Dim caption As Object = AllTablesValue(tableIdtName, "TableCaption")
         If Not caption Is Nothing Then Me.Text = CStr(caption) & "——统计查询"
 
         ReadStru()

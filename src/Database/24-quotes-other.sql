@@ -4,8 +4,6 @@ INSERT INTO _EnumClass (EnumId, EnumName, EnumItem, FixName, Tag1) VALUES (2401,
 GO
 UPDATE YinJian_Version SET VerApply=N'单张 书刊/画册 联单 台历 ' WHERE YinJianVerName=N'16开'
 GO
-UPDATE YinJian_Version SET VerApply=N'单张 书刊/画册 台历 挂历 ' WHERE YinJianVerName=N'8开'
-GO
 INSERT INTO YinHou_Kind (ProcessNo, ProcessKind, ProcessPriceMode, ProcessMetering, ProcessMemo1, Tag1) VALUES
  ('H3', N'成型', 3, N'只（个）', N'按成品只数和开数档次计价', 0), ('H4', N'打码', 1, N'张', N'按千张计价', 0)
 GO

@@ -8,11 +8,9 @@ INSERT INTO Stru_Rpt_Debt_SaleClient (FieldID, FieldName, FieldCaption, FieldCol
  (5, 'SubSum', N'本期扣减', N'一般列', 90, 2, 'n2', 'System.Double', NULL, 5, 1), (6, 'PaySum', N'本期收款', N'一般列', 90, 2, 'n2', 'System.Double', NULL, 6, 1),
  (7, 'DebtSum', N'期末欠款', N'表达式列', 90, 2, 'n2', 'System.Double', 'InitDebt+AddSum-SubSum-PaySum', 7, 0)
 GO
-INSERT INTO Stru_Rpt_Debt_SaleProduct (FieldID, FieldName, FieldCaption, FieldColumnKind, FieldWidth, FieldAlignment, FieldFormatString, FieldDataKind, FieldExpress, FieldCreateSort, FieldPrnFront) VALUES
- (1, 'ClientName', N'客户名称', N'主键列', 160, 0, NULL, 'System.String', NULL, 1, 0), (2, 'SalesPerson', N'业务员', N'一般列', 70, 0, NULL, 'System.String', NULL, 2, 0),
- (3, 'InitDebt', N'期初欠款', N'一般列', 90, 2, 'n2', 'System.Double', NULL, 3, 1), (4, 'AddSum', N'本期出库金额', N'一般列', 90, 2, 'n2', 'System.Double', NULL, 4, 1),
- (5, 'SubSum', N'本期扣减', N'一般列', 90, 2, 'n2', 'System.Double', NULL, 5, 1), (6, 'PaySum', N'本期收款', N'一般列', 90, 2, 'n2', 'System.Double', NULL, 6, 1),
- (7, 'DebtSum', N'期末欠款', N'表达式列', 90, 2, 'n2', 'System.Double', 'InitDebt+AddSum-SubSum-PaySum', 7, 0)
+INSERT INTO Stru_Rpt_Debt_SaleProduct SELECT * FROM Stru_Rpt_Debt_SaleClient
+GO
+UPDATE Stru_Rpt_Debt_SaleProduct SET FieldCaption=N'本期出库金额' WHERE FieldName='AddSum'
 GO
 INSERT INTO Stru_Rpt_Debt_BuyClient (FieldID, FieldName, FieldCaption, FieldColumnKind, FieldWidth, FieldAlignment, FieldFormatString, FieldDataKind, FieldExpress, FieldCreateSort, FieldPrnFront) VALUES
  (1, 'ClientName', N'供应商', N'主键列', 160, 0, NULL, 'System.String', NULL, 1, 0), (2, 'InitDebt', N'期初欠款', N'一般列', 90, 2, 'n2', 'System.Double', NULL, 2, 1),
