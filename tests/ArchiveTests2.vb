@@ -130,13 +130,10 @@ Public Class MaterialTests
 
     <Fact>
     Public Sub ListIsExportedToExcel()
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "archives-" & Guid.NewGuid().ToString("N") & ".xls")
+        Dim lines As String() = Nothing
         Using f = OpenList("铜版纸")
-            SaveFileAs(file)
-            Ui.ClickTool(f.ToolBar1, "Excel")
+            lines = Exported(Sub() Ui.ClickTool(f.ToolBar1, "Excel"))
         End Using
-        Dim lines = IO.File.ReadAllLines(file)
-        IO.File.Delete(file)
         Assert.Equal(3, lines.Length)
         Assert.StartsWith("材料大类" & vbTab & "材料类别" & vbTab & "品牌产地" & vbTab & "开数", lines(0))
         Assert.Contains(lines, Function(l) l.StartsWith("普通单张纸" & vbTab & "铜版纸" & vbTab & "国产" & vbTab & "0" & vbTab & "787" & vbTab & "1092" & vbTab & "157" & vbTab & "157克国产正度铜版纸"))

@@ -90,7 +90,7 @@ Public Class ClientTests
     Private Shared Sub SaveClient(ParamArray fields As String())
         Modal.Drive(Of frmArcClientSet)(Sub(s)
                                             For i = 0 To fields.Length - 1 Step 2
-                                                s.Controls.Find(fields(i), True).Single().Text = fields(i + 1)
+                                                Field(s, fields(i)).Text = fields(i + 1)
                                             Next
                                             s.btnSave.PerformClick()
                                         End Sub)
@@ -106,8 +106,8 @@ Public Class ClientTests
             Assert.Contains("远航广告", Column(f.DataGridView1, "ClientName"))
             Pick(f.DataGridView1, "ClientName", "远航广告")
             Modal.Drive(Of frmArcClientSet)(Sub(s)
-                                                Assert.Equal("0731-5550001", s.Controls.Find("ClientPhone", True).Single().Text)
-                                                s.Controls.Find("ClientPhone", True).Single().Text = "0731-5550002"
+                                                Assert.Equal("0731-5550001", Field(s, "ClientPhone").Text)
+                                                Field(s, "ClientPhone").Text = "0731-5550002"
                                                 s.btnSave.PerformClick()
                                             End Sub)
             Ui.ClickTool(f.ToolBar1, "Modify")
@@ -179,19 +179,16 @@ Public Class ClientTests
 
     <Fact>
     Public Sub ClientListIsExportedAndPrinted()
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xls")
+        Dim lines As String() = Nothing
         Dim preview As PrintPreviewDialog = Nothing
         Using f = OpenList("外加工单位管理", "Arc_Client_Other")
-            SaveFileAs(file)
-            Ui.ClickTool(f.ToolBar1, "Excel")
+            lines = Exported(Sub() Ui.ClickTool(f.ToolBar1, "Excel"))
             Modal.Drive(Of PrintPreviewDialog)(Sub(p)
                                                    preview = p
                                                    p.Close()
                                                End Sub)
             f.mnuPrintView.PerformClick()
         End Using
-        Dim lines = IO.File.ReadAllLines(file)
-        IO.File.Delete(file)
         Assert.StartsWith("外加工单位" & vbTab & "联系人", lines(0))
         Assert.Contains(lines, Function(l) l.StartsWith("精诚装订厂" & vbTab & "李师傅"))
         Assert.Equal("档案表", preview.Document.DocumentName)

@@ -54,11 +54,6 @@ Public Class DocumentTests
         Next
     End Sub
 
-    ''' <summary>The lines of the document selfNumber, in the order they were saved.</summary>
-    Private Function Lines(table As String, columns As String, selfNumber As String) As Object()()
-        Return db.Rows("SELECT " & columns & " FROM " & table & " WHERE SelfNumber=@n ORDER BY Sys_RecordNo", selfNumber).Rows.Cast(Of DataRow)().Select(Function(r) r.ItemArray).ToArray()
-    End Function
-
     Private Function Flag(flagName As String, order As String) As Boolean
         Return CBool(db.Scalar("SELECT " & flagName & " FROM Idt_SaleIndent WHERE SelfNumber=@n", order))
     End Function
@@ -78,7 +73,7 @@ Public Class DocumentTests
         f.mnuPrintView.PerformClick()
         f.Close()
         Assert.Equal({New Object() {"157克国产正度铜版纸", "张", 1200.0, 972.0}, New Object() {"128克进口大度铜版纸", "令", 2.5, 1103.75}},
-                     Lines("Idt_BuyForm_Dtl", "GoodsName, GoodsMetering, GoodsAmount, ROUND(GoodsSum, 2)", "CG" & month & "0001"))
+                     db.Lines("Idt_BuyForm_Dtl", "GoodsName, GoodsMetering, GoodsAmount, ROUND(GoodsSum, 2)", "CG" & month & "0001"))
         Assert.Equal(New Object() {"CG" & month & "0001", "华光纸业", "0731-8888001", 2075.75},
                      db.Rows("SELECT SelfNumber, ClientName, ClientPhone, GoodsTotalSum FROM Idt_BuyForm WHERE IndentNumber=@n", "DD2024050001").Rows(0).ItemArray)
         Assert.True(Flag("IdtKcgdEnd", "DD2024050001"))
@@ -95,7 +90,7 @@ Public Class DocumentTests
         f.usedIdtDtlDt.Rows(0)("GoodsDiscount") = 0.5
         ClickTool(f.ToolBar1, "Save")
         f.Close()
-        Assert.Equal({New Object() {"入库测试版", 32.0, 0.5, 10.0, 170.0}}, Lines("Idt_GoodsIn_Dtl", "GoodsName, GoodsPrice, GoodsDiscount, GoodsAmount, GoodsSum", "RK" & month & "0001"))
+        Assert.Equal({New Object() {"入库测试版", 32.0, 0.5, 10.0, 170.0}}, db.Lines("Idt_GoodsIn_Dtl", "GoodsName, GoodsPrice, GoodsDiscount, GoodsAmount, GoodsSum", "RK" & month & "0001"))
         Assert.Equal(170.0, db.Scalar("SELECT GoodsTotalSum FROM Idt_GoodsIn WHERE IndentNumber=@n", "CG2024050001"))
         Assert.True(CBool(db.Scalar("SELECT IdtGdsIn FROM Idt_BuyForm WHERE SelfNumber=@n", "CG2024050001")))
         Assert.Equal(32.0, db.Scalar("SELECT GoodsPrice FROM GoodsArc_Buy WHERE GoodsName=N'入库测试版'"))
@@ -109,7 +104,7 @@ Public Class DocumentTests
         f.usedIdtDtlDt.Rows(0)("GoodsAmount") = 5
         ClickTool(f.ToolBar1, "Save")
         f.Close()
-        Assert.Equal({New Object() {"PS版1030", 9.0, 5.0, 45.0}}, Lines("Idt_GoodsInOut_Dtl", "GoodsName, GoodsPrice, GoodsAmount, GoodsSum", "TH" & month & "0001"))
+        Assert.Equal({New Object() {"PS版1030", 9.0, 5.0, 45.0}}, db.Lines("Idt_GoodsInOut_Dtl", "GoodsName, GoodsPrice, GoodsAmount, GoodsSum", "TH" & month & "0001"))
         Assert.Equal(New Object() {"示例收付纸业公司", 45.0}, db.Rows("SELECT ClientName, GoodsTotalSum FROM Idt_GoodsInOut").Rows(0).ItemArray)
     End Sub
 
@@ -122,7 +117,7 @@ Public Class DocumentTests
         ClickTool(f.ToolBar1, "Save")
         f.Close()
         Assert.Equal({New Object() {"128克进口大度铜版纸", "令", 3.0, 441.5, 1324.5}},
-                     Lines("Idt_GoodsLose_Dtl", "GoodsName, GoodsMetering, GoodsAmount, GoodsPrice, GoodsSum", "BS" & month & "0001"))
+                     db.Lines("Idt_GoodsLose_Dtl", "GoodsName, GoodsMetering, GoodsAmount, GoodsPrice, GoodsSum", "BS" & month & "0001"))
         Assert.Equal(1324.5, db.Scalar("SELECT GoodsTotalSum FROM Idt_GoodsLose"))
         Assert.Equal({"确实保存吗？", "保存完毕！"}, Modal.Messages)
     End Sub
@@ -141,7 +136,7 @@ Public Class DocumentTests
         ClickTool(f.ToolBar1, "Del")
         ClickTool(f.ToolBar1, "Save")
         f.Close()
-        Assert.Equal({New Object() {"157克国产正度铜版纸", 2000.0, 1620.0}}, Lines("Idt_GoodsOut_Dtl", "GoodsName, GoodsAmount, GoodsSum", "LL" & month & "0001"))
+        Assert.Equal({New Object() {"157克国产正度铜版纸", 2000.0, 1620.0}}, db.Lines("Idt_GoodsOut_Dtl", "GoodsName, GoodsAmount, GoodsSum", "LL" & month & "0001"))
         Assert.Equal("工单", db.Scalar("SELECT OutReason FROM Idt_GoodsOut"))
         Assert.True(Flag("IdtLlEnd", "DD2024050002"))
     End Sub
@@ -157,7 +152,7 @@ Public Class DocumentTests
         Assert.Equal({"DD2024050003", "李师傅"}, {Field(f, "IndentNumber").Text, Field(f, "ClientLxr").Text})
         ClickTool(f.ToolBar1, "Save")
         f.Close()
-        Assert.Equal({New Object() {"封面", 405.0, 300.0, 705.0}}, Lines("Idt_Wjg_Ys_Dtl", "UnitName, UnitPaperSum, UnitYsSum, UnitSum", "YF" & month & "0001"))
+        Assert.Equal({New Object() {"封面", 405.0, 300.0, 705.0}}, db.Lines("Idt_Wjg_Ys_Dtl", "UnitName, UnitPaperSum, UnitYsSum, UnitSum", "YF" & month & "0001"))
         Assert.Equal(705.0, db.Scalar("SELECT GoodsTotalSum FROM Idt_Wjg_Ys"))
         Assert.True(Flag("IdtFwKd", "DD2024050003"))
         db.Execute("UPDATE Idt_SaleIndent SET IdtFwKd=0")
@@ -165,7 +160,7 @@ Public Class DocumentTests
         Field(f, "ClientName").Text = "精诚装订厂"
         ClickTool(f.ToolBar1, "Save")
         f.Close()
-        Assert.Equal({New Object() {"覆膜", 1000.0, 0.12, 120.0}}, Lines("Idt_Wjg_Yh_Dtl", "UnitItem, UnitAmount, UnitPrice, UnitSum", "HF" & month & "0001"))
+        Assert.Equal({New Object() {"覆膜", 1000.0, 0.12, 120.0}}, db.Lines("Idt_Wjg_Yh_Dtl", "UnitItem, UnitAmount, UnitPrice, UnitSum", "HF" & month & "0001"))
         Assert.Equal(New Object() {"DD2024050003", 120.0}, db.Rows("SELECT IndentNumber, GoodsTotalSum FROM Idt_Wjg_Yh").Rows(0).ItemArray)
     End Sub
 
@@ -178,7 +173,7 @@ Public Class DocumentTests
         Field(f, "ClientName").Text = "精诚装订厂"
         ClickTool(f.ToolBar1, "Save")
         f.Close()
-        Assert.Equal({New Object() {"出片", 8.0, 160.0}}, Lines("Idt_YqPutOut_Dtl", "UnitItem, UnitAmount, UnitSum", "SC" & month & "0001"))
+        Assert.Equal({New Object() {"出片", 8.0, 160.0}}, db.Lines("Idt_YqPutOut_Dtl", "UnitItem, UnitAmount, UnitSum", "SC" & month & "0001"))
         Assert.Equal(New Object() {"DD2024050004", 160.0}, db.Rows("SELECT IndentNumber, GoodsTotalSum FROM Idt_YqPutOut").Rows(0).ItemArray)
         Assert.True(Flag("IdtKscEnd", "DD2024050004"))
     End Sub
@@ -191,7 +186,7 @@ Public Class DocumentTests
         Dim f = NewDocument(Of frmImPaperForSelfIn)("Idt_SelfGoodsIn", Sub(d) Take(d, "DD2024050005", 0))
         ClickTool(f.ToolBar1, "Save")
         f.Close()
-        Assert.Equal({New Object() {"DD2024050005", "示例收付客户", "客户来纸80克双胶", 3000.0, 0.0}}, Lines("Idt_SelfGoodsIn_Dtl", "IndentNumber, ClientName, GoodsName, GoodsAmount, GoodsSum", "ZR" & month & "0001"))
+        Assert.Equal({New Object() {"DD2024050005", "示例收付客户", "客户来纸80克双胶", 3000.0, 0.0}}, db.Lines("Idt_SelfGoodsIn_Dtl", "IndentNumber, ClientName, GoodsName, GoodsAmount, GoodsSum", "ZR" & month & "0001"))
         Assert.Equal("ZR" & month & "0001", db.Scalar("SELECT SelfNumber FROM Idt_SelfGoodsIn"))
     End Sub
 
@@ -202,7 +197,7 @@ Public Class DocumentTests
         Dim f = NewDocument(Of frmImItemForSheji)("Idt_Sheji", Sub(d) Take(d, "DD2024050006", 0))
         ClickTool(f.ToolBar1, "Save")
         f.Close()
-        Assert.Equal({New Object() {"设计", 2.0, 300.0}}, Lines("Idt_Sheji_Dtl", "UnitItem, UnitAmount, UnitSum", "SJ" & month & "0001"))
+        Assert.Equal({New Object() {"设计", 2.0, 300.0}}, db.Lines("Idt_Sheji_Dtl", "UnitItem, UnitAmount, UnitSum", "SJ" & month & "0001"))
         Assert.Equal("DD2024050006", db.Scalar("SELECT IndentNumber FROM Idt_Sheji"))
         Assert.True(Flag("IdtKdsjEnd", "DD2024050006"))
     End Sub
@@ -211,13 +206,12 @@ Public Class DocumentTests
     Public Sub InspectionTakesWorkOrdersAndTotalsTheDeductions()
         Order("DD2024050007", "华文出版社", kd:=True)
         Dim f = NewDocument(Of frmImSaleDtForZj)("Idt_PdtQuality", Sub(d)
-                                                                       Dim rows = DirectCast(d.DataGridView1.DataSource, DataTable)
                                                                        Take(d, Nothing, Array.IndexOf(Column(d.DataGridView1, "IndentNumber"), "DD2024050007"))
                                                                    End Sub)
         f.usedIdtDtlDt.Rows(0)("FakuanSum") = 50.0
         ClickTool(f.ToolBar1, "Save")
         f.Close()
-        Assert.Equal({New Object() {"DD2024050007", "产品画册", 1000.0, 50.0}}, Lines("Idt_PdtQuality_Dtl", "IndentNumber, GoodsName, GoodsAmount, FakuanSum", "ZJ" & month & "0001"))
+        Assert.Equal({New Object() {"DD2024050007", "产品画册", 1000.0, 50.0}}, db.Lines("Idt_PdtQuality_Dtl", "IndentNumber, GoodsName, GoodsAmount, FakuanSum", "ZJ" & month & "0001"))
         Assert.Equal(50.0, db.Scalar("SELECT GoodsTotalSum FROM Idt_PdtQuality"))
     End Sub
 
@@ -248,7 +242,7 @@ Public Class DocumentTests
         f.Close()
         Assert.DoesNotContain("DD2024050021", Column(list.DataGridView1, "IndentNumber"))
         list.Close()
-        Assert.Equal({New Object() {"DD2024050021", 1000.0, 2500.0}, New Object() {"DD2024050022", 600.0, 1800.0}}, Lines("Idt_ProductOut_Dtl", "IndentNumber, GoodsAmount, GoodsSum", "CC" & month & "0001"))
+        Assert.Equal({New Object() {"DD2024050021", 1000.0, 2500.0}, New Object() {"DD2024050022", 600.0, 1800.0}}, db.Lines("Idt_ProductOut_Dtl", "IndentNumber, GoodsAmount, GoodsSum", "CC" & month & "0001"))
         Assert.Equal(New Object() {"CC" & month & "0001", "华文出版社教材部", 4300.0}, db.Rows("SELECT SelfNumber, ShopName, GoodsTotalSum FROM Idt_ProductOut").Rows(0).ItemArray)
         Assert.Equal(New Object() {1000.0, True}, db.Rows("SELECT GoodsOutAmount, IdtJiaoHuoEnd FROM Idt_SaleIndent WHERE SelfNumber=@n", "DD2024050022").Rows(0).ItemArray)
     End Sub

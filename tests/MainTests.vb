@@ -132,6 +132,11 @@ Public Class MainTests
         "LnkLbl2_b7_Click|P83|frmQueryGdData|tableIdtName=Idt_SaleIndent;DtlIdtName=Idt_SaleIndent_PaperDtl",
         "MsMenuIM9_Click||frmKaiZhi|"}
 
+    ''' <summary>Runs the handler of main with this name, as a click on its menu item or link does.</summary>
+    Private Shared Sub RunHandler(main As frmMain, handler As String)
+        GetType(frmMain).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, {main, EventArgs.Empty})
+    End Sub
+
     ''' <summary>Runs a handler of main and gives each window it opens, modal or not, with the named fields' values; the windows are closed.</summary>
     Private Shared Function Opened(main As frmMain, handler As String, fields As String()) As List(Of String)
         Dim shown As New List(Of String)
@@ -144,7 +149,7 @@ Public Class MainTests
                                  End Sub)
         Next
         Dim before = Application.OpenForms.Cast(Of Form)().ToList()
-        GetType(frmMain).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, {main, EventArgs.Empty})
+        RunHandler(main, handler)
         For Each f In Application.OpenForms.Cast(Of Form)().Except(before).ToList()
             shown.Add(describe(f))
             f.Close()
@@ -162,18 +167,15 @@ Public Class MainTests
             actual.Add(row(0) & ":" & String.Join(",", Opened(main, row(0), fields.Select(Function(k) k.Split("="c)(0)).ToArray())))
         Next
         db.Execute("INSERT INTO _AllUsers (MyUserName, MyPassWord, MyUserRole) VALUES (@n, @p, @r)", "norights", "888888", "操作员")
-        db.LogIn("norights")
         Dim refused As New List(Of String)
-        Try
-            For Each row In Handlers.Select(Function(r) r.Split("|"c)).Where(Function(r) r(1) <> "")
-                Modal.Reset()
-                Dim before = Application.OpenForms.Count
-                GetType(frmMain).GetMethod(row(0), BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, {main, EventArgs.Empty})
-                If Application.OpenForms.Count = before AndAlso Modal.Messages.SequenceEqual({"您没有此操作权限！"}) Then refused.Add(row(0))
-            Next
-        Finally
-            db.LogIn("admin")
-        End Try
+        db.AsUser("norights", Sub()
+                                  For Each row In Handlers.Select(Function(r) r.Split("|"c)).Where(Function(r) r(1) <> "")
+                                      Modal.Reset()
+                                      Dim before = Application.OpenForms.Count
+                                      RunHandler(main, row(0))
+                                      If Application.OpenForms.Count = before AndAlso Modal.Messages.SequenceEqual({"您没有此操作权限！"}) Then refused.Add(row(0))
+                                  Next
+                              End Sub)
         main.Dispose()
         Assert.Equal(expected, actual)
         Assert.Equal(Handlers.Select(Function(r) r.Split("|"c)).Where(Function(r) r(1) <> "").Select(Function(r) r(0)), refused)
@@ -197,7 +199,7 @@ Public Class MainTests
         db.Execute("INSERT INTO Idt_YqPutOut_Dtl (Sys_RecordNo, SelfNumber, UnitSum) VALUES (1, 'SC2024070001', 30)")
         db.Execute("INSERT INTO Pay_Other (SelfNumber, ClientName, PaySum) VALUES ('WF2024070001', N'精诚装订厂', 50)")
         Dim main As New frmMain
-        GetType(frmMain).GetMethod("MsMenuI54_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, {main, EventArgs.Empty})
+        RunHandler(main, "MsMenuI54_Click")
         Assert.Equal("就绪", main.StatusBar1.Panels(0).Text)
         main.Dispose()
         Assert.Equal(New Object() {120.0, 120.0, 240.0, 0.0}, db.Rows("SELECT GoodsInitAmount, GoodsCurAmount, GoodsCurSum, GoodsInAmount FROM GoodsArc_Buy WHERE GoodsName=N'结转测试纸'").Rows(0).ItemArray)
@@ -226,7 +228,7 @@ Public Class MainTests
     Public Sub HelpOpensTheHelpFileAndTheSmsPlatformStarts()
         Dim main As New frmMain
         For Each handler In {"MsMenuI71_Click", "MsMenuIM10_Click"}
-            GetType(frmMain).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, {main, EventArgs.Empty})
+            RunHandler(main, handler)
         Next
         main.Dispose()
         Dim help As Dictionary(Of Integer, String) = Nothing, sms As Dictionary(Of Integer, String) = Nothing

@@ -168,22 +168,6 @@ Public Class CostTests
     End Sub
 End Class
 
-Friend Module Preview
-    ''' <summary>The next print preview renders its document, adds the number of pages to pages and closes.</summary>
-    Sub Render(pages As List(Of Integer))
-        Modal.Drive(Of PrintPreviewDialog)(Sub(d)
-                                               Try
-                                                   Dim pc As New Drawing.Printing.PreviewPrintController
-                                                   d.Document.PrintController = pc
-                                                   d.Document.Print()
-                                                   pages.Add(pc.GetPreviewPageInfo().Length)
-                                               Finally
-                                                   d.DialogResult = DialogResult.OK
-                                               End Try
-                                           End Sub)
-    End Sub
-End Module
-
 ''' <summary>The cash-flow statement (frmCheckCashKc) over the five payment tables.</summary>
 Public Class CashTests
     Implements IClassFixture(Of DatabaseFixture)
@@ -201,8 +185,7 @@ Public Class CashTests
     End Sub
 
     Private Shared Function Report(f As frmCheckCashKc) As String()
-        Return CType(f.DataGridView1.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(
-            Function(r) String.Join(" ", r("SelfNumber"), r("PayMethod"), r("AccSub"), r("BillIn"), r("BillOut"), r("BillYe"))).ToArray()
+        Return Ui.Report(f.DataGridView1, "SelfNumber", "PayMethod", "AccSub", "BillIn", "BillOut", "BillYe")
     End Function
 
     <Fact>
@@ -242,12 +225,7 @@ Public Class CashTests
         Dim f As New frmCheckCashKc
         f.Show()
         f.TreeView1.SelectedNode = f.TreeView1.Nodes(0)
-        db.LogIn("user")
-        Try
-            Ui.ClickTool(f.ToolBar1, "Excel")
-        Finally
-            db.LogIn("admin")
-        End Try
+        db.AsUser("user", Sub() Ui.ClickTool(f.ToolBar1, "Excel"))
         f.Close()
         Assert.Equal({"您没有此操作权限！"}, Modal.Messages)
     End Sub
@@ -264,12 +242,8 @@ Public Class CashTests
         Ui.ClickTool(f.ToolBar1, "Caption")
         Assert.Equal("结余", f.DataGridView1.Columns("BillYe").HeaderText)
         Assert.Equal("结余", db.Scalar("SELECT FieldCaption FROM Stru_Rpt_CashBill WHERE FieldName=@n", "BillYe"))
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xls")
-        SaveFileAs(file)
-        Ui.ClickTool(f.ToolBar1, "Excel")
+        Dim lines = Exported(Sub() Ui.ClickTool(f.ToolBar1, "Excel"))
         f.Close()
-        Dim lines = IO.File.ReadAllLines(file)
-        IO.File.Delete(file)
         Assert.Equal(String.Join(vbTab, "序号", "日期", "收付方式", "客户/单位", "项目", "收入", "支出", "结余"), lines(0))
         Assert.Equal(String.Join(vbTab, "总计", "", "", "", "", "1200", "450", "750"), lines(3))
         Assert.Equal({"导出成功！"}, Modal.Messages)
@@ -300,8 +274,7 @@ Public Class StockTests
     End Function
 
     Private Shared Function Report(f As frmRptProductKc) As String()
-        Return CType(f.DataGridView1.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(
-            Function(r) String.Join(" ", r("SelfNumber"), r("ClientName"), r("GoodsName"), r("GoodsCountry"), r("GoodsMetering"), r("GoodsInAmount"), r("GoodsOutAmount"), r("GoodsKcAmount"))).ToArray()
+        Return Ui.Report(f.DataGridView1, "SelfNumber", "ClientName", "GoodsName", "GoodsCountry", "GoodsMetering", "GoodsInAmount", "GoodsOutAmount", "GoodsKcAmount")
     End Function
 
     <Fact>
@@ -344,12 +317,8 @@ Public Class StockTests
                                  End Sub)
         Ui.ClickTool(f.ToolBar1, "Caption")
         Assert.Equal("结存", f.DataGridView1.Columns("GoodsKcAmount").HeaderText)
-        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xls")
-        SaveFileAs(file)
-        Ui.ClickTool(f.ToolBar1, "Excel")
+        Dim lines = Exported(Sub() Ui.ClickTool(f.ToolBar1, "Excel"))
         f.Close()
-        Dim lines = IO.File.ReadAllLines(file)
-        IO.File.Delete(file)
         Assert.Equal({String.Join(vbTab, "单号", "客户名称", "产品名称", "规格", "单位", "入库数量", "入库号码", "出库数量", "出库号码", "结存"),
                       String.Join(vbTab, "No0", "示例收付客户", "画册", "16开", "本", "800", "", "200", "", "600")}, lines)
         Assert.Equal({"导出成功！"}, Modal.Messages)
@@ -414,16 +383,13 @@ Public Class MaintenanceTests
     Public Sub EachStepNeedsItsOwnRight()
         db.Execute("INSERT INTO Machine_Plan (Sys_RecordNo, BillDate, MachineName, BaoyangZhouqi, BaoyangRenshu) VALUES (11, @d, @m, 7, 0)", Today, "覆膜机")
         db.Execute("UPDATE _AllUsers SET P518=1 WHERE MyUserName=@u", "user")
-        db.LogIn("user")
-        Try
-            Dim f = Open()
-            Choose(f, "覆膜机")
-            f.btnCheck.PerformClick()
-            f.btnSave.PerformClick()
-            f.Close()
-        Finally
-            db.LogIn("admin")
-        End Try
+        db.AsUser("user", Sub()
+                              Dim f = Open()
+                              Choose(f, "覆膜机")
+                              f.btnCheck.PerformClick()
+                              f.btnSave.PerformClick()
+                              f.Close()
+                          End Sub)
         Assert.Equal({"您没有此操作权限！", "您没有此操作权限！"}, Modal.Messages)
     End Sub
 End Class

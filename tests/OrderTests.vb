@@ -17,16 +17,6 @@ Public Class OrderTests
                    " VALUES (@n, @w, N'华文出版社', N'周明', @g, N'A4', 10000, N'本', 0.5, 5000, @c)", no, writer, goods, checked)
     End Sub
 
-    Private Sub Line(table As String, columns As String, ParamArray values As Object())
-        Dim names = String.Join(", ", Enumerable.Range(0, values.Length).Select(Function(i) "@v" & i))
-        db.Execute("INSERT INTO " & table & " (Sys_RecordNo, " & columns & ") VALUES (@r, " & names & ")",
-                   New Object() {TableMaxRecord(table, "Sys_RecordNo") + 1}.Concat(values).ToArray())
-    End Sub
-
-    Private Function Lines(table As String, columns As String, no As String) As Object()()
-        Return db.Rows("SELECT " & columns & " FROM " & table & " WHERE SelfNumber=@n ORDER BY Sys_RecordNo", no).Rows.Cast(Of DataRow)().Select(Function(r) r.ItemArray).ToArray()
-    End Function
-
     Private Function Header(columns As String, no As String) As Object()
         Return db.Rows("SELECT " & columns & " FROM Idt_SaleIndent WHERE SelfNumber=@n", no).Rows(0).ItemArray
     End Function
@@ -47,14 +37,7 @@ Public Class OrderTests
     ''' <summary>The next modal T, which opens a dialog in its Load, is driven once that Load is done: T shows
     ''' before that dialog and is handed the handler queued first, so queue this before the dialog's.</summary>
     Private Shared Sub DriveAfterLoad(Of T As Form)(handle As Action(Of T))
-        Modal.Drive(Of T)(Sub(f) f.BeginInvoke(New Action(Sub()
-                                                               Try
-                                                                   handle(f)
-                                                               Catch ex As Exception
-                                                                   Modal.Messages.Add(f.GetType().Name & ": " & ex.Message)
-                                                                   f.Close()
-                                                               End Try
-                                                           End Sub)))
+        Modal.Drive(Of T)(Sub(f) f.BeginInvoke(New Action(Sub() Modal.Run(Sub(x) handle(DirectCast(x, T)), f, Sub(x) x.Close()))))
     End Sub
 
     ''' <summary>Types an order for the example client into the order window; leaving the amount sets the unit price.</summary>
@@ -104,15 +87,10 @@ Public Class OrderTests
         Order("DD2024060001", "user")
         Order("DD2024060002", "admin")
         db.Execute("UPDATE _AllUsers SET P31=1, P33=1 WHERE MyUserName='user'")
-        db.LogIn("user")
-        Try
-            OrderList(True, Sub(w)
-                                Pick(w.DataGridView1, "SelfNumber", "DD2024060001")
-                                ClickTool(w.ToolBar1, "Chk")
-                            End Sub)
-        Finally
-            db.LogIn("admin")
-        End Try
+        db.AsUser("user", Sub() OrderList(True, Sub(w)
+                                                    Pick(w.DataGridView1, "SelfNumber", "DD2024060001")
+                                                    ClickTool(w.ToolBar1, "Chk")
+                                                End Sub))
         OrderList(True, Sub(w)
                             For Each no In {"DD2024060001", "DD2024060002"}
                                 Pick(w.DataGridView1, "SelfNumber", no)
@@ -158,11 +136,11 @@ Public Class OrderTests
     Public Sub AnOldOrderIsCopiedWithItsLinesIntoANewOne()
         Order("DD2024060005", "user", checked:=True, goods:="年报画册")
         db.Execute("UPDATE Idt_SaleIndent SET GoodsMemoYs=N'四色印刷', IdtKdEnd=1, WriteGDPerson=N'user', CalcNumber=N'BJ2024060009' WHERE SelfNumber='DD2024060005'")
-        Line("Idt_SaleIndent_PaperDtl", "SelfNumber, UnitName, GoodsTopID, UnitPaperName, UnitPaperTotal, UnitPaperZL, UnitPaperWjg, UnitJiTai, UnitBillDate", "DD2024060005", "封面", "普通单张纸", "157克国产正度铜版纸", 700.0, False, False, "海德堡四色机", Today)
-        Line("Idt_SaleIndent_PaperDtl", "SelfNumber, UnitName, GoodsTopID, UnitPaperName, UnitPaperTotal, UnitPaperZL, UnitPaperWjg", "DD2024060005", "内文", "普通单张纸", "128克进口大度铜版纸", 1500.0, False, True)
-        Line("Idt_SaleIndent_YqDtl", "SelfNumber, UnitItem, UnitPsName, UnitAmount, UnitWjg", "DD2024060005", "PS版晒版", "PS版1030", 8.0, False)
-        Line("Idt_SaleIndent_YhDtl", "SelfNumber, UnitItem, UnitAmount, UnitPrice, UnitSum", "DD2024060005", "骑马钉", 10000.0, 0.02, 200.0)
-        Line("Idt_SaleIndent_OtherDtl", "SelfNumber, UnitItem, UnitSum", "DD2024060005", "平衡", 100.0)
+        db.Line("Idt_SaleIndent_PaperDtl", "SelfNumber, UnitName, GoodsTopID, UnitPaperName, UnitPaperTotal, UnitPaperZL, UnitPaperWjg, UnitJiTai, UnitBillDate", "DD2024060005", "封面", "普通单张纸", "157克国产正度铜版纸", 700.0, False, False, "海德堡四色机", Today)
+        db.Line("Idt_SaleIndent_PaperDtl", "SelfNumber, UnitName, GoodsTopID, UnitPaperName, UnitPaperTotal, UnitPaperZL, UnitPaperWjg", "DD2024060005", "内文", "普通单张纸", "128克进口大度铜版纸", 1500.0, False, True)
+        db.Line("Idt_SaleIndent_YqDtl", "SelfNumber, UnitItem, UnitPsName, UnitAmount, UnitWjg", "DD2024060005", "PS版晒版", "PS版1030", 8.0, False)
+        db.Line("Idt_SaleIndent_YhDtl", "SelfNumber, UnitItem, UnitAmount, UnitPrice, UnitSum", "DD2024060005", "骑马钉", 10000.0, 0.02, 200.0)
+        db.Line("Idt_SaleIndent_OtherDtl", "SelfNumber, UnitItem, UnitSum", "DD2024060005", "平衡", 100.0)
         Dim no As String = Nothing, shown As String = Nothing
         OrderList(True, Sub(w)
                             Modal.Drive(Of frmTypeINHt)(Sub(h)
@@ -184,18 +162,18 @@ Public Class OrderTests
         Assert.Equal(New Object() {"华文出版社", "年报画册", 10000.0, 5000.0, "四色印刷", "admin", "", "", False, False},
                      Header("ClientName, GoodsName, GoodsAmount, GoodsSum, GoodsMemoYs, WritePerson, WriteGDPerson, CalcNumber, IdtChecked, IdtKdEnd", no))
         Assert.Equal({New Object() {"封面", "157克国产正度铜版纸", 700.0, False, "海德堡四色机", DBNull.Value}, New Object() {"内文", "128克进口大度铜版纸", 1500.0, True, "", DBNull.Value}},
-                     Lines("Idt_SaleIndent_PaperDtl", "UnitName, UnitPaperName, UnitPaperTotal, UnitPaperWjg, UnitJiTai, UnitBillDate", no))
-        Assert.Equal({New Object() {"PS版晒版", "PS版1030", 8.0}}, Lines("Idt_SaleIndent_YqDtl", "UnitItem, UnitPsName, UnitAmount", no))
-        Assert.Equal({New Object() {"骑马钉", 10000.0, 200.0}}, Lines("Idt_SaleIndent_YhDtl", "UnitItem, UnitAmount, UnitSum", no))
-        Assert.Empty(Lines("Idt_SaleIndent_OtherDtl", "UnitSum", no))
+                     db.Lines("Idt_SaleIndent_PaperDtl", "UnitName, UnitPaperName, UnitPaperTotal, UnitPaperWjg, UnitJiTai, UnitBillDate", no))
+        Assert.Equal({New Object() {"PS版晒版", "PS版1030", 8.0}}, db.Lines("Idt_SaleIndent_YqDtl", "UnitItem, UnitPsName, UnitAmount", no))
+        Assert.Equal({New Object() {"骑马钉", 10000.0, 200.0}}, db.Lines("Idt_SaleIndent_YhDtl", "UnitItem, UnitAmount, UnitSum", no))
+        Assert.Empty(db.Lines("Idt_SaleIndent_OtherDtl", "UnitSum", no))
     End Sub
 
     <Fact>
     Public Sub AQuoteIsCopiedIntoANewOrderWhichMarksItOrdered()
         db.Execute("INSERT INTO Idt_SaleCalc (SelfNumber, ClientName, SalesPerson, GoodsName, GoodsCountry, GoodsAmount, GoodsMetering, GoodsPrice, GoodsSum, ZhuangDingFs)" &
                    " VALUES (N'BJ2024060001', N'华文出版社', N'周明', N'校庆纪念册', N'A4', 2000, N'本', 3, 6000, N'胶装')")
-        Line("Idt_SaleCalc_PaperDtl", "SelfNumber, UnitName, GoodsTopID, UnitPaperName, UnitPaperTotal, UnitPaperSum, UnitSum", "BJ2024060001", "内文", "普通单张纸", "157克国产正度铜版纸", 900.0, 729.0, 400.0)
-        Line("Idt_SaleCalc_YhDtl", "SelfNumber, UnitName, UnitItem, UnitAmount, UnitPrice, UnitSum", "BJ2024060001", "装订", "胶装", 2000.0, 0.05, 100.0)
+        db.Line("Idt_SaleCalc_PaperDtl", "SelfNumber, UnitName, GoodsTopID, UnitPaperName, UnitPaperTotal, UnitPaperSum, UnitSum", "BJ2024060001", "内文", "普通单张纸", "157克国产正度铜版纸", 900.0, 729.0, 400.0)
+        db.Line("Idt_SaleCalc_YhDtl", "SelfNumber, UnitName, UnitItem, UnitAmount, UnitPrice, UnitSum", "BJ2024060001", "装订", "胶装", 2000.0, 0.05, 100.0)
         Dim no As String = Nothing
         OrderList(True, Sub(w)
                             Modal.Drive(Of frmTypeINHt)(Sub(h)
@@ -212,8 +190,8 @@ Public Class OrderTests
                             ClickTool(w.ToolBar1, "New")
                         End Sub)
         Assert.Equal(New Object() {"BJ2024060001", "校庆纪念册", 2000.0, 6000.0}, Header("CalcNumber, GoodsName, GoodsAmount, GoodsSum", no))
-        Assert.Equal({New Object() {"内文", "157克国产正度铜版纸", 900.0, False, False}}, Lines("Idt_SaleIndent_PaperDtl", "UnitName, UnitPaperName, UnitPaperTotal, UnitPaperZL, UnitPaperWjg", no))
-        Assert.Equal({New Object() {"胶装", 2000.0, 100.0}}, Lines("Idt_SaleIndent_YhDtl", "UnitItem, UnitAmount, UnitSum", no))
+        Assert.Equal({New Object() {"内文", "157克国产正度铜版纸", 900.0, False, False}}, db.Lines("Idt_SaleIndent_PaperDtl", "UnitName, UnitPaperName, UnitPaperTotal, UnitPaperZL, UnitPaperWjg", no))
+        Assert.Equal({New Object() {"胶装", 2000.0, 100.0}}, db.Lines("Idt_SaleIndent_YhDtl", "UnitItem, UnitAmount, UnitSum", no))
         Assert.Equal(1, db.Scalar("SELECT Tag1 FROM Idt_SaleCalc WHERE SelfNumber=N'BJ2024060001'"))
     End Sub
 
@@ -255,8 +233,8 @@ Public Class OrderTests
         Assert.DoesNotContain("DD2024060007", offered)
         Assert.Equal(New Object() {True, "admin", "四色印刷", 506.0, 240.0, 600.0, 200.0, 3454.0}, Header("IdtKdEnd, WriteGDPerson, GoodsMemoYs, GoodsPaperSum, GoodsYqSum, GoodsYsSum, GoodsYhSum, GoodsBanSum", "DD2024060006"))
         Assert.Equal({New Object() {"内文", "普通单张纸", "157克国产正度铜版纸", 1250.0, 625.0, 0.81, 506.0, 600.0}},
-                     Lines("Idt_SaleIndent_PaperDtl", "UnitName, GoodsTopID, UnitPaperName, UnitPaperTotal, UnitPaperDaTotal, UnitPaperPrice, UnitPaperSum, UnitSum", "DD2024060006"))
-        Assert.Equal({New Object() {"平衡", 3454.0}}, Lines("Idt_SaleIndent_OtherDtl", "UnitItem, UnitSum", "DD2024060006"))
+                     db.Lines("Idt_SaleIndent_PaperDtl", "UnitName, GoodsTopID, UnitPaperName, UnitPaperTotal, UnitPaperDaTotal, UnitPaperPrice, UnitPaperSum, UnitSum", "DD2024060006"))
+        Assert.Equal({New Object() {"平衡", 3454.0}}, db.Lines("Idt_SaleIndent_OtherDtl", "UnitItem, UnitSum", "DD2024060006"))
 
         Dim listed As String() = Nothing
         Dim pages As New List(Of Integer)
@@ -277,7 +255,7 @@ Public Class OrderTests
         Assert.DoesNotContain("DD2024060007", listed)
         Assert.Equal({1}, pages)
         Assert.Equal(New Object() {100.0, 3554.0}, Header("GoodsYhSum, GoodsBanSum", "DD2024060006"))
-        Assert.Equal({New Object() {"平衡", 3554.0}}, Lines("Idt_SaleIndent_OtherDtl", "UnitItem, UnitSum", "DD2024060006"))
+        Assert.Equal({New Object() {"平衡", 3554.0}}, db.Lines("Idt_SaleIndent_OtherDtl", "UnitItem, UnitSum", "DD2024060006"))
         Assert.Equal({"确实保存吗？", "保存完毕！", "确实保存吗？", "保存完毕！"}, Modal.Messages)
     End Sub
 
@@ -285,7 +263,7 @@ Public Class OrderTests
     Private Sub WorkOrder(no As String, drive As Action(Of frmTypeINPro), Optional look As Boolean = False)
         Order(no, "admin", checked:=True)
         db.Execute("UPDATE Idt_SaleIndent SET IdtKdEnd=1 WHERE SelfNumber=@n", no)
-        Line("Idt_SaleIndent_PaperDtl", "SelfNumber, UnitName, GoodsTopID, UnitPaperName, UnitIniSize, UnitPaperSizeX, UnitPaperSizeY, UnitPaperWeight, UnitPaperPriceD, UnitPaperPrice, UnitVersion, UnitPshu," &
+        db.Line("Idt_SaleIndent_PaperDtl", "SelfNumber, UnitName, GoodsTopID, UnitPaperName, UnitIniSize, UnitPaperSizeX, UnitPaperSizeY, UnitPaperWeight, UnitPaperPriceD, UnitPaperPrice, UnitVersion, UnitPshu," &
              " UnitYZVersion, UnitPaperAmount, UnitPaperFang, UnitPaperTotal, UnitPaperDaTotal, UnitPaperDaZhang, UnitPaperSum, UnitPSTaoShu, UnitYSZdsf, UnitSum",
              no, "封面", "普通单张纸", "157克国产正度铜版纸", 2, 787.0, 1092.0, 157.0, 6000.0, 0.81, 16.0, 1, 2, 1250.0, 50.0, 1300.0, 650.0, 1.3, 526.5, 2.0, 300.0, 600.0)
         OrderList(False, Sub(w)
@@ -308,7 +286,7 @@ Public Class OrderTests
                       ClickTool(p.ToolBar1, "Save")
                   End Sub)
         Assert.Equal({"确实保存吗？", "保存完毕！"}, Modal.Messages)
-        Assert.Equal({New Object() {"海德堡四色机"}}, Lines("Idt_SaleIndent_PaperDtl", "UnitJiTai", "DD2024060008"))
+        Assert.Equal({New Object() {"海德堡四色机"}}, db.Lines("Idt_SaleIndent_PaperDtl", "UnitJiTai", "DD2024060008"))
     End Sub
 
     <Fact>
@@ -319,7 +297,7 @@ Public Class OrderTests
                       ClickTool(p.ToolBar1, "Save")
                   End Sub)
         Assert.Equal({"确实保存吗？", "保存完毕！"}, Modal.Messages)
-        Assert.Equal({New Object() {"封面"}}, Lines("Idt_SaleIndent_PaperDtl", "UnitName", "DD2024060009"))
+        Assert.Equal({New Object() {"封面"}}, db.Lines("Idt_SaleIndent_PaperDtl", "UnitName", "DD2024060009"))
     End Sub
 
     <Fact>

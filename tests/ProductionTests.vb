@@ -19,28 +19,6 @@ Public Class ProductionTests
                    " VALUES (@n, @d, @c, @s, N'产品画册', 1000, N'本', @p, @sum, N'下周五', @k, @kd)", no, billDate, client, client & "业务", sum / 1000, sum, checkedOrder, kd)
     End Sub
 
-    ''' <summary>A line of an order's detail table, numbered as the program numbers lines; returns its number.</summary>
-    Private Function Line(table As String, columns As String, ParamArray values As Object()) As Long
-        Dim no = TableMaxRecord(table, "Sys_RecordNo") + 1
-        Dim names = String.Join(", ", Enumerable.Range(0, values.Length).Select(Function(i) "@v" & i))
-        db.Execute("INSERT INTO " & table & " (Sys_RecordNo, " & columns & ") VALUES (@r, " & names & ")", New Object() {no}.Concat(values).ToArray())
-        Return no
-    End Function
-
-    Private Shared Sub Choose(tree As TreeView, text As String)
-        tree.SelectedNode = Nodes(tree.Nodes).First(Function(n) n.Text = text)
-    End Sub
-
-    Private Shared Function Nodes(list As TreeNodeCollection) As IEnumerable(Of TreeNode)
-        Return list.Cast(Of TreeNode)().SelectMany(Function(n) {n}.Concat(Nodes(n.Nodes)))
-    End Function
-
-    ''' <summary>The rows of a grid's table, each as the values of these columns joined by spaces.</summary>
-    Private Shared Function Report(grid As DataGridView, ParamArray columns As String()) As String()
-        Return CType(grid.DataSource, DataTable).Rows.Cast(Of DataRow)().Where(Function(r) r.RowState <> DataRowState.Deleted).Select(
-            Function(r) String.Join(" ", columns.Select(Function(c) Convert.ToString(r(c))))).ToArray()
-    End Function
-
     Private Shared Function Row(grid As DataGridView, column As String, value As Object) As DataRow
         Return CType(grid.DataSource, DataTable).Rows.Cast(Of DataRow)().Single(Function(r) Convert.ToString(r(column)) = Convert.ToString(value))
     End Function
@@ -64,11 +42,11 @@ Public Class ProductionTests
     Public Sub OrderDetailStatisticsAddUpEachOrdersLinesByClass()
         Order("DD-MX-01", "明细客户", 5000, Today)
         Order("DD-MX-02", "明细客户", 300, Today)
-        Line("Idt_SaleIndent_PaperDtl", "SelfNumber, UnitName, UnitPaperSum, UnitSum", "DD-MX-01", "封面", 800.0, 600.0)
-        Line("Idt_SaleIndent_PaperDtl", "SelfNumber, UnitName, UnitPaperSum, UnitSum", "DD-MX-01", "内文", 1200.0, 900.0)
-        Line("Idt_SaleIndent_YqDtl", "SelfNumber, UnitItem, UnitSum", "DD-MX-01", "晒版", 160.0)
-        Line("Idt_SaleIndent_YhDtl", "SelfNumber, UnitItem, UnitSum", "DD-MX-01", "覆膜", 240.0)
-        Line("Idt_SaleIndent_OtherDtl", "SelfNumber, UnitItem, UnitSum", "DD-MX-02", "运费", 50.0)
+        db.Line("Idt_SaleIndent_PaperDtl", "SelfNumber, UnitName, UnitPaperSum, UnitSum", "DD-MX-01", "封面", 800.0, 600.0)
+        db.Line("Idt_SaleIndent_PaperDtl", "SelfNumber, UnitName, UnitPaperSum, UnitSum", "DD-MX-01", "内文", 1200.0, 900.0)
+        db.Line("Idt_SaleIndent_YqDtl", "SelfNumber, UnitItem, UnitSum", "DD-MX-01", "晒版", 160.0)
+        db.Line("Idt_SaleIndent_YhDtl", "SelfNumber, UnitItem, UnitSum", "DD-MX-01", "覆膜", 240.0)
+        db.Line("Idt_SaleIndent_OtherDtl", "SelfNumber, UnitItem, UnitSum", "DD-MX-02", "运费", 50.0)
         Dim f As New frmSaleDtlTj
         f.Show()
         Choose(f.TreeView1, "明细客户")
@@ -81,9 +59,9 @@ Public Class ProductionTests
     Public Sub OrderClassListShowsOneDetailTablesLinesWithTheirOrdersAndOpensTheWorkOrder()
         Order("DD-FL-01", "分类客户", 3000, Today, kd:=True)
         Order("DD-FL-02", "分类客户", 1000, Today)
-        Line("Idt_SaleIndent_YhDtl", "SelfNumber, UnitName, UnitItem, UnitAmount, UnitSum", "DD-FL-01", "封面", "覆膜", 1000.0, 200.0)
-        Line("Idt_SaleIndent_YhDtl", "SelfNumber, UnitName, UnitItem, UnitAmount, UnitSum", "DD-FL-01", "成品", "胶装", 1000.0, 500.0)
-        Line("Idt_SaleIndent_YqDtl", "SelfNumber, UnitItem, UnitAmount, UnitSum", "DD-FL-02", "排版", 1.0, 80.0)
+        db.Line("Idt_SaleIndent_YhDtl", "SelfNumber, UnitName, UnitItem, UnitAmount, UnitSum", "DD-FL-01", "封面", "覆膜", 1000.0, 200.0)
+        db.Line("Idt_SaleIndent_YhDtl", "SelfNumber, UnitName, UnitItem, UnitAmount, UnitSum", "DD-FL-01", "成品", "胶装", 1000.0, 500.0)
+        db.Line("Idt_SaleIndent_YqDtl", "SelfNumber, UnitItem, UnitAmount, UnitSum", "DD-FL-02", "排版", 1.0, 80.0)
         Dim f As New frmQueryGdData With {.tableIdtName = "Idt_SaleIndent", .DtlIdtName = "Idt_SaleIndent_YhDtl"}
         f.Show()
         Assert.Equal("定单分类明细表（印后）", f.Text)
@@ -141,9 +119,9 @@ Public Class ProductionTests
     Public Sub PrintSchedulePutsLinesOnPressesAndThePressTasksListThem()
         Order("DD-PB-01", "排班客户", 4000, Today, kd:=True)
         Order("DD-PB-02", "排班客户", 1000, Today)
-        Dim cover = Line("Idt_SaleIndent_PaperDtl", "SelfNumber, UnitName, UnitPaperName, UnitPaperTotal", "DD-PB-01", "封面", "157克铜版纸", 500.0)
-        Dim inner = Line("Idt_SaleIndent_PaperDtl", "SelfNumber, UnitName, UnitPaperName, UnitPaperTotal", "DD-PB-01", "内文", "80克双胶纸", 4000.0)
-        Dim notMade = Line("Idt_SaleIndent_PaperDtl", "SelfNumber, UnitName, UnitPaperName, UnitPaperTotal", "DD-PB-02", "内文", "80克双胶纸", 100.0)
+        Dim cover = db.Line("Idt_SaleIndent_PaperDtl", "SelfNumber, UnitName, UnitPaperName, UnitPaperTotal", "DD-PB-01", "封面", "157克铜版纸", 500.0)
+        Dim inner = db.Line("Idt_SaleIndent_PaperDtl", "SelfNumber, UnitName, UnitPaperName, UnitPaperTotal", "DD-PB-01", "内文", "80克双胶纸", 4000.0)
+        Dim notMade = db.Line("Idt_SaleIndent_PaperDtl", "SelfNumber, UnitName, UnitPaperName, UnitPaperTotal", "DD-PB-02", "内文", "80克双胶纸", 100.0)
         Dim day = Today.AddDays(3)
         Dim f As New frmPaiBan With {.DtlIdtName = "Idt_SaleIndent_PaperDtl"}
         Dim listed As String() = Nothing
@@ -183,12 +161,12 @@ Public Class ProductionTests
     Public Sub ProcessProgressSetsEachStepOfAnOrderAgainstTheDailyReports()
         Order("DD-JD-01", "进度客户", 6000, Today, kd:=True)
         Order("DD-JD-02", "进度客户", 1000, Today)
-        Line("Idt_SaleIndent_YqDtl", "SelfNumber, UnitItem, UnitAmount", "DD-JD-01", "排版", 1.0)
-        Line("Idt_SaleIndent_YqDtl", "SelfNumber, UnitItem, UnitAmount", "DD-JD-01", "晒版", 4.0)
-        Line("Idt_SaleIndent_PaperDtl", "SelfNumber, UnitName, UnitPaperTotal, UnitBillDate", "DD-JD-01", "封面", 500.0, Today.AddDays(2))
-        Line("Idt_SaleIndent_PaperDtl", "SelfNumber, UnitName, UnitPaperTotal, UnitBillDate", "DD-JD-01", "内文", 1000.0, Today.AddDays(1))
-        Line("Idt_SaleIndent_YhDtl", "SelfNumber, UnitName, UnitItem, UnitAmount", "DD-JD-01", "封面", "覆膜", 1000.0)
-        Line("Idt_SaleIndent_YqDtl", "SelfNumber, UnitItem, UnitAmount", "DD-JD-02", "排版", 1.0)
+        db.Line("Idt_SaleIndent_YqDtl", "SelfNumber, UnitItem, UnitAmount", "DD-JD-01", "排版", 1.0)
+        db.Line("Idt_SaleIndent_YqDtl", "SelfNumber, UnitItem, UnitAmount", "DD-JD-01", "晒版", 4.0)
+        db.Line("Idt_SaleIndent_PaperDtl", "SelfNumber, UnitName, UnitPaperTotal, UnitBillDate", "DD-JD-01", "封面", 500.0, Today.AddDays(2))
+        db.Line("Idt_SaleIndent_PaperDtl", "SelfNumber, UnitName, UnitPaperTotal, UnitBillDate", "DD-JD-01", "内文", 1000.0, Today.AddDays(1))
+        db.Line("Idt_SaleIndent_YhDtl", "SelfNumber, UnitName, UnitItem, UnitAmount", "DD-JD-01", "封面", "覆膜", 1000.0)
+        db.Line("Idt_SaleIndent_YqDtl", "SelfNumber, UnitItem, UnitAmount", "DD-JD-02", "排版", 1.0)
         db.Execute("INSERT INTO DayReport_Wage (SelfNumber, EmployeName, IndentNumber, ProcessName, WorkAmount) VALUES ('RB-JD-01', N'张三', 'DD-JD-01', N'晒版', 4)," &
                    " ('RB-JD-02', N'张三', 'DD-JD-01', N'印刷', 600), ('RB-JD-03', N'李四', 'DD-JD-01', N'印刷', 200), ('RB-JD-04', N'李四', 'DD-JD-01', N'覆膜', 300), ('RB-JD-05', N'李四', 'DD-JD-02', N'覆膜', 50)")
         Dim f As New frmGdJdque
@@ -204,18 +182,15 @@ Public Class ProductionTests
         Order("DD-BJ-01", "标记客户", 2000, Today, kd:=True)
         ' With only P610 the window opens to look: the mark cannot be changed or saved.
         db.Execute("INSERT INTO _AllUsers (MyUserName, MyPassWord, MyUserRole, P610) VALUES ('jindu', '888888', N'操作员', 1)")
-        db.LogIn("jindu")
-        Try
-            Dim look As New frmGdJdSetQue With {.tableIdtName = "Idt_SaleIndent", .allowBj = havePermit("P92", CurrentUserName)}
-            look.Show()
-            Dim lookGrid = look.CbxDataGridView1.UserDGView
-            Assert.True(lookGrid.Columns("IdtJdMark").Visible And lookGrid.Columns("IdtJdMark").ReadOnly)
-            Row(lookGrid, "SelfNumber", "DD-BJ-01")("IdtJdMark") = "印刷"
-            ClickTool(look.ToolBar1, "Save")
-            look.Close()
-        Finally
-            db.LogIn("admin")
-        End Try
+        db.AsUser("jindu", Sub()
+                               Dim look As New frmGdJdSetQue With {.tableIdtName = "Idt_SaleIndent", .allowBj = havePermit("P92", CurrentUserName)}
+                               look.Show()
+                               Dim lookGrid = look.CbxDataGridView1.UserDGView
+                               Assert.True(lookGrid.Columns("IdtJdMark").Visible And lookGrid.Columns("IdtJdMark").ReadOnly)
+                               Row(lookGrid, "SelfNumber", "DD-BJ-01")("IdtJdMark") = "印刷"
+                               ClickTool(look.ToolBar1, "Save")
+                               look.Close()
+                           End Sub)
         Assert.Equal({"您没有此操作权限！", "不存盘退出吗？"}, Modal.Messages)
         Assert.Equal(DBNull.Value, db.Scalar("SELECT IdtJdMark FROM Idt_SaleIndent WHERE SelfNumber='DD-BJ-01'"))
 

@@ -9,16 +9,6 @@ Public Class QuoteTests
         Modal.Reset()
     End Sub
 
-    Private Shared Sub Choose(c As ComboBox, item As String)
-        c.SelectedIndex = c.FindStringExact(item)
-        Assert.NotEqual(-1, c.SelectedIndex)
-    End Sub
-
-    ''' <summary>Ticks the pick row of a pre- or post-press panel whose process is named group.</summary>
-    Private Shared Sub Tick(panel As Panel, group As String)
-        panel.Controls.Cast(Of Control)().SelectMany(Function(r) r.Controls.OfType(Of CheckBox)()).Single(Function(c) c.Text = group).Checked = True
-    End Sub
-
     ''' <summary>The number the next document of this month with the prefix gets.</summary>
     Private Function NextNumber(prefix As String) As String
         Return prefix & month & (CInt(db.Scalar("SELECT count(*) FROM " & If(prefix = "BJ", "Idt_SaleCalc", "Idt_SaleIndent") & " WHERE SelfNumber LIKE @p", prefix & month & "%")) + 1).ToString("0000")

@@ -13,16 +13,6 @@ Public Class QuoteTests2
         Modal.Reset()
     End Sub
 
-    Private Shared Sub Choose(c As ComboBox, item As String)
-        c.SelectedIndex = c.FindStringExact(item)
-        Assert.NotEqual(-1, c.SelectedIndex)
-    End Sub
-
-    ''' <summary>Ticks the pick row of a post-press panel whose process is named group.</summary>
-    Private Shared Sub Tick(panel As Panel, group As String)
-        panel.Controls.Cast(Of Control)().SelectMany(Function(r) r.Controls.OfType(Of CheckBox)()).Single(Function(c) c.Text = group).Checked = True
-    End Sub
-
     Private Shared Function Open(Of T As {frmJiaHua, New})(qty As String) As T
         Dim f As New T
         f.Show()

@@ -17,21 +17,6 @@ Public Class ReportTests
         Return f
     End Function
 
-    ''' <summary>Selects the first node of the tree with this text, as a click on it does.</summary>
-    Private Shared Sub Choose(tree As TreeView, text As String)
-        tree.SelectedNode = Nodes(tree.Nodes).First(Function(n) n.Text = text)
-    End Sub
-
-    Private Shared Function Nodes(list As TreeNodeCollection) As IEnumerable(Of TreeNode)
-        Return list.Cast(Of TreeNode)().SelectMany(Function(n) {n}.Concat(Nodes(n.Nodes)))
-    End Function
-
-    ''' <summary>The report's rows, each as the values of these columns joined by spaces.</summary>
-    Private Shared Function Report(grid As DataGridView, ParamArray columns As String()) As String()
-        Return CType(grid.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(
-            Function(r) String.Join(" ", columns.Select(Function(c) Convert.ToString(r(c))))).ToArray()
-    End Function
-
     ''' <summary>A sales order of 1000 copies.</summary>
     Private Sub Order(no As String, client As String, sum As Double, checkedOrder As Boolean, billDate As Date)
         db.Execute("INSERT INTO Idt_SaleIndent (SelfNumber, BillDate, ClientName, GoodsName, GoodsAmount, GoodsMetering, GoodsPrice, GoodsSum, IdtChecked) VALUES (@n, @d, @c, N'产品画册', 1000, N'本', @p, @s, @k)",
@@ -43,8 +28,7 @@ Public Class ReportTests
         db.Execute("INSERT INTO " & table & " (SelfNumber, BillDate, " & header & ") VALUES (@n, @d, @v)", no, billDate, headerValue)
         Dim names = Enumerable.Range(0, line.Length \ 2).Select(Function(i) CStr(line(2 * i))).ToArray()
         Dim values = Enumerable.Range(0, line.Length \ 2).Select(Function(i) line(2 * i + 1))
-        db.Execute("INSERT INTO " & table & "_Dtl (Sys_RecordNo, SelfNumber, " & String.Join(", ", names) & ") VALUES (@r, @n, " & String.Join(", ", names.Select(Function(c) "@" & c)) & ")",
-                   {CObj(TableMaxRecord(table & "_Dtl", "Sys_RecordNo") + 1), no}.Concat(values).ToArray())
+        db.Line(table & "_Dtl", "SelfNumber, " & String.Join(", ", names), {CObj(no)}.Concat(values).ToArray())
     End Sub
 
     Private Sub Payment(table As String, no As String, billDate As Date, client As String, paySum As Double, Optional recede As Double = 0)
@@ -153,12 +137,8 @@ Public Class ReportTests
                                      s.btnSave.PerformClick()
                                  End Sub)
         ClickTool(f.ToolBar1, "Caption")
-        Dim file = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xls")
-        SaveFileAs(file)
-        ClickTool(f.ToolBar1, "Excel")
+        Dim lines = Exported(Sub() ClickTool(f.ToolBar1, "Excel"))
         f.Close()
-        Dim lines = IO.File.ReadAllLines(file)
-        IO.File.Delete(file)
         Assert.Equal({String.Join(vbTab, "员工", "部门", "数量", "计件工资"), String.Join(vbTab, "总计", "", "3500", "180")}, {lines(0), lines(3)})
         Assert.Equal({"导出成功！"}, Modal.Messages)
     End Sub
@@ -223,7 +203,7 @@ Public Class ReportTests
         Order("DD-TJ-02", "统计客户", 1000, True, New Date(2020, 3, 10))
         Order("DD-TJ-03", "统计客户", 1000, False, New Date(2020, 3, 11))
         For Each l In {({"DD-TJ-01", "海德堡四色机", 300}), ({"DD-TJ-01", "小森对开机", 200}), ({"DD-TJ-02", "海德堡四色机", 100}), ({"DD-TJ-03", "海德堡四色机", 999})}
-            db.Execute("INSERT INTO Idt_SaleIndent_PaperDtl (Sys_RecordNo, SelfNumber, UnitJiTai, UnitSum) VALUES (@r, @n, @j, @s)", TableMaxRecord("Idt_SaleIndent_PaperDtl", "Sys_RecordNo") + 1, l(0), l(1), l(2))
+            db.Line("Idt_SaleIndent_PaperDtl", "SelfNumber, UnitJiTai, UnitSum", l(0), l(1), l(2))
         Next
         Dim f As New frmRptMonth With {.rptStruTblName = "Stru_RptCom_Month", .tableNameStr = "Idt_SaleIndent", .tableDtlName = "Idt_SaleIndent_PaperDtl", .tableQueryFieldName = "UnitJiTai", .isDetailRpt = True}
         f.Show()

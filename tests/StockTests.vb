@@ -120,10 +120,6 @@ Public Class MaterialStockTests
         Return f
     End Function
 
-    Private Shared Function Report(grid As DataGridView, ParamArray columns As String()) As String()
-        Return CType(grid.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", columns.Select(Function(c) r(c)))).ToArray()
-    End Function
-
     <Fact>
     Public Sub StocktakeOfAClassSavesBookAndCountedAmounts()
         Dim f As New frmReStock

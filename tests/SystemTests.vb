@@ -330,14 +330,11 @@ Public Class SystemTests
 
     <Fact>
     Public Sub LayoutCannotBeSavedWithoutRightP19()
-        db.LogIn("user")
-        Try
-            Using f = OpenMachinePlanLayout()
-                Assert.False(f.btnSave.Enabled)
-            End Using
-        Finally
-            db.LogIn("admin")
-        End Try
+        db.AsUser("user", Sub()
+                              Using f = OpenMachinePlanLayout()
+                                  Assert.False(f.btnSave.Enabled)
+                              End Using
+                          End Sub)
         Assert.Equal({"您没有此操作权限！"}, Modal.Messages)
     End Sub
 

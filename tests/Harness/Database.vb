@@ -47,6 +47,16 @@ Public Class DatabaseFixture
         CurrentUserRole = CStr(user("MyUserRole"))
     End Sub
 
+    ''' <summary>Runs act with userName logged in, then logs the administrator back in, even when act fails.</summary>
+    Public Sub AsUser(userName As String, act As Action)
+        LogIn(userName)
+        Try
+            act()
+        Finally
+            LogIn("admin")
+        End Try
+    End Sub
+
     ''' <summary>Runs a query whose values are given in order as @-parameters named in the text.</summary>
     Public Function Rows(sql As String, ParamArray values As Object()) As DataTable
         Using conn As New SqlConnection(PubConnString), da As New SqlDataAdapter(Command(sql, conn, values))
@@ -68,6 +78,20 @@ Public Class DatabaseFixture
             conn.Open()
             Return Command(sql, conn, values).ExecuteNonQuery()
         End Using
+    End Function
+
+    ''' <summary>Inserts a line of a detail table with these columns and values, numbered as the program numbers
+    ''' lines (TableMaxRecord + 1); returns its number.</summary>
+    Public Function Line(table As String, columns As String, ParamArray values As Object()) As Long
+        Dim no = TableMaxRecord(table, "Sys_RecordNo") + 1
+        Dim names = String.Join(", ", Enumerable.Range(0, values.Length).Select(Function(i) "@v" & i))
+        Execute("INSERT INTO " & table & " (Sys_RecordNo, " & columns & ") VALUES (@r, " & names & ")", New Object() {no}.Concat(values).ToArray())
+        Return no
+    End Function
+
+    ''' <summary>These columns of the lines of the document selfNumber in a detail table, in the order they were saved.</summary>
+    Public Function Lines(table As String, columns As String, selfNumber As String) As Object()()
+        Return Rows("SELECT " & columns & " FROM " & table & " WHERE SelfNumber=@n ORDER BY Sys_RecordNo", selfNumber).Rows.Cast(Of DataRow)().Select(Function(r) r.ItemArray).ToArray()
     End Function
 
     Private Shared Function Command(sql As String, conn As SqlConnection, values As Object()) As SqlCommand

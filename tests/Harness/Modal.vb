@@ -37,13 +37,14 @@ Public NotInheritable Class Modal
     End Sub
 
     ''' <summary>A handler that fails, or meets a window of another type, closes the window and
-    ''' leaves its error in Messages, so that the test fails on its checks instead of hanging.</summary>
-    Private Shared Sub Run(handle As Action(Of Form), f As Form)
+    ''' leaves its error in Messages, so that the test fails on its checks instead of hanging.
+    ''' The window is closed by close if given, else with Cancel.</summary>
+    Friend Shared Sub Run(handle As Action(Of Form), f As Form, Optional close As Action(Of Form) = Nothing)
         Try
             handle(f)
         Catch ex As Exception
             Messages.Add(f.GetType().Name & ": " & ex.Message)
-            f.DialogResult = DialogResult.Cancel
+            If close Is Nothing Then f.DialogResult = DialogResult.Cancel Else close(f)
         End Try
     End Sub
 
