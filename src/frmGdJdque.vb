@@ -28,23 +28,16 @@ Public Class frmGdJdque
         FillRptClientTree(TreeView1)
     End Sub
 
+    ''' <summary>Lists the steps of the chosen node: no 总计 row, and the count is of steps.</summary>
     Protected Overrides Sub btnList_Click()
         If TreeView1.SelectedNode Is Nothing Then Exit Sub
         Cursor = Cursors.WaitCursor
         Reportdt.Clear()
-        Dim dateFrom As Date = DTPfrom.Value.Date
-        Dim dateTo As Date = DTPto.Value.Date.AddDays(1)
         Dim sql As String = StepSql("印前", 1, "Idt_SaleIndent_YqDtl", "d.UnitItem", "d.UnitAmount", "CAST(NULL AS datetime)") &
             " UNION ALL " & StepSql("印刷", 2, "Idt_SaleIndent_PaperDtl", "N'印刷'", "d.UnitPaperTotal", "min(d.UnitBillDate)") &
             " UNION ALL " & StepSql("印后", 3, "Idt_SaleIndent_YhDtl", "d.UnitItem", "d.UnitAmount", "min(d.UnitBillDate)") &
             " ORDER BY SelfNumber, StepNo, StepName"
-        For Each client As String In RptNodeKeys(TreeView1.SelectedNode)
-            For Each r As DataRow In RptRows(sql, client, dateFrom, dateTo).Rows
-                Dim dr As DataRow = Reportdt.NewRow
-                CopyRptValues(r, dr)
-                Reportdt.Rows.Add(dr)
-            Next
-        Next
+        ListKeyRows(TreeView1.SelectedNode, sql, RangeFrom(), RangeTo())
         StatusBarPanel1.Text = "共有 " & Reportdt.Rows.Count & " 道工序！"
         Cursor = Cursors.Default
     End Sub

@@ -83,15 +83,9 @@ Public Class frmReport
         End Select
     End Sub
 
-    Protected Overrides Sub btnList_Click()
-        If TreeView1.SelectedNode Is Nothing Then Exit Sub
-        Cursor = Cursors.WaitCursor
-        Reportdt.Clear()
-        ' One row per name under the node. The range runs from the start of DTPfrom's day to the
-        ' end of DTPto's.
-        Dim keys As List(Of String) = RptNodeKeys(TreeView1.SelectedNode)
-        Dim dateFrom As Date = DTPfrom.Value.Date
-        Dim dateTo As Date = DTPto.Value.Date.AddDays(1)
+    Protected Overrides Sub ListNode(ByVal node As TreeNode, ByVal dateFrom As Date, ByVal dateTo As Date)
+        ' One row per name under the node.
+        Dim keys As List(Of String) = RptNodeKeys(node)
         If rptStruTblName = "Stru_Rpt_GoodsStore_Buy" Then
             ListGoodsStore(keys, dateFrom, dateTo)
         Else
@@ -112,9 +106,6 @@ Public Class frmReport
                 Reportdt.Rows.Add(dr)
             Next
         End If
-        AddRptTotalRow(Reportdt, rptStruDT)
-        StatusBarPanel1.Text = "共有 " & Reportdt.Rows.Count & " 条记录！"
-        Cursor = Cursors.Default
     End Sub
 
     ''' <summary>

@@ -1,7 +1,9 @@
 ''' <summary>
-''' The window of the period reports frmReport, frmRptDtl and frmRptSaleCost: the report of the
-''' structure table rptStruTblName over a period (the month so far when it opens), with a tree of
-''' what it is run for; each report sets its kind and lists the chosen node. Layout, print and Excel.
+''' The window of the period reports frmReport, frmRptDtl, frmRptSaleCost, frmSaleIdtTj, frmSaleDtlTj,
+''' frmQueryJitaiTime and frmGdJdque: the report of the structure table rptStruTblName over a period
+''' (the month so far when it opens), with a tree of what it is run for; each report sets its kind
+''' and lists the chosen node (ListNode), the base adding the 总计 row and the count. Layout, print
+''' and Excel.
 ''' </summary>
 Public Class frmRptBase
     Public rptStruTblName As String
@@ -26,8 +28,46 @@ Public Class frmRptBase
     Protected Overridable Sub SetReportKind()
     End Sub
 
-    ''' <summary>Lists the report of the chosen node over the period.</summary>
+    ''' <summary>
+    ''' Lists the report of the chosen node over the period: its rows (ListNode), the 总计 row and the
+    ''' count. A report whose count or total row differs lists by its own.
+    ''' </summary>
     Protected Overridable Sub btnList_Click()
+        If TreeView1.SelectedNode Is Nothing Then Exit Sub
+        Cursor = Cursors.WaitCursor
+        Reportdt.Clear()
+        ListNode(TreeView1.SelectedNode, RangeFrom(), RangeTo())
+        AddRptTotalRow(Reportdt, rptStruDT)
+        StatusBarPanel1.Text = "共有 " & Reportdt.Rows.Count & " 条记录！"
+        Cursor = Cursors.Default
+    End Sub
+
+    ''' <summary>Fills Reportdt with the rows of node from dateFrom up to (not including) dateTo.</summary>
+    Protected Overridable Sub ListNode(ByVal node As TreeNode, ByVal dateFrom As Date, ByVal dateTo As Date)
+    End Sub
+
+    ''' <summary>The start of the range: the start of DTPfrom's day.</summary>
+    Protected Function RangeFrom() As Date
+        Return DTPfrom.Value.Date
+    End Function
+
+    ''' <summary>The end of the range, not included: the end of DTPto's day.</summary>
+    Protected Function RangeTo() As Date
+        Return DTPto.Value.Date.AddDays(1)
+    End Function
+
+    ''' <summary>
+    ''' A row per row the query sqlStr gives for each name under node (RptNodeKeys, as @Key), in
+    ''' that order, its values copied into the columns of the same name.
+    ''' </summary>
+    Protected Sub ListKeyRows(ByVal node As TreeNode, ByVal sqlStr As String, ByVal dateFrom As Date, ByVal dateTo As Date)
+        For Each key As String In RptNodeKeys(node)
+            For Each r As DataRow In RptRows(sqlStr, key, dateFrom, dateTo).Rows
+                Dim dr As DataRow = Reportdt.NewRow
+                CopyRptValues(r, dr)
+                Reportdt.Rows.Add(dr)
+            Next
+        Next
     End Sub
 
     Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect

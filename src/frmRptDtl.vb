@@ -35,6 +35,10 @@ Public Class frmRptDtl
         Return MayBeNullToDbl(r("AddSum")) - MayBeNullToDbl(r("SubSum")) - MayBeNullToDbl(r("PaySum"))
     End Function
 
+    ''' <summary>
+    ''' Lists the ledger of the chosen name by its own: a message when no name is chosen, and a 总计
+    ''' row that ends on the balance.
+    ''' </summary>
     Protected Overrides Sub btnList_Click()
         Reportdt.Clear()
         Dim node As TreeNode = TreeView1.SelectedNode
@@ -44,8 +48,8 @@ Public Class frmRptDtl
             Exit Sub
         End If
         Cursor = Cursors.WaitCursor
-        Dim dateFrom As Date = DTPfrom.Value.Date
-        Dim dateTo As Date = DTPto.Value.Date.AddDays(1)
+        Dim dateFrom As Date = RangeFrom()
+        Dim dateTo As Date = RangeTo()
         Dim debt As Double = RptSum(InitDebtSql(), node.Text, dateFrom, dateTo)
         For Each r As DataRow In RptRows(String.Format(MovesSql(), RptBefore), node.Text, dateFrom, dateTo).Rows
             debt += Moved(r)

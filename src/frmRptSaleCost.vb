@@ -18,13 +18,8 @@ Public Class frmRptSaleCost
         FillRptClientTree(TreeView1)
     End Sub
 
-    Protected Overrides Sub btnList_Click()
-        If TreeView1.SelectedNode Is Nothing Then Exit Sub
-        Cursor = Cursors.WaitCursor
-        Reportdt.Clear()
-        Dim dateFrom As Date = DTPfrom.Value.Date
-        Dim dateTo As Date = DTPto.Value.Date.AddDays(1)
-        For Each client As String In RptNodeKeys(TreeView1.SelectedNode)
+    Protected Overrides Sub ListNode(ByVal node As TreeNode, ByVal dateFrom As Date, ByVal dateTo As Date)
+        For Each client As String In RptNodeKeys(node)
             For Each r As DataRow In RptRows("SELECT SelfNumber, BillDate, ClientName, GoodsName, GoodsAmount, GoodsSum FROM Idt_SaleIndent WHERE IdtChecked=1 AND ClientName=@Key" & RptInRange & " ORDER BY BillDate, SelfNumber", client, dateFrom, dateTo).Rows
                 Dim dr As DataRow = Reportdt.NewRow
                 CopyRptValues(r, dr)
@@ -34,8 +29,5 @@ Public Class frmRptSaleCost
                 Reportdt.Rows.Add(dr)
             Next
         Next
-        AddRptTotalRow(Reportdt, rptStruDT)
-        StatusBarPanel1.Text = "共有 " & Reportdt.Rows.Count & " 条记录！"
-        Cursor = Cursors.Default
     End Sub
 End Class
