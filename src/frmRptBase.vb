@@ -58,13 +58,21 @@ Public Class frmRptBase
 
     ''' <summary>
     ''' A row per row the query sqlStr gives for each name under node (RptNodeKeys, as @Key), in
-    ''' that order, its values copied into the columns of the same name.
+    ''' that order, its values copied into the columns of the same name. With sumCols, each of those
+    ''' columns then adds the sum its query in sumSqls gives for the row's SelfNumber (as @Key), in
+    ''' turn: a column named twice holds both sums.
     ''' </summary>
-    Protected Sub ListKeyRows(ByVal node As TreeNode, ByVal sqlStr As String, ByVal dateFrom As Date, ByVal dateTo As Date)
+    Protected Sub ListKeyRows(ByVal node As TreeNode, ByVal sqlStr As String, ByVal dateFrom As Date, ByVal dateTo As Date,
+                              Optional ByVal sumCols() As String = Nothing, Optional ByVal sumSqls() As String = Nothing)
         For Each key As String In RptNodeKeys(node)
             For Each r As DataRow In RptRows(sqlStr, key, dateFrom, dateTo).Rows
                 Dim dr As DataRow = Reportdt.NewRow
                 CopyRptValues(r, dr)
+                If sumCols IsNot Nothing Then
+                    For i As Integer = 0 To sumCols.Length - 1
+                        dr(sumCols(i)) = MayBeNullToDbl(dr(sumCols(i))) + RptSum(sumSqls(i), CStr(r("SelfNumber")), dateFrom, dateTo)
+                    Next
+                End If
                 Reportdt.Rows.Add(dr)
             Next
         Next

@@ -19,15 +19,7 @@ Public Class frmRptSaleCost
     End Sub
 
     Protected Overrides Sub ListNode(ByVal node As TreeNode, ByVal dateFrom As Date, ByVal dateTo As Date)
-        For Each client As String In RptNodeKeys(node)
-            For Each r As DataRow In RptRows("SELECT SelfNumber, BillDate, ClientName, GoodsName, GoodsAmount, GoodsSum FROM Idt_SaleIndent WHERE IdtChecked=1 AND ClientName=@Key" & RptInRange & " ORDER BY BillDate, SelfNumber", client, dateFrom, dateTo).Rows
-                Dim dr As DataRow = Reportdt.NewRow
-                CopyRptValues(r, dr)
-                For i As Integer = 0 To costCols.Length - 1
-                    dr(costCols(i)) = MayBeNullToDbl(dr(costCols(i))) + RptSum(costSqls(i), CStr(r("SelfNumber")), dateFrom, dateTo)
-                Next
-                Reportdt.Rows.Add(dr)
-            Next
-        Next
+        ListKeyRows(node, "SELECT SelfNumber, BillDate, ClientName, GoodsName, GoodsAmount, GoodsSum FROM Idt_SaleIndent WHERE IdtChecked=1 AND ClientName=@Key" & RptInRange & " ORDER BY BillDate, SelfNumber",
+                    dateFrom, dateTo, costCols, costSqls)
     End Sub
 End Class

@@ -23,15 +23,8 @@ Public Class frmSaleDtlTj
     End Sub
 
     Protected Overrides Sub ListNode(ByVal node As TreeNode, ByVal dateFrom As Date, ByVal dateTo As Date)
-        For Each client As String In RptNodeKeys(node)
-            For Each r As DataRow In RptRows("SELECT SelfNumber, BillDate, ClientName, GoodsName, GoodsAmount, GoodsSum FROM Idt_SaleIndent WHERE ClientName=@Key" & RptInRange & " ORDER BY BillDate, SelfNumber", client, dateFrom, dateTo).Rows
-                Dim dr As DataRow = Reportdt.NewRow
-                CopyRptValues(r, dr)
-                For i As Integer = 0 To dtlCols.Length - 1
-                    dr(dtlCols(i)) = RptSum(dtlSqls(i), CStr(r("SelfNumber")), dateFrom, dateTo)
-                Next
-                Reportdt.Rows.Add(dr)
-            Next
-        Next
+        ' The class columns are not in the order query: each starts empty, so it takes just its sum.
+        ListKeyRows(node, "SELECT SelfNumber, BillDate, ClientName, GoodsName, GoodsAmount, GoodsSum FROM Idt_SaleIndent WHERE ClientName=@Key" & RptInRange & " ORDER BY BillDate, SelfNumber",
+                    dateFrom, dateTo, dtlCols, dtlSqls)
     End Sub
 End Class
