@@ -3,7 +3,9 @@ Imports System.Data.SqlClient
 ''' <summary>
 ''' What the report windows frmReport, frmRptMonth, frmRptDtl, frmRptDtlBuy and frmRptSaleCost
 ''' share: the report table built from its structure table and its 总计 row (as frmCheckCashKc
-''' builds them), sums over a date range, the trees of names a report is run for, and printing.
+''' builds them), sums over a date range, the trees of names a report is run for, and printing;
+''' and the 表格布局 dialog of a grid laid out by a structure table, which the report and query
+''' windows and frmReStock share.
 ''' </summary>
 Module MdlRptCom
     ''' <summary>The date conditions a sum query takes in its {0}: the range DTPfrom to DTPto, and before DTPfrom.</summary>
@@ -125,6 +127,19 @@ Module MdlRptCom
         End If
         Return keys
     End Function
+
+    ''' <summary>
+    ''' The 表格布局 (Caption) button of a grid laid out by the structure table struTblName: frmStyle
+    ''' edits the layout; on OK struDt is read again, ordered by orderField, and the grid restyled.
+    ''' </summary>
+    Public Sub EditGridLayout(ByVal struTblName As String, ByVal orderField As String, ByVal grid As DataGridView, ByRef struDt As DataTable)
+        Dim fStyle As New frmStyle
+        fStyle.struTableName = struTblName
+        If fStyle.ShowDialog() = DialogResult.OK Then
+            struDt = InstanceReadOnlyDt("SELECT * FROM " & struTblName & " ORDER BY " & orderField)
+            SetAllGrdStyleB(0, 0, grid, struDt)
+        End If
+    End Sub
 
     ''' <summary>Prints the grid (or shows its preview) under the unit's name, the title, the scope and the dates.</summary>
     Public Sub PrintRpt(ByVal prn As PrnArcClassB, ByVal grid As DataGridView, ByVal title As String, ByVal scope As String, ByVal dateText As String, ByVal view As Boolean)

@@ -49,12 +49,7 @@ Public Class frmBaoyangQue
             Case "List"
                 refPlanList()
             Case "Caption"
-                Dim fStyle As New frmStyle
-                fStyle.struTableName = "Stru_Machine_Plan"
-                If fStyle.ShowDialog() = DialogResult.OK Then
-                    ListStructDt = InstanceReadOnlyDt("SELECT * FROM Stru_Machine_Plan ORDER BY FieldID")
-                    SetAllGrdStyleB(0, 0, DataGridView1, ListStructDt)
-                End If
+                EditGridLayout("Stru_Machine_Plan", "FieldID", DataGridView1, ListStructDt)
             Case "Excel"
                 ExportToExcelByDgd2B(DataGridView1)
             Case "Exit"

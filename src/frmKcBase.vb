@@ -50,12 +50,7 @@ Public Class frmKcBase
             Case "List"
                 btnList_Click()
             Case "Caption"
-                Dim fStyle As New frmStyle
-                fStyle.struTableName = rptStruTblName
-                If fStyle.ShowDialog = DialogResult.OK Then
-                    ListStructDt = InstanceReadOnlyDt("SELECT * FROM " & rptStruTblName & " ORDER BY FieldID")
-                    SetAllGrdStyleB(0, 0, DataGridView1, ListStructDt)
-                End If
+                EditGridLayout(rptStruTblName, "FieldID", DataGridView1, ListStructDt)
             Case "Excel"
                 ExportToExcelByDgd2B(DataGridView1)
             Case "Exit"

@@ -96,12 +96,7 @@ Public Class frmReStock
             Case "Save"
                 SaveCount()
             Case "Caption"
-                Dim fStyle As New frmStyle
-                fStyle.struTableName = "Stru_GoodsPanDian_Buy"
-                If fStyle.ShowDialog() = DialogResult.OK Then
-                    ListStructDt = InstanceReadOnlyDt("SELECT * FROM Stru_GoodsPanDian_Buy ORDER BY FieldID")
-                    SetAllGrdStyleB(0, 0, DataGridView1, ListStructDt)
-                End If
+                EditGridLayout("Stru_GoodsPanDian_Buy", "FieldID", DataGridView1, ListStructDt)
             Case "Exit"
                 Me.Close()
         End Select

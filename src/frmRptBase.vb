@@ -87,13 +87,8 @@ Public Class frmRptBase
             Case "List"
                 btnList_Click()
             Case "Caption"
-                Dim fStyle As New frmStyle
-                fStyle.struTableName = rptStruTblName
-                If fStyle.ShowDialog = DialogResult.OK Then
-                    ' Only the grid style is reapplied; a changed column set shows when the form is reopened.
-                    rptStruDT = InstanceReadOnlyDt("SELECT * FROM " & rptStruTblName & " ORDER BY FieldCreateSort")
-                    SetAllGrdStyleB(0, 0, DataGridView1, rptStruDT)
-                End If
+                ' Only the grid style is reapplied; a changed column set shows when the form is reopened.
+                EditGridLayout(rptStruTblName, "FieldCreateSort", DataGridView1, rptStruDT)
             Case "Excel"
                 Cursor = Cursors.WaitCursor
                 ExportToExcelByDgd2B(DataGridView1)

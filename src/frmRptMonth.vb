@@ -151,12 +151,7 @@ Public Class frmRptMonth
             Case "List"
                 btnList_Click()
             Case "Caption"
-                Dim fStyle As New frmStyle
-                fStyle.struTableName = rptStruTblName
-                If fStyle.ShowDialog = DialogResult.OK Then
-                    rptStruDT = InstanceReadOnlyDt("SELECT * FROM " & rptStruTblName & " ORDER BY FieldCreateSort")
-                    SetAllGrdStyleB(0, 0, DataGridView1, rptStruDT)
-                End If
+                EditGridLayout(rptStruTblName, "FieldCreateSort", DataGridView1, rptStruDT)
             Case "Excel"
                 Cursor = Cursors.WaitCursor
                 ExportToExcelByDgd2B(DataGridView1)
