@@ -141,13 +141,18 @@ Module MdlRptCom
         End If
     End Sub
 
-    ''' <summary>Prints the grid (or shows its preview) under the unit's name, the title, the scope and the dates.</summary>
-    Public Sub PrintRpt(ByVal prn As PrnArcClassB, ByVal grid As DataGridView, ByVal title As String, ByVal scope As String, ByVal dateText As String, ByVal view As Boolean)
+    ''' <summary>
+    ''' Prints the grid (or shows its preview) under the unit's name, the title, the scope and the
+    ''' dates; endText, when given, is printed after the last row.
+    ''' </summary>
+    Public Sub PrintRpt(ByVal prn As PrnArcClassB, ByVal grid As DataGridView, ByVal title As String, ByVal scope As String, ByVal dateText As String, ByVal view As Boolean,
+                        Optional ByVal endText As String = Nothing)
         Dim tStr(4) As String
         tStr(0) = pDanweiName
         tStr(1) = title
         tStr(2) = scope
         tStr(3) = dateText
+        tStr(4) = endText
         prn.prnGrd = grid
         prn.txtPrintStr = tStr
         prn.initPaperHeng = True

@@ -58,28 +58,10 @@ Public Class frmBaoyangQue
         Me.Cursor = Cursors.Default
     End Sub
 
-    Private Function PrintStr() As String()
-        Dim tStr(4) As String
-        tStr(0) = pDanweiName
-        tStr(1) = Me.Text
-        tStr(2) = "查询范围：" & IIf(Trim(ComMachine.Text) = "", "所有设备", Trim(ComMachine.Text)) & " " & Trim(ComItem.Text)
-        tStr(3) = "计划日期：" & DTPfrom.Text & " 至 " & DTPto.Text
-        tStr(4) = StatusBarPanel1.Text
-        Return tStr
-    End Function
-
-    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
-        rptPrnClass.prnGrd = DataGridView1
-        rptPrnClass.txtPrintStr = PrintStr()
-        rptPrnClass.initPaperHeng = True
-        rptPrnClass.PrnGrdResult()
-    End Sub
-
-    Private Sub mnuPrintView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintView.Click
-        rptPrnClass.prnGrd = DataGridView1
-        rptPrnClass.txtPrintStr = PrintStr()
-        rptPrnClass.initPaperHeng = True
-        rptPrnClass.PrnGrdResultView()
+    ''' <summary>Prints the records (or shows their preview), the count after the last row.</summary>
+    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click, mnuPrintView.Click
+        PrintRpt(rptPrnClass, DataGridView1, Me.Text, "查询范围：" & IIf(Trim(ComMachine.Text) = "", "所有设备", Trim(ComMachine.Text)) & " " & Trim(ComItem.Text),
+                 "计划日期：" & DTPfrom.Text & " 至 " & DTPto.Text, sender Is mnuPrintView, StatusBarPanel1.Text)
     End Sub
 
     Private Sub mnuPrintSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintSet.Click

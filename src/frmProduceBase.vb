@@ -170,12 +170,8 @@ Public Class frmProduceBase
         Return "日期：" & DTPfrom.Text & " 至 " & DTPto.Text
     End Function
 
-    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
-        PrintRpt(rptPrnClass, CbxDataGridView1.UserDGView, Text, "", DateText(), False)
-    End Sub
-
-    Private Sub mnuPrintView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintView.Click
-        PrintRpt(rptPrnClass, CbxDataGridView1.UserDGView, Text, "", DateText(), True)
+    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click, mnuPrintView.Click
+        PrintRpt(rptPrnClass, CbxDataGridView1.UserDGView, Text, "", DateText(), sender Is mnuPrintView)
     End Sub
 
     Private Sub mnuPrintSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintSet.Click

@@ -161,12 +161,8 @@ Public Class frmRptMonth
         End Select
     End Sub
 
-    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
-        PrintRpt(rptPrnClass, DataGridView1, Text, "", "年度：" & NudYear.Value, False)
-    End Sub
-
-    Private Sub mnuPrintView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintView.Click
-        PrintRpt(rptPrnClass, DataGridView1, Text, "", "年度：" & NudYear.Value, True)
+    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click, mnuPrintView.Click
+        PrintRpt(rptPrnClass, DataGridView1, Text, "", "年度：" & NudYear.Value, sender Is mnuPrintView)
     End Sub
 
     Private Sub mnuPrintSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintSet.Click
