@@ -31,13 +31,7 @@ Module MdlCalcIdt
     Public Function SaveCalcIdt(ByVal calcDs As DataSet) As String
         Dim calcConn As New SqlConnection(PubConnString)
         calcConn.Open()
-        Dim preCmd As New SqlCommand("SELECT TableIndentPre FROM _AllTables WHERE TableEnName=@TableEnName", calcConn)
-        preCmd.Parameters.AddWithValue("@TableEnName", calcTables(0))
-        ' No row gives Nothing and a NULL prefix DBNull: both give an empty prefix.
-        Dim selfNumber As String = Trim(MayBeNullToString(preCmd.ExecuteScalar())) _
-            & MayBeNullToString(Year(Now)) _
-            & CompleteString(MayBeNullToString(Month(Now)), 2) _
-            & CompleteString(MayBeNullToString(GetCurIdtNumber(calcTables(0)) + 1), 4)
+        Dim selfNumber As String = IdtNumber(IdtNumberPrefix(calcTables(0)), GetCurIdtNumber(calcTables(0)) + 1)
 
         calcDs.Tables(calcTables(0)).Rows(0)("SelfNumber") = selfNumber
         Dim i, j As Integer

@@ -5,7 +5,8 @@ Imports System.Data.SqlClient
 ''' share: the report table built from its structure table and its 总计 row (as frmCheckCashKc
 ''' builds them), sums over a date range, the trees of names a report is run for, and printing;
 ''' and the 表格布局 dialog of a grid laid out by a structure table, which the report and query
-''' windows and frmReStock share.
+''' windows and frmReStock share; and the numbers frmDayWage, frmReStock and the quotes'
+''' SaveCalcIdt give their records, as the documents are numbered.
 ''' </summary>
 Module MdlRptCom
     ''' <summary>The date conditions a sum query takes in its {0}: the range DTPfrom to DTPto, and before DTPfrom.</summary>
@@ -126,6 +127,25 @@ Module MdlRptCom
             Next
         End If
         Return keys
+    End Function
+
+    ''' <summary>The number prefix _AllTables gives the table tableEnName, trimmed: "" when it has no row or a NULL prefix.</summary>
+    Public Function IdtNumberPrefix(ByVal tableEnName As String) As String
+        Using conn As New SqlConnection(PubConnString)
+            conn.Open()
+            Dim cmd As New SqlCommand("SELECT TableIndentPre FROM _AllTables WHERE TableEnName=@TableEnName", conn)
+            cmd.Parameters.AddWithValue("@TableEnName", tableEnName)
+            ' No row gives Nothing and a NULL prefix DBNull: both give an empty prefix.
+            Return Trim(MayBeNullToString(cmd.ExecuteScalar()))
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' A document number: the prefix, this year and month (yyyyMM) and the month's counter n in four
+    ''' digits, the form GetCurIdtNumber reads the last counter back from.
+    ''' </summary>
+    Public Function IdtNumber(ByVal prefix As String, ByVal n As Integer) As String
+        Return prefix & MayBeNullToString(Year(Now)) & CompleteString(MayBeNullToString(Month(Now)), 2) & CompleteString(MayBeNullToString(n), 4)
     End Function
 
     ''' <summary>

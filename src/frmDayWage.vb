@@ -15,8 +15,7 @@ Public Class frmDayWage
         struTblName = "Stru_DayReport_Wage"
         chkSts_1.Visible = False
         chkSts_2.Visible = False
-        Dim pre As DataTable = InstanceReadOnlyDt("SELECT TableIndentPre FROM _AllTables WHERE TableEnName='DayReport_Wage'")
-        If pre.Rows.Count > 0 Then idtPrefix = Trim(MayBeNullToString(pre.Rows(0)(0)))
+        idtPrefix = IdtNumberPrefix("DayReport_Wage")
         AddHandler listDt.ColumnChanged, AddressOf listDt_ColumnChanged
     End Sub
 
@@ -55,7 +54,7 @@ Public Class frmDayWage
             End If
             If r.RowState = DataRowState.Added Then
                 n += 1
-                r("SelfNumber") = idtPrefix & MayBeNullToString(Year(Now)) & CompleteString(MayBeNullToString(Month(Now)), 2) & CompleteString(MayBeNullToString(n), 4)
+                r("SelfNumber") = IdtNumber(idtPrefix, n)
                 r("WritePerson") = CurrentUserName
             End If
         Next

@@ -14,8 +14,7 @@ Public Class frmReStock
 
     Private Sub frmReStock_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ListStructDt = InstanceReadOnlyDt("SELECT * FROM Stru_GoodsPanDian_Buy ORDER BY FieldID")
-        Dim tblDt As DataTable = InstanceReadOnlyDt("SELECT TableCaption,TableIndentPre FROM _AllTables WHERE TableEnName='GoodsPanDian_Buy'")
-        If tblDt.Rows.Count > 0 Then idtTablePrdfix = Trim(MayBeNullToString(tblDt.Rows(0)("TableIndentPre")))
+        idtTablePrdfix = IdtNumberPrefix("GoodsPanDian_Buy")
         DTPdate.Value = Today
         FillSourceList(DataGridView2, "SELECT GoodsSysID,GoodsTopID FROM GoodsKind_Buy ORDER BY GoodsTopID,GoodsSysID", "材料类别", "材料大类")
         ' Matches no row: the grid gets the table's columns, and the adapter a select to save through.
@@ -67,8 +66,7 @@ Public Class frmReStock
         End If
         If MessageBox.Show("确实保存吗？", "询问", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) <> DialogResult.OK Then Exit Sub
         If txtSelfNumber.Text = "" Then
-            txtSelfNumber.Text = idtTablePrdfix & MayBeNullToString(Year(Now)) & CompleteString(MayBeNullToString(Month(Now)), 2) _
-                & CompleteString(MayBeNullToString(GetCurIdtNumber("GoodsPanDian_Buy") + 1), 4)
+            txtSelfNumber.Text = IdtNumber(idtTablePrdfix, GetCurIdtNumber("GoodsPanDian_Buy") + 1)
         End If
         Dim recNo As Long = TableMaxRecord("GoodsPanDian_Buy", "Sys_RecordNo")
         For Each dr As DataRow In PdDt.Rows
