@@ -92,14 +92,14 @@ Public Class frmRptMonth
         Dim buyPay() As Double = MonthSums("Pay_Buy WHERE 1=1", "PaySum")
         Dim otherPay() As Double = MonthSums("Pay_Other WHERE 1=1", "PaySum")
         Dim buy(12), wjg(12), profit(12), receivable(12), payable(12) As Double
+        ' The balances start from the archives' opening debts; each month carries on from the one before.
+        receivable(0) = GetDblSumValue("SELECT sum(InitDebt) FROM Arc_Client_Sale")
+        payable(0) = GetDblSumValue("SELECT sum(InitDebt) FROM Arc_Client_Buy") + GetDblSumValue("SELECT sum(InitDebt) FROM Arc_Client_Other")
         For m As Integer = 0 To 12
             buy(m) = goodsIn(m) - goodsBack(m)
             wjg(m) = ys(m) + yh(m) + yq(m)
             profit(m) = sale(m) + income(m) - buy(m) - wjg(m) - cost(m)
-            If m = 0 Then
-                receivable(0) = RptSum("SELECT sum(InitDebt) FROM Arc_Client_Sale", "", Today, Today)
-                payable(0) = RptSum("SELECT sum(InitDebt) FROM Arc_Client_Buy", "", Today, Today) + RptSum("SELECT sum(InitDebt) FROM Arc_Client_Other", "", Today, Today)
-            Else
+            If m > 0 Then
                 receivable(m) = receivable(m - 1)
                 payable(m) = payable(m - 1)
             End If
