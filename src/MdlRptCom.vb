@@ -85,22 +85,29 @@ Module MdlRptCom
         Next
     End Sub
 
-    ''' <summary>
-    ''' A root node with a child per row of the query. A query of two columns groups the second under
-    ''' the first; it must be ordered by the first.
-    ''' </summary>
+    ''' <summary>A root node with a child per row of the query (FillRptNodes), expanded.</summary>
     Public Sub FillRptTree(ByVal tree As TreeView, ByVal rootText As String, ByVal sqlStr As String)
         Dim root As TreeNode = tree.Nodes.Add(rootText)
+        FillRptNodes(root, sqlStr)
+        root.Expand()
+    End Sub
+
+    ''' <summary>
+    ''' A child of parent per row of the query. A query of two columns groups the second under the
+    ''' first; it must be ordered by the first. With onceEach a group takes each name only once.
+    ''' </summary>
+    Public Sub FillRptNodes(ByVal parent As TreeNode, ByVal sqlStr As String, Optional ByVal onceEach As Boolean = False)
         Dim group As TreeNode = Nothing
         For Each r As DataRow In InstanceReadOnlyDt(sqlStr).Rows
             If r.Table.Columns.Count = 1 Then
-                root.Nodes.Add(MayBeNullToString(r(0)))
+                parent.Nodes.Add(MayBeNullToString(r(0)))
             Else
-                If group Is Nothing OrElse group.Text <> MayBeNullToString(r(0)) Then group = root.Nodes.Add(MayBeNullToString(r(0)))
-                group.Nodes.Add(MayBeNullToString(r(1)))
+                If group Is Nothing OrElse group.Text <> MayBeNullToString(r(0)) Then group = parent.Nodes.Add(MayBeNullToString(r(0)))
+                If Not onceEach OrElse group.Nodes.Cast(Of TreeNode)().All(Function(n) n.Text <> MayBeNullToString(r(1))) Then
+                    group.Nodes.Add(MayBeNullToString(r(1)))
+                End If
             End If
         Next
-        root.Expand()
     End Sub
 
     ''' <summary>The sales clients grouped by salesperson and by client type (FillClientChildNode).</summary>

@@ -24,19 +24,12 @@ Public Class frmCheckSelfKc
         InitReport("Stru_Rpt_SelfGoodsKc")
     End Sub
 
-    ''' <summary>Clients under the root, their materials under each client.</summary>
+    ''' <summary>
+    ''' Clients under the designer's root, their materials under each client, each once (a NULL and
+    ''' an empty name both show as empty).
+    ''' </summary>
     Protected Overrides Sub FillChildNode()
-        Dim pairDt As DataTable = InstanceReadOnlyDt(pairSql & " ORDER BY ClientName,GoodsName")
-        Dim cnode As TreeNode = Nothing
-        For Each pair As DataRow In pairDt.Rows
-            If cnode Is Nothing OrElse cnode.Text <> MayBeNullToString(pair("ClientName")) Then
-                cnode = New TreeNode(MayBeNullToString(pair("ClientName")))
-                TreeView1.Nodes(0).Nodes.Add(cnode)
-            End If
-            If cnode.Nodes.Cast(Of TreeNode)().All(Function(n) n.Text <> MayBeNullToString(pair("GoodsName"))) Then
-                cnode.Nodes.Add(New TreeNode(MayBeNullToString(pair("GoodsName"))))
-            End If
-        Next
+        FillRptNodes(TreeView1.Nodes(0), pairSql & " ORDER BY ClientName,GoodsName", True)
     End Sub
 
     Private Function Moves(ByVal clientName As String, ByVal goodsName As String) As DataTable
