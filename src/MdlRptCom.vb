@@ -3,7 +3,10 @@ Imports System.Data.SqlClient
 ''' <summary>
 ''' What the report windows frmReport, frmRptMonth, frmRptDtl, frmRptDtlBuy and frmRptSaleCost
 ''' share: the report table built from its structure table and its 总计 row (as frmCheckCashKc
-''' builds them), sums over a date range, the trees of names a report is run for, and printing.
+''' builds them), sums over a date range, the trees of names a report is run for, and printing;
+''' and the 表格布局 dialog of a grid laid out by a structure table, which the report and query
+''' windows and frmReStock share; and the numbers frmDayWage, frmReStock and the quotes'
+''' SaveCalcIdt give their records, as the documents are numbered.
 ''' </summary>
 Module MdlRptCom
     ''' <summary>The date conditions a sum query takes in its {0}: the range DTPfrom to DTPto, and before DTPfrom.</summary>
@@ -82,22 +85,29 @@ Module MdlRptCom
         Next
     End Sub
 
-    ''' <summary>
-    ''' A root node with a child per row of the query. A query of two columns groups the second under
-    ''' the first; it must be ordered by the first.
-    ''' </summary>
+    ''' <summary>A root node with a child per row of the query (FillRptNodes), expanded.</summary>
     Public Sub FillRptTree(ByVal tree As TreeView, ByVal rootText As String, ByVal sqlStr As String)
         Dim root As TreeNode = tree.Nodes.Add(rootText)
+        FillRptNodes(root, sqlStr)
+        root.Expand()
+    End Sub
+
+    ''' <summary>
+    ''' A child of parent per row of the query. A query of two columns groups the second under the
+    ''' first; it must be ordered by the first. With onceEach a group takes each name only once.
+    ''' </summary>
+    Public Sub FillRptNodes(ByVal parent As TreeNode, ByVal sqlStr As String, Optional ByVal onceEach As Boolean = False)
         Dim group As TreeNode = Nothing
         For Each r As DataRow In InstanceReadOnlyDt(sqlStr).Rows
             If r.Table.Columns.Count = 1 Then
-                root.Nodes.Add(MayBeNullToString(r(0)))
+                parent.Nodes.Add(MayBeNullToString(r(0)))
             Else
-                If group Is Nothing OrElse group.Text <> MayBeNullToString(r(0)) Then group = root.Nodes.Add(MayBeNullToString(r(0)))
-                group.Nodes.Add(MayBeNullToString(r(1)))
+                If group Is Nothing OrElse group.Text <> MayBeNullToString(r(0)) Then group = parent.Nodes.Add(MayBeNullToString(r(0)))
+                If Not onceEach OrElse group.Nodes.Cast(Of TreeNode)().All(Function(n) n.Text <> MayBeNullToString(r(1))) Then
+                    group.Nodes.Add(MayBeNullToString(r(1)))
+                End If
             End If
         Next
-        root.Expand()
     End Sub
 
     ''' <summary>The sales clients grouped by salesperson and by client type (FillClientChildNode).</summary>
@@ -126,13 +136,50 @@ Module MdlRptCom
         Return keys
     End Function
 
-    ''' <summary>Prints the grid (or shows its preview) under the unit's name, the title, the scope and the dates.</summary>
-    Public Sub PrintRpt(ByVal prn As PrnArcClassB, ByVal grid As DataGridView, ByVal title As String, ByVal scope As String, ByVal dateText As String, ByVal view As Boolean)
+    ''' <summary>The number prefix _AllTables gives the table tableEnName, trimmed: "" when it has no row or a NULL prefix.</summary>
+    Public Function IdtNumberPrefix(ByVal tableEnName As String) As String
+        Using conn As New SqlConnection(PubConnString)
+            conn.Open()
+            Dim cmd As New SqlCommand("SELECT TableIndentPre FROM _AllTables WHERE TableEnName=@TableEnName", conn)
+            cmd.Parameters.AddWithValue("@TableEnName", tableEnName)
+            ' No row gives Nothing and a NULL prefix DBNull: both give an empty prefix.
+            Return Trim(MayBeNullToString(cmd.ExecuteScalar()))
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' A document number: the prefix, this year and month (yyyyMM) and the month's counter n in four
+    ''' digits, the form GetCurIdtNumber reads the last counter back from.
+    ''' </summary>
+    Public Function IdtNumber(ByVal prefix As String, ByVal n As Integer) As String
+        Return prefix & MayBeNullToString(Year(Now)) & CompleteString(MayBeNullToString(Month(Now)), 2) & CompleteString(MayBeNullToString(n), 4)
+    End Function
+
+    ''' <summary>
+    ''' The 表格布局 (Caption) button of a grid laid out by the structure table struTblName: frmStyle
+    ''' edits the layout; on OK struDt is read again, ordered by orderField, and the grid restyled.
+    ''' </summary>
+    Public Sub EditGridLayout(ByVal struTblName As String, ByVal orderField As String, ByVal grid As DataGridView, ByRef struDt As DataTable)
+        Dim fStyle As New frmStyle
+        fStyle.struTableName = struTblName
+        If fStyle.ShowDialog() = DialogResult.OK Then
+            struDt = InstanceReadOnlyDt("SELECT * FROM " & struTblName & " ORDER BY " & orderField)
+            SetAllGrdStyleB(0, 0, grid, struDt)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Prints the grid (or shows its preview) under the unit's name, the title, the scope and the
+    ''' dates; endText, when given, is printed after the last row.
+    ''' </summary>
+    Public Sub PrintRpt(ByVal prn As PrnArcClassB, ByVal grid As DataGridView, ByVal title As String, ByVal scope As String, ByVal dateText As String, ByVal view As Boolean,
+                        Optional ByVal endText As String = Nothing)
         Dim tStr(4) As String
         tStr(0) = pDanweiName
         tStr(1) = title
         tStr(2) = scope
         tStr(3) = dateText
+        tStr(4) = endText
         prn.prnGrd = grid
         prn.txtPrintStr = tStr
         prn.initPaperHeng = True

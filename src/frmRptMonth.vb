@@ -92,14 +92,14 @@ Public Class frmRptMonth
         Dim buyPay() As Double = MonthSums("Pay_Buy WHERE 1=1", "PaySum")
         Dim otherPay() As Double = MonthSums("Pay_Other WHERE 1=1", "PaySum")
         Dim buy(12), wjg(12), profit(12), receivable(12), payable(12) As Double
+        ' The balances start from the archives' opening debts; each month carries on from the one before.
+        receivable(0) = GetDblSumValue("SELECT sum(InitDebt) FROM Arc_Client_Sale")
+        payable(0) = GetDblSumValue("SELECT sum(InitDebt) FROM Arc_Client_Buy") + GetDblSumValue("SELECT sum(InitDebt) FROM Arc_Client_Other")
         For m As Integer = 0 To 12
             buy(m) = goodsIn(m) - goodsBack(m)
             wjg(m) = ys(m) + yh(m) + yq(m)
             profit(m) = sale(m) + income(m) - buy(m) - wjg(m) - cost(m)
-            If m = 0 Then
-                receivable(0) = RptSum("SELECT sum(InitDebt) FROM Arc_Client_Sale", "", Today, Today)
-                payable(0) = RptSum("SELECT sum(InitDebt) FROM Arc_Client_Buy", "", Today, Today) + RptSum("SELECT sum(InitDebt) FROM Arc_Client_Other", "", Today, Today)
-            Else
+            If m > 0 Then
                 receivable(m) = receivable(m - 1)
                 payable(m) = payable(m - 1)
             End If
@@ -151,12 +151,7 @@ Public Class frmRptMonth
             Case "List"
                 btnList_Click()
             Case "Caption"
-                Dim fStyle As New frmStyle
-                fStyle.struTableName = rptStruTblName
-                If fStyle.ShowDialog = DialogResult.OK Then
-                    rptStruDT = InstanceReadOnlyDt("SELECT * FROM " & rptStruTblName & " ORDER BY FieldCreateSort")
-                    SetAllGrdStyleB(0, 0, DataGridView1, rptStruDT)
-                End If
+                EditGridLayout(rptStruTblName, "FieldCreateSort", DataGridView1, rptStruDT)
             Case "Excel"
                 Cursor = Cursors.WaitCursor
                 ExportToExcelByDgd2B(DataGridView1)
@@ -166,12 +161,8 @@ Public Class frmRptMonth
         End Select
     End Sub
 
-    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
-        PrintRpt(rptPrnClass, DataGridView1, Text, "", "年度：" & NudYear.Value, False)
-    End Sub
-
-    Private Sub mnuPrintView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintView.Click
-        PrintRpt(rptPrnClass, DataGridView1, Text, "", "年度：" & NudYear.Value, True)
+    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click, mnuPrintView.Click
+        PrintRpt(rptPrnClass, DataGridView1, Text, "", "年度：" & NudYear.Value, sender Is mnuPrintView)
     End Sub
 
     Private Sub mnuPrintSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintSet.Click
