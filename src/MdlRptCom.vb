@@ -138,13 +138,8 @@ Module MdlRptCom
 
     ''' <summary>The number prefix _AllTables gives the table tableEnName, trimmed: "" when it has no row or a NULL prefix.</summary>
     Public Function IdtNumberPrefix(ByVal tableEnName As String) As String
-        Using conn As New SqlConnection(PubConnString)
-            conn.Open()
-            Dim cmd As New SqlCommand("SELECT TableIndentPre FROM _AllTables WHERE TableEnName=@TableEnName", conn)
-            cmd.Parameters.AddWithValue("@TableEnName", tableEnName)
-            ' No row gives Nothing and a NULL prefix DBNull: both give an empty prefix.
-            Return Trim(MayBeNullToString(cmd.ExecuteScalar()))
-        End Using
+        ' No row gives Nothing and a NULL prefix DBNull: both give an empty prefix.
+        Return Trim(MayBeNullToString(AllTablesValue(tableEnName, "TableIndentPre")))
     End Function
 
     ''' <summary>

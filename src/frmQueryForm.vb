@@ -164,29 +164,10 @@ Public Class frmQueryForm
         If e.RowIndex >= 0 Then LookCurIdt()
     End Sub
 
-    ''' <summary>Unit, title, date range and the count of documents, as PrnArcClassB prints them.</summary>
-    Private Sub PrnGrd(ByVal view As Boolean)
-        Dim tStr(4) As String
-        tStr(0) = pDanweiName
-        tStr(1) = Me.Text
-        tStr(2) = "查询范围：" & DTPfrom.Value.ToString("yyyy-MM-dd") & " 至 " & DTPto.Value.ToString("yyyy-MM-dd")
-        tStr(4) = StatusBarPanel1.Text
-        rptPrnClass.prnGrd = DataGridView1
-        rptPrnClass.txtPrintStr = tStr
-        rptPrnClass.initPaperHeng = True
-        If view Then
-            rptPrnClass.PrnGrdResultView()
-        Else
-            rptPrnClass.PrnGrdResult()
-        End If
-    End Sub
-
-    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
-        PrnGrd(False)
-    End Sub
-
-    Private Sub mnuPrintView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintView.Click
-        PrnGrd(True)
+    ''' <summary>Unit, title, date range and the count of documents.</summary>
+    Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click, mnuPrintView.Click
+        PrintRpt(rptPrnClass, DataGridView1, Me.Text, "查询范围：" & DTPfrom.Value.ToString("yyyy-MM-dd") & " 至 " & DTPto.Value.ToString("yyyy-MM-dd"), Nothing,
+                 sender Is mnuPrintView, StatusBarPanel1.Text)
     End Sub
 
     Private Sub mnuPrintSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrintSet.Click
