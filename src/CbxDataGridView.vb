@@ -40,14 +40,16 @@ Public Class CbxDataGridView
             Exit Sub
         End If
         Dim thisFieldName As String = UserDGView.Columns(UserDGView.CurrentCell.ColumnIndex).Name
-        Dim thisFieldDtRow As Integer = 0
+        Dim thisFieldDtRow As Integer = -1
         For i As Integer = 0 To structDt.Rows.Count - 1
             If structDt.Rows(i)("FieldName") = thisFieldName Then
                 thisFieldDtRow = i
                 Exit For
             End If
         Next
-        If structDt.Rows(thisFieldDtRow)("FieldColumnKind") = "档案列" Then
+        If thisFieldDtRow = -1 Then
+            Usecbx.Visible = False
+        ElseIf structDt.Rows(thisFieldDtRow)("FieldColumnKind") = "档案列" Then
             ' FieldExpress is appended straight after the table name, so any clause in it must
             ' begin with its own leading space.
             Dim sql As String = "SELECT " & structDt.Rows(thisFieldDtRow)("FieldSourceFieldName") & " FROM " & structDt.Rows(thisFieldDtRow)("FieldSourceTableName") & MayBeNullToString(structDt.Rows(thisFieldDtRow)("FieldExpress"))
@@ -90,6 +92,8 @@ Public Class CbxDataGridView
             ' The input method is turned off so digits typed into numeric cells go straight to the
             ' cell.
             UserDGView.ImeMode = Windows.Forms.ImeMode.Off
+        Else
+            UserDGView.ImeMode = Windows.Forms.ImeMode.Inherit
         End If
     End Sub
     Private Sub Usecbx_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Usecbx.SelectedIndexChanged
@@ -132,6 +136,7 @@ Public Class CbxDataGridView
             End If
             tdr.Close()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "提示")
         End Try
         tconn.Close()
     End Sub
