@@ -91,11 +91,13 @@ Public Class frmLgnSqlsvr
         csb.PersistSecurityInfo = False
         csb.InitialCatalog = txtDbName.Text
         PubConnString = csb.ConnectionString
+        Dim PubConn As SqlConnection = Nothing
+        Dim PubRow As SqlDataReader = Nothing
         Try
-            Dim PubConn As New SqlConnection(PubConnString)
+            PubConn = New SqlConnection(PubConnString)
             PubConn.Open()
             Dim PubCmd As SqlCommand = New SqlCommand("SELECT getdate() FROM _AllTables", PubConn)
-            Dim PubRow As SqlDataReader = PubCmd.ExecuteReader(Data.CommandBehavior.SingleRow)
+            PubRow = PubCmd.ExecuteReader(Data.CommandBehavior.SingleRow)
             ' If _AllTables has no rows, Read returns False and IsDBNull throws; the outer Catch
             ' shows that message.
             PubRow.Read()
@@ -143,6 +145,8 @@ Public Class frmLgnSqlsvr
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "提示")
         Finally
+            If PubRow IsNot Nothing Then PubRow.Close()
+            If PubConn IsNot Nothing Then PubConn.Close()
 
         End Try
         Me.Cursor = Cursors.Default
