@@ -10,7 +10,7 @@ Module MdlGetAllData
     Public Sub GetProYjGuige(ByRef YjGuige() As LstProYjGuiGe, ByVal kindStr As String)
         ' n is the last filled index. It starts at -1 so the first row lands at index 0.
         Dim n As Integer = -1
-        Dim BuDingCn As New SqlClient.SqlConnection(PubConnString)
+        Using BuDingCn As New SqlClient.SqlConnection(PubConnString)
         BuDingCn.Open()
         Dim sqlstr As String = "SELECT YinJianVerName,YinJianSizeX,YinJianSizeY,ZhiDuVersion,YinJianVersion,YinZhangVersion" _
             & " FROM YinJian_Version WHERE VerApply LIKE @kindStr ORDER BY NameID,YinJianVerName"
@@ -26,9 +26,9 @@ Module MdlGetAllData
             ' Preserve keeps the rows already copied. The array grows by one per row, so after 3
             ' rows its bounds are 0 to 2.
             ReDim Preserve YjGuige(0 To n)
-            ' A row missing its name or width is still kept, filled with empty and zero values, so
+            ' A row missing any of its columns is still kept, filled with empty and zero values, so
             ' element n stays aligned with the nth row of the ORDER BY.
-            If drs.IsDBNull(0) OrElse drs.IsDBNull(1) Then
+            If drs.IsDBNull(0) OrElse drs.IsDBNull(1) OrElse drs.IsDBNull(2) OrElse drs.IsDBNull(3) OrElse drs.IsDBNull(4) OrElse drs.IsDBNull(5) Then
                 YjGuige(n).YJGGName = ""
                 YjGuige(n).YJa = 0
                 YjGuige(n).YJb = 0
@@ -50,11 +50,12 @@ Module MdlGetAllData
         ' The reader is closed before the connection it reads from.
         drs.Close()
         BuDingCn.Close()
+        End Using
     End Sub
     '获取制度数据
     Public Sub GetProZhiDuData(ByRef ZhiDuData() As LstProZhiDuData)
         Dim n As Integer = -1
-        Dim BuDingCn As New SqlClient.SqlConnection(PubConnString)
+        Using BuDingCn As New SqlClient.SqlConnection(PubConnString)
         BuDingCn.Open()
         ' Rows come back in Sys_RecordNo order, and that order is the array index order.
         Dim sqlstr As String = "SELECT zhiduX,zhiduY,zhiduName FROM zzhiduSet ORDER BY Sys_RecordNo"
@@ -77,10 +78,11 @@ Module MdlGetAllData
         Loop
         drs.Close()
         BuDingCn.Close()
+        End Using
     End Sub
     Public Sub GetProzhiPrice(ByRef zhiPrice() As LstProAllZhiPrice)
         Dim n As Integer = -1
-        Dim BuDingCn As New SqlClient.SqlConnection(PubConnString)
+        Using BuDingCn As New SqlClient.SqlConnection(PubConnString)
         BuDingCn.Open()
         ' Only rows flagged IsBJUsed=1 are loaded. Rows are sorted by GoodsName.
         Dim sqlstr As String = "SELECT GoodsName,GoodsVersion,GoodsSize,GoodsSizeX,GoodsSizeY,GoodsPriceD,GoodsPriceZ,GoodsWeight" _
@@ -90,9 +92,10 @@ Module MdlGetAllData
         Do While drs.Read
             n = n + 1
             ReDim Preserve zhiPrice(0 To n)
-            ' Only the name and version columns are checked. If either is null, the whole entry is
+            ' Every column is checked. If any is null, the whole entry is
             ' zeroed, including price and weight.
-            If drs.IsDBNull(0) OrElse drs.IsDBNull(1) Then
+            If drs.IsDBNull(0) OrElse drs.IsDBNull(1) OrElse drs.IsDBNull(2) OrElse drs.IsDBNull(3) OrElse drs.IsDBNull(4) _
+            OrElse drs.IsDBNull(5) OrElse drs.IsDBNull(6) OrElse drs.IsDBNull(7) Then
                 zhiPrice(n).ZhiName = ""
                 zhiPrice(n).ZhiGuige = 0
                 zhiPrice(n).ZhiSize = 0
@@ -114,10 +117,11 @@ Module MdlGetAllData
         Loop
         drs.Close()
         BuDingCn.Close()
+        End Using
     End Sub
     Public Sub GetProYinQianPrice(ByRef YinQianPrice() As LstProYinQianPrice)
         Dim n As Integer = -1
-        Dim BuDingCn As New SqlClient.SqlConnection(PubConnString)
+        Using BuDingCn As New SqlClient.SqlConnection(PubConnString)
         BuDingCn.Open()
         ' Sorting on ProcessNo, then Sys_RecordNo, fixes the order even when ProcessNo repeats.
         Dim sqlstr As String = "SELECT ProcessKind,ProcessName,ProcessPriceMode,ProcessPrice1,ProcessPrice2,ProcessPrice3,ProcessPrice4,ProcessPrice6,ProcessPrice8,ProcessPrice16,ProcessPrice32,ProcessZDSF,ProcessMetering" _
@@ -129,7 +133,8 @@ Module MdlGetAllData
             ReDim Preserve YinQianPrice(0 To n)
             ' YqGxName takes ProcessKind, YqName takes ProcessName and YqKind takes
             ' ProcessPriceMode. The mapping follows column position, not name.
-            If drs.IsDBNull(0) OrElse drs.IsDBNull(1) OrElse drs.IsDBNull(2) Then
+            If drs.IsDBNull(0) OrElse drs.IsDBNull(1) OrElse drs.IsDBNull(2) OrElse drs.IsDBNull(3) OrElse drs.IsDBNull(4) OrElse drs.IsDBNull(5) OrElse drs.IsDBNull(6) _
+            OrElse drs.IsDBNull(7) OrElse drs.IsDBNull(8) OrElse drs.IsDBNull(9) OrElse drs.IsDBNull(10) OrElse drs.IsDBNull(11) OrElse drs.IsDBNull(12) Then
                 YinQianPrice(n).YqGxName = ""
                 YinQianPrice(n).YqName = ""
                 YinQianPrice(n).YqKind = 0
@@ -161,10 +166,11 @@ Module MdlGetAllData
         Loop
         drs.Close()
         BuDingCn.Close()
+        End Using
     End Sub
     Public Sub GetProYinShuaPrice(ByRef YinshuaPrice() As LstProYinShuaPrice)
         Dim n As Integer = -1
-        Dim BuDingCn As New SqlClient.SqlConnection(PubConnString)
+        Using BuDingCn As New SqlClient.SqlConnection(PubConnString)
         BuDingCn.Open()
         Dim sqlstr As String = "SELECT ProcessName,ProcessKind,ProcessFangFix,ProcessFangPer,ProcessBaseShu1,ProcessBaseFei1,ProcessBaseShu2,ProcessBaseFei2," _
             & "ProcessBaseShu3,ProcessBaseFei3,ProcessBaseShu4,ProcessBaseFei4,ProcessBaseShu5,ProcessBaseFei5,ProcessPrice,ProcessMetering,ProcessPS" _
@@ -174,11 +180,12 @@ Module MdlGetAllData
         Do While drs.Read
             n = n + 1
             ReDim Preserve YinshuaPrice(0 To n)
-            ' The check covers columns 0 to 9 only, from the name up to ProcessBaseFei3. If any of
+            ' The check covers every column, from the name up to ProcessPS. If any of
             ' them is null, the whole row is zeroed, including tiers 4 and 5, the price and
             ' ProcessPS.
             If drs.IsDBNull(0) OrElse drs.IsDBNull(1) OrElse drs.IsDBNull(2) OrElse drs.IsDBNull(3) OrElse drs.IsDBNull(4) _
-            OrElse drs.IsDBNull(5) OrElse drs.IsDBNull(6) OrElse drs.IsDBNull(7) OrElse drs.IsDBNull(8) OrElse drs.IsDBNull(9) Then
+            OrElse drs.IsDBNull(5) OrElse drs.IsDBNull(6) OrElse drs.IsDBNull(7) OrElse drs.IsDBNull(8) OrElse drs.IsDBNull(9) _
+            OrElse drs.IsDBNull(10) OrElse drs.IsDBNull(11) OrElse drs.IsDBNull(12) OrElse drs.IsDBNull(13) OrElse drs.IsDBNull(14) OrElse drs.IsDBNull(15) OrElse drs.IsDBNull(16) Then
                 YinshuaPrice(n).YsName = ""
                 YinshuaPrice(n).YsKind = ""
                 YinshuaPrice(n).YsFangFix = 0
@@ -219,10 +226,11 @@ Module MdlGetAllData
         Loop
         drs.Close()
         BuDingCn.Close()
+        End Using
     End Sub
     Public Sub GetProYinHouPrice(ByRef YinHouPrice() As LstProYinHouPrice, ByVal kindStr As String)
         Dim n As Integer = -1
-        Dim BuDingCn As New SqlClient.SqlConnection(PubConnString)
+        Using BuDingCn As New SqlClient.SqlConnection(PubConnString)
         BuDingCn.Open()
         Dim sqlstr As String = "SELECT ProcessKind,ProcessName,ProcessPriceMode,ProcessPrice1,ProcessPrice2,ProcessPrice3,ProcessPrice4,ProcessPrice6,ProcessPrice8,ProcessPrice16,ProcessPrice32,ProcessZDSF,ProcessMetering" _
             & " FROM YinHou_Process WHERE VerApply LIKE @kindStr ORDER BY ProcessNo,Sys_RecordNo"
@@ -234,7 +242,8 @@ Module MdlGetAllData
         Do While drs.Read
             n = n + 1
             ReDim Preserve YinHouPrice(0 To n)
-            If drs.IsDBNull(0) OrElse drs.IsDBNull(1) OrElse drs.IsDBNull(2) Then
+            If drs.IsDBNull(0) OrElse drs.IsDBNull(1) OrElse drs.IsDBNull(2) OrElse drs.IsDBNull(3) OrElse drs.IsDBNull(4) OrElse drs.IsDBNull(5) OrElse drs.IsDBNull(6) _
+            OrElse drs.IsDBNull(7) OrElse drs.IsDBNull(8) OrElse drs.IsDBNull(9) OrElse drs.IsDBNull(10) OrElse drs.IsDBNull(11) OrElse drs.IsDBNull(12) Then
                 ' Same layout and defaults as the pre-press table, filled from YinHou_Process
                 ' instead.
                 YinHouPrice(n).YinHouGxName = ""
@@ -268,10 +277,11 @@ Module MdlGetAllData
         Loop
         drs.Close()
         BuDingCn.Close()
+        End Using
     End Sub
     Public Sub GetProZhuangDingPrice(ByRef ZhuangDingPrice() As LstProZhuangDingPrice, ByVal kindStr As String)
         Dim n As Integer = -1
-        Dim BuDingCn As New SqlClient.SqlConnection(PubConnString)
+        Using BuDingCn As New SqlClient.SqlConnection(PubConnString)
         BuDingCn.Open()
         Dim sqlstr As String = "SELECT ProcessKind,ProcessPrice1,ProcessPrice2,ProcessPrice3,ProcessPrice4,ProcessPrice6,ProcessPrice8,ProcessPrice16,ProcessPrice32,ProcessMBZD,ProcessZDSF" _
             & " FROM ZhuangDing_Process WHERE VerApply LIKE @kindStr ORDER BY ProcessNo"
@@ -281,9 +291,10 @@ Module MdlGetAllData
         Do While drs.Read
             n = n + 1
             ReDim Preserve ZhuangDingPrice(0 To n)
-            ' ZDName takes ProcessKind. A row is defaulted when that column or the first price is
+            ' ZDName takes ProcessKind. A row is defaulted when that column or any other column is
             ' null.
-            If drs.IsDBNull(0) OrElse drs.IsDBNull(1) Then
+            If drs.IsDBNull(0) OrElse drs.IsDBNull(1) OrElse drs.IsDBNull(2) OrElse drs.IsDBNull(3) OrElse drs.IsDBNull(4) OrElse drs.IsDBNull(5) _
+            OrElse drs.IsDBNull(6) OrElse drs.IsDBNull(7) OrElse drs.IsDBNull(8) OrElse drs.IsDBNull(9) OrElse drs.IsDBNull(10) Then
                 ZhuangDingPrice(n).ZDName = ""
                 ZhuangDingPrice(n).ZDPrice1 = 0
                 ZhuangDingPrice(n).ZDPrice2 = 0
@@ -312,5 +323,6 @@ Module MdlGetAllData
         Loop
         drs.Close()
         BuDingCn.Close()
+        End Using
     End Sub
 End Module
