@@ -69,14 +69,17 @@ Module MdlHxImage
             gr.TranslateTransform(0, CInt(yjH / bili))
         Next
 
+        g.Dispose()
         ' Clears the row and column shifts, and any transform the caller set, so the captions land
         ' relative to iniX, iniY.
         gr.ResetTransform()
         ' Caption rows sit at fixed offsets of 160, 175 and 190 px below iniY, whatever the scaled
         ' sheet height, so a sheet taller than 160 px runs into them.
-        gr.DrawString("拼版图示", New Font("Arial", 9, FontStyle.Bold), Brushes.Black, iniX, iniY + 160)
-        gr.DrawString("印件尺寸(mm)：" & yjSizeX & " X " & yjSizeY, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, iniX, iniY + 175)
-        gr.DrawString("印张尺寸(mm)：" & yzSizeX & " X " & yzSizeY, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, iniX, iniY + 190)
+        Using fBold As New Font("Arial", 9, FontStyle.Bold), fReg As New Font("Arial", 9, FontStyle.Regular)
+            gr.DrawString("拼版图示", fBold, Brushes.Black, iniX, iniY + 160)
+            gr.DrawString("印件尺寸(mm)：" & yjSizeX & " X " & yjSizeY, fReg, Brushes.Black, iniX, iniY + 175)
+            gr.DrawString("印张尺寸(mm)：" & yzSizeX & " X " & yzSizeY, fReg, Brushes.Black, iniX, iniY + 190)
+        End Using
     End Sub
 
 
@@ -121,10 +124,13 @@ Module MdlHxImage
             gr.TranslateTransform(0, CInt(yjH / bili))
         Next
 
+        g.Dispose()
         gr.ResetTransform()
-        gr.DrawString("拼版图示", New Font("Arial", 9, FontStyle.Bold), Brushes.Black, iniX, iniY + 160)
-        gr.DrawString("印件尺寸(mm)：" & yjSizeX & " X " & yjSizeY, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, iniX, iniY + 175)
-        gr.DrawString("印张尺寸(mm)：" & yzSizeX & " X " & yzSizeY, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, iniX, iniY + 190)
+        Using fBold As New Font("Arial", 9, FontStyle.Bold), fReg As New Font("Arial", 9, FontStyle.Regular)
+            gr.DrawString("拼版图示", fBold, Brushes.Black, iniX, iniY + 160)
+            gr.DrawString("印件尺寸(mm)：" & yjSizeX & " X " & yjSizeY, fReg, Brushes.Black, iniX, iniY + 175)
+            gr.DrawString("印张尺寸(mm)：" & yzSizeX & " X " & yzSizeY, fReg, Brushes.Black, iniX, iniY + 190)
+        End Using
 
 
     End Sub
@@ -193,6 +199,7 @@ Module MdlHxImage
         ' d.
         g.CloseFigure()
         gr.DrawPath(Pens.Blue, g)
+        g.Dispose()
 
         ' Lines between panels are drawn apart from the path, so they are not part of the blue
         ' outline.
@@ -298,11 +305,13 @@ Module MdlHxImage
         End If
 
         gr.ResetTransform()
-        gr.DrawString("开纸图示", New Font("Arial", 9, FontStyle.Bold), Brushes.Black, iniX, iniY + 160)
-        ' Multiplying by bili turns the unrounded pixel size back into mm, so the caption matches
-        ' the table value up to floating-point error.
-        gr.DrawString("原纸尺寸(mm)：" & YJsizex * bili & " X " & YJsizey * bili, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, iniX, iniY + 175)
-        gr.DrawString("原始开纸方式：    " & kzStr, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, iniX, iniY + 190)
+        Using fBold As New Font("Arial", 9, FontStyle.Bold), fReg As New Font("Arial", 9, FontStyle.Regular)
+            gr.DrawString("开纸图示", fBold, Brushes.Black, iniX, iniY + 160)
+            ' Multiplying by bili turns the unrounded pixel size back into mm, so the caption matches
+            ' the table value up to floating-point error.
+            gr.DrawString("原纸尺寸(mm)：" & YJsizex * bili & " X " & YJsizey * bili, fReg, Brushes.Black, iniX, iniY + 175)
+            gr.DrawString("原始开纸方式：    " & kzStr, fReg, Brushes.Black, iniX, iniY + 190)
+        End Using
     End Sub
 
 End Module
