@@ -68,7 +68,6 @@ Module MdlcalcPrice
         ' gets a lower number than all earlier ones.
         Static YinShuarecordNo As Integer = 0
         Static YinQianrecordNo As Integer = 0
-        Static YsFeirecordNo As Integer = 0
         Static YinHourecordNo As Integer = 0
         Static yinFangAdd As Integer = 0
 
@@ -346,7 +345,7 @@ Ys_chhixhuisd:
             YinShuaRow.Item("UnitPSbanShu") = YinZhangShu * (TmpTotal + zhuanse)
         End If
 
-        YinShuaRow.Item("Sys_RecordNo") = YsFeirecordNo
+        YinShuaRow.Item("Sys_RecordNo") = YinShuarecordNo
         YinShuaRow.Item("SelfNumber") = selfNumStr
         YinShuaRow.Item("UnitName") = UnitName
         YinShuaRow.Item("UnitYZVersion") = YinZhangVer
