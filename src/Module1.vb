@@ -101,6 +101,7 @@ Module Module1
         Catch ex As Exception
             MsgBox(ex.Message, 48, "提示")
             ' On failure the completion message is not shown.
+            conn.Close()
             Exit Sub
         End Try
         conn.Close()
