@@ -300,6 +300,7 @@ Module Module10
         SelectYhCmd = "SELECT * FROM Idt_SaleIndent_OtherDtl WHERE SelfNumber='------'"
         daSaleIndent_otherDtl.SelectCommand = New SqlCommand(SelectYhCmd, cliConn)
         daSaleIndent_otherDtl.Fill(prcDataSet, "Idt_SaleIndent_OtherDtl")
+        cliConn.Close()
 
         Dim tblSaleIndent As DataTable = prcDataSet.Tables("Idt_SaleIndent")
         Dim tblSaleIndent_paperDtl As DataTable = prcDataSet.Tables("Idt_SaleIndent_PaperDtl")
