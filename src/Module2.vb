@@ -70,6 +70,7 @@ Module Module2
         Dim curNumber As String = MayBeNullToString(Year(Now)) & CompleteString(MayBeNullToString(Month(Now)), 2)
         Dim connection As New SqlConnection(PubConnString)
         connection.Open()
+        Try
         Dim maxSelfNumber As String = "SELECT max(SelfNumber) FROM " & idtName & " WHERE SelfNumber LIKE '%" & curNumber & "[0-9][0-9][0-9][0-9]'"
         Dim sqlcmd1 As New SqlCommand(maxSelfNumber, connection)
         Dim reader1 As SqlDataReader = sqlcmd1.ExecuteReader(CommandBehavior.SingleRow)
@@ -81,7 +82,9 @@ Module Module2
             End If
         End If
         reader1.Close()
-        connection.Close()
+        Finally
+            connection.Close()
+        End Try
     End Function
     Public Sub refSaleIdtLjshu(ByVal sqlScope As String)
         Dim connection As SqlConnection
@@ -104,6 +107,7 @@ Module Module2
             Else
                 idtNumber = dtl1.Rows(i).Item("SelfNumber")
             End If
+            Dim sumFailed As Boolean = False
             For j = 0 To UBound(idtName)
                 Try
                     Dim sqlStr_In As String = "SELECT sum(GoodsAmount) AS S1 FROM " & idtName(j) & " WHERE IndentNumber=@IndentNumber"
@@ -120,9 +124,11 @@ Module Module2
                     reader1.Close()
                     idtAmount(j) = dblSum1
                 Catch ex As Exception
+                    sumFailed = True
                     MsgBox(ex.Message, MsgBoxStyle.Exclamation, "提示")
                 End Try
             Next
+            If sumFailed Then Continue For
             dtl1.Rows(i).Item("GoodsInAmount") = idtAmount(0)
             dtl1.Rows(i).Item("GoodsOutAmount") = idtAmount(1)
             If (CDbl(dtl1.Rows(i).Item("GoodsAmount")) - CDbl(dtl1.Rows(i).Item("GoodsOutAmount"))) <= 0 Then dtl1.Rows(i).Item("IdtJiaoHuoEnd") = True
@@ -134,6 +140,7 @@ Module Module2
     Public Sub refNewCurGoodsStoreB(ByRef curGoodsArcDt As DataTable, ByVal addSql As String, ByVal iscalIni As Boolean, ByVal kchxFs As Integer)
         Dim connection As New SqlConnection(PubConnString)
         connection.Open()
+        Try
         Dim i, j As Integer
         If kchxFs = 0 Then
             Dim idtName(5) As String
@@ -154,6 +161,7 @@ Module Module2
                         goodsName = curGoodsArcDt.Rows(i).Item("GoodsName")
                     End If
                     goodsTopID = curGoodsArcDt.Rows(i).Item("GoodsTopID")
+                    Dim sumFailed As Boolean = False
                     For j = 0 To UBound(idtName)
                         Try
                             Dim sqlStr_In As String
@@ -187,9 +195,11 @@ Module Module2
                             reader1.Close()
                             idtAmount(j) = dblSum1
                         Catch ex As Exception
+                            sumFailed = True
                             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "提示")
                         End Try
                     Next
+                    If sumFailed Then Continue For
                     Dim goodsInAmount As Double = idtAmount(0)
                     Dim goodsOutAmount As Double
                     If goodsTopID = "普通单张纸" Or goodsTopID = "普通卷筒纸" Or goodsTopID = "特种单张纸" Or goodsTopID = "特种卷筒纸" Then
@@ -235,6 +245,7 @@ Module Module2
                     Else
                         goodsName = curGoodsArcDt.Rows(i).Item("GoodsName")
                     End If
+                    Dim sumFailed As Boolean = False
                     For j = 0 To UBound(idtName)
                         Try
                             Dim sqlStr_In As String
@@ -252,9 +263,11 @@ Module Module2
                             reader1.Close()
                             idtAmount(j) = dblSum1
                         Catch ex As Exception
+                            sumFailed = True
                             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "提示")
                         End Try
                     Next
+                    If sumFailed Then Continue For
                     Dim goodsInAmount As Double = idtAmount(0)
                     Dim goodsOutAmount As Double = idtAmount(1) + idtAmount(2) + idtAmount(3)
                     If iscalIni Then
@@ -275,7 +288,9 @@ Module Module2
                 End If
             Next i
         End If
-        connection.Close()
+        Finally
+            connection.Close()
+        End Try
 
     End Sub
 
