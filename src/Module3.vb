@@ -50,13 +50,14 @@ Module Module3
     Function InstanceReadOnlyDt(ByVal sql As String) As DataTable
         Dim dt As DataTable
         Try
-            Dim sconn As New SqlClient.SqlConnection(Module1.PubConnString)
+            Using sconn As New SqlClient.SqlConnection(Module1.PubConnString)
             sconn.Open()
             dt = New DataTable
             Dim da As New SqlClient.SqlDataAdapter
             da.SelectCommand = New SqlClient.SqlCommand(sql, sconn)
             da.Fill(dt)
             sconn.Close()
+            End Using
         Catch ex As Exception
             ' Any failure, including a failed connection open, returns Nothing, so callers must
             ' check for Nothing before use.
@@ -114,7 +115,7 @@ Module Module3
 
     Function TableMaxRecord(ByVal tableName As String, ByVal fieldName As String) As Long
 
-        Dim sConn As New SqlClient.SqlConnection(Module1.PubConnString)
+        Using sConn As New SqlClient.SqlConnection(Module1.PubConnString)
         sConn.Open()
 
         ' tableName and fieldName go into the SQL text as they are, so they must be valid names in
@@ -133,6 +134,7 @@ Module Module3
         End If
         sdr.Close()
         sConn.Close()
+        End Using
     End Function
 
     Function ChangeYzVer(ByRef yj As ComboBox, ByRef yz As ComboBox) As Integer
@@ -158,7 +160,7 @@ Module Module3
 
     Sub FillCombox(ByVal dspFst As Boolean, ByVal comboxName As ComboBox, ByVal sql As String)
         comboxName.Items.Clear()
-        Dim sConn As New SqlClient.SqlConnection(Module1.PubConnString)
+        Using sConn As New SqlClient.SqlConnection(Module1.PubConnString)
         sConn.Open()
         Dim sCmd As New SqlClient.SqlCommand
         sCmd = New SqlClient.SqlCommand(sql, sConn)
@@ -182,11 +184,12 @@ Module Module3
         End If
         sdr.Close()
         sConn.Close()
+        End Using
     End Sub
 
     Sub FillComboxYJ(ByVal dspFst As Boolean, ByVal comboxName As ComboBox, ByVal sql As String)
         comboxName.Items.Clear()
-        Dim sConn As New SqlClient.SqlConnection(Module1.PubConnString)
+        Using sConn As New SqlClient.SqlConnection(Module1.PubConnString)
         sConn.Open()
         Dim sCmd As New SqlClient.SqlCommand
         sCmd = New SqlClient.SqlCommand(sql, sConn)
@@ -210,6 +213,7 @@ Module Module3
         End If
         sdr.Close()
         sConn.Close()
+        End Using
     End Sub
 
 
@@ -217,7 +221,7 @@ Module Module3
         comboX1.Items.Clear()
         comboX2.Items.Clear()
 
-        Dim sConn As New SqlClient.SqlConnection(Module1.PubConnString)
+        Using sConn As New SqlClient.SqlConnection(Module1.PubConnString)
         sConn.Open()
         Dim sCmd As New SqlClient.SqlCommand
         sCmd = New SqlClient.SqlCommand(SqlList, sConn)
@@ -242,10 +246,11 @@ Module Module3
         End If
         sdr.Close()
         sConn.Close()
+        End Using
     End Sub
     Sub FillComboxMultiSql(ByVal dspFst As Boolean, ByVal comboxName As ComboBox, ByVal sql1 As String, ByVal sql2 As String)
         comboxName.Items.Clear()
-        Dim sConn As New SqlClient.SqlConnection(Module1.PubConnString)
+        Using sConn As New SqlClient.SqlConnection(Module1.PubConnString)
         sConn.Open()
         Dim sCmd As New SqlClient.SqlCommand
         sCmd = New SqlClient.SqlCommand(sql1, sConn)
@@ -282,6 +287,7 @@ Module Module3
             End If
         End If
         sConn.Close()
+        End Using
     End Sub
 
 
@@ -616,7 +622,7 @@ Module Module3
     End Function
     Function GetDblSumValue(ByVal sqlstr As String) As Double
 
-        Dim sconn As New SqlClient.SqlConnection(Module1.PubConnString)
+        Using sconn As New SqlClient.SqlConnection(Module1.PubConnString)
         sconn.Open()
         Dim scmd As New SqlClient.SqlCommand
         scmd = New SqlClient.SqlCommand(sqlstr, sconn)
@@ -634,6 +640,7 @@ Module Module3
         sdr.Close()
 
         sconn.Close()
+        End Using
     End Function
 
     Function MayBeNullToString(ByVal o As Object) As String
