@@ -65,9 +65,9 @@ Module Module5
                 Exit Sub
             End If
             strFullFileName = myFileDlg.FileName
-            ' 65536 rows and 255 columns keep the export within the .xls sheet size.
-            If dtRows > 65536 Then
-                MsgBox("数据记录数太多(最多不能超过65536条)，不能保存", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "提示")
+            ' 65535 data rows plus the header row, and 255 columns, keep the export within the .xls sheet size.
+            If dtRows > 65535 Then
+                MsgBox("数据记录数太多(最多不能超过65535条)，不能保存", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "提示")
                 Exit Sub
             End If
             If dtCols > 255 Then
@@ -125,8 +125,8 @@ Module Module5
                 Exit Sub
             End If
             strFullFileName = myFileDlg.FileName
-            If dGrid.RowCount > 65536 Then
-                MsgBox("数据记录数太多(最多不能超过65536条)，不能保存", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "提示")
+            If dGrid.RowCount > 65535 Then
+                MsgBox("数据记录数太多(最多不能超过65535条)，不能保存", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "提示")
                 Exit Sub
             End If
             If dGrid.ColumnCount > 255 Then
@@ -202,7 +202,7 @@ Module Module5
             ' If the query returned no rows, clients is still Nothing and UBound throws. The Catch
             ' then ends the fill, so the later sections are not built.
             For rowsNum = 0 To UBound(clients, 2)
-                If clients(0, rowsNum) <> bzr Then
+                If yw Is Nothing OrElse clients(0, rowsNum) <> bzr Then
                     yw = New TreeNode(clients(0, rowsNum))
                     yw.ImageIndex = 1
                     yw.SelectedImageIndex = 1
@@ -243,7 +243,7 @@ Module Module5
             Dim lx As TreeNode
             Dim bzr2 As String = ""
             For rowsNum = 0 To UBound(clientLs, 2)
-                If clientLs(0, rowsNum) <> bzr2 Then
+                If lx Is Nothing OrElse clientLs(0, rowsNum) <> bzr2 Then
                     lx = New TreeNode(clientLs(0, rowsNum))
                     lx.ImageIndex = 1
                     lx.SelectedImageIndex = 1
