@@ -57,6 +57,7 @@ Public Class PrnArcClassB
             prnPre.ShowDialog()
         Catch ex As Exception
         End Try
+        prnPre.Dispose()
     End Sub
     Sub PrnGrdResult()
         firstPage = True
@@ -74,6 +75,7 @@ Public Class PrnArcClassB
         Try
             pdoc1.Print()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "提示")
         End Try
 
     End Sub
@@ -91,6 +93,7 @@ Public Class PrnArcClassB
         'If the page is a metric page (such as A4), the default value of settings is set to metric units.
 
         If System.Globalization.RegionInfo.CurrentRegion.IsMetric() Then
+            pageSet.PageSettings = CType(pageSet.PageSettings.Clone(), PageSettings)
             ' Twenty hundredths of an inch becomes about 51 tenths of a millimetre, so the dialog
             ' shows the margins in metric units.
             pageSet.PageSettings.Margins = PrinterUnitConvert.Convert _
@@ -143,6 +146,7 @@ Public Class PrnArcClassB
             e.Graphics.DrawString(MayBeNullToString(txtPrintStr(2)), cellStyleFont9, Brushes.Black, rect, sf)
             sf.Alignment = StringAlignment.Far
             e.Graphics.DrawString(MayBeNullToString(txtPrintStr(3)), cellStyleFont9, Brushes.Black, rect, sf)
+            sf.Dispose()
 
 
             tItem += 30
@@ -167,6 +171,7 @@ Public Class PrnArcClassB
                 sf2.LineAlignment = StringAlignment.Center
                 sf2.Alignment = StringAlignment.Center
                 e.Graphics.DrawString(prnGrd.Columns(i).HeaderText, headStyleFont9, Brushes.Black, rect2, sf2)
+                sf2.Dispose()
                 tdcx += prnGrd.Columns.Item(i).Width
             End If
 
@@ -204,9 +209,9 @@ Public Class PrnArcClassB
 
                     Dim fStr As String = prnGrd.Columns.Item(j).DefaultCellStyle.Format
                     ' The grid row index assumes every earlier page held exactly xrows rows.
-                    ' DBNull prints blank; otherwise the column's format string is applied when
-                    ' one is set.
-                    If (prnGrd(j, printedPages * xrows + x).Value.GetType.ToString = "System.DBNull") Then
+                    ' Nothing or DBNull prints blank; otherwise the column's format string is applied
+                    ' when one is set.
+                    If prnGrd(j, printedPages * xrows + x).Value Is Nothing OrElse (prnGrd(j, printedPages * xrows + x).Value.GetType.ToString = "System.DBNull") Then
                         strPrn = ""
                     Else
                         If fStr <> "" Then
@@ -217,6 +222,7 @@ Public Class PrnArcClassB
 
                     End If
                     e.Graphics.DrawString(strPrn, cellStyleFont9, Brushes.Black, rect, sf)
+                    sf.Dispose()
 qt:
                     If prnGrd.Columns.Item(j).GetType.ToString = "System.Windows.Forms.DataGridViewCheckBoxColumn" Then
                         If MayBeNullToBoll(prnGrd(j, printedPages * xrows + x).Value) Then
@@ -224,6 +230,7 @@ qt:
                             Dim sfc As StringFormat = New StringFormat
                             sfc.Alignment = StringAlignment.Center
                             e.Graphics.DrawString("√", cellStyleFont9, Brushes.Black, rectc, sfc)
+                            sfc.Dispose()
 
                         End If
 
@@ -243,6 +250,7 @@ qt:
         Dim sf1 As StringFormat = New StringFormat
         sf1.Alignment = StringAlignment.Near
         e.Graphics.DrawString("第 " & (printedPages + 1).ToString & " 页", cellStyleFont9, Brushes.Black, rect1, sf1)
+        sf1.Dispose()
         ' printedPages advances only when more rows remain, so it also indexes the first row of
         ' the next page.
         If prnRows > printedTotalRows Then
@@ -259,6 +267,7 @@ qt:
                 Dim rect As RectangleF = New RectangleF(lBounds, tItem + tdc * 30 + 20, e.MarginBounds.Width, 20)
                 Dim sf As StringFormat = New StringFormat
                 e.Graphics.DrawString(MayBeNullToString(txtPrintStr(4)), cellStyleFont9, Brushes.Black, rect, sf)
+                sf.Dispose()
             Catch ex As Exception
 
             End Try
@@ -266,5 +275,9 @@ qt:
         End If
         ' Only PrnGrdResult or PrnGrdResultView set firstPage back to True.
         firstPage = False
+        headStyleFont9.Dispose()
+        cellStyleFont9.Dispose()
+        cellStyleFont12.Dispose()
+        cellStyleFont16.Dispose()
     End Sub
 End Class
