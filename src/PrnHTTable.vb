@@ -16,7 +16,6 @@ Public Class PrnHTTable
     ''' modal preview closes.
     ''' </summary>
     Public Sub PrnResult(ByVal txtRes() As String, ByVal bzh As Integer, ByVal zzh As Integer)
-        AddHandler pdoc2.PrintPage, AddressOf pdoc2_PrintPage
         pdoc2.DocumentName = "报价单"
 
         txtResult = txtRes
@@ -36,6 +35,7 @@ Public Class PrnHTTable
         PrintPreviewDialog.PrintPreviewControl.Zoom = 1
         PrintPreviewDialog.Document = pdoc2
         PrintPreviewDialog.ShowDialog()
+        PrintPreviewDialog.Dispose()
 
     End Sub
 
@@ -190,7 +190,7 @@ Public Class PrnHTTable
         Dim Msg() As String = txtResult(16).Split(KeyChar, 12)     '处理数据
         For i = 0 To UBound(Msg)      '换行
             e.Graphics.DrawString(Msg(i), lFont, Brushes.Black, leftMargin, topMargin)
-            topMargin += 10
+            topMargin += lFont.GetHeight(e.Graphics)
         Next
 
         ' The signature block starts no higher than 1000. The date line lands 40 lower, at 1040 or
@@ -206,5 +206,8 @@ Public Class PrnHTTable
         e.Graphics.DrawString("年        月        日", lFont, Brushes.Black, leftMargin + 460, topMargin)
 
         e.HasMorePages = False  '表示打印工作完成
+        tbFont.Dispose()
+        tFont.Dispose()
+        lFont.Dispose()
     End Sub
 End Class
