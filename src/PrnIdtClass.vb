@@ -50,6 +50,7 @@ Public Class PrnIdtClass
         End Try
         ppvw1.Document = pdoc1
         ppvw1.ShowDialog()
+        ppvw1.Dispose()
     End Sub
 
     Public Sub PrnGrdResult()
@@ -69,6 +70,7 @@ Public Class PrnIdtClass
         '页面设置
         Dim MySetting As New PageSetupDialog
         MySetting.Document = pdoc1
+        Dim oldMargins As Margins = CType(pdoc1.DefaultPageSettings.Margins.Clone(), Margins)
         ' In metric regions the current margins are converted to tenths of a millimetre before
         ' the dialog opens.
         If Globalization.RegionInfo.CurrentRegion.IsMetric Then
@@ -78,6 +80,8 @@ Public Class PrnIdtClass
             pdoc1.DefaultPageSettings = MySetting.PageSettings
             pdoc1.PrinterSettings = MySetting.PrinterSettings
             userPageSet = True
+        Else
+            pdoc1.DefaultPageSettings.Margins = oldMargins
         End If
     End Sub
 
@@ -142,7 +146,7 @@ Public Class PrnIdtClass
             End If
 
             '显示单据编号
-            e.Graphics.DrawString("No：" & txtPrnTou(2), New Font("Arial", 10, FontStyle.Regular), Brushes.Black, e.MarginBounds.Width - 120, yPos + 10)
+            e.Graphics.DrawString("No：" & txtPrnTou(2), New Font("Arial", 10, FontStyle.Regular), Brushes.Black, e.MarginBounds.Right - 120, yPos + 10)
 
             yPos = yPos + 40
 
@@ -231,7 +235,7 @@ Public Class PrnIdtClass
                         Dim prnCellTxt As String
                         Dim prnCellTxtFormat As String
                         prnCellTxtFormat = prnGrd.Columns(xCol).DefaultCellStyle.Format
-                        If prnGrd.Item(xCol, printedPages * pageRows + rowcount).Value.GetType().ToString = "System.DBNull" Then
+                        If prnGrd.Item(xCol, printedPages * pageRows + rowcount).Value Is Nothing OrElse prnGrd.Item(xCol, printedPages * pageRows + rowcount).Value.GetType().ToString = "System.DBNull" Then
                             prnCellTxt = ""
                         ElseIf prnCellTxtFormat <> "" Then
                             ' The column's DefaultCellStyle format string is applied with the
