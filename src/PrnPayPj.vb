@@ -31,6 +31,7 @@ Public Class PrnPayPj
         ppvw2.PrintPreviewControl.Zoom = 1     '显示的大小，1是100%,0.5是50%，2是200%,以此类推
         ppvw2.Document = pdoc2
         ppvw2.ShowDialog()
+        ppvw2.Dispose()
 
     End Sub
 
@@ -89,8 +90,10 @@ Public Class PrnPayPj
         yPos = yPos + 20
         ' The amount box is 120 high, but yPos moves on only 60, so the remarks section sits
         ' inside the lower half of the box.
-        e.Graphics.DrawRectangle(New Pen(Color.Black, 2), leftorg, yPos, e.MarginBounds.Width, 120)
-        e.Graphics.DrawString("收/付款金额：" & txtResult(4), New Font("Arial", 18), Brushes.Black, leftorg + 50, yPos + 20)
+        Using boxPen As New Pen(Color.Black, 2), amountFont As New Font("Arial", 18)
+            e.Graphics.DrawRectangle(boxPen, leftorg, yPos, e.MarginBounds.Width, 120)
+            e.Graphics.DrawString("收/付款金额：" & txtResult(4), amountFont, Brushes.Black, leftorg + 50, yPos + 20)
+        End Using
 
         '第六行
         yPos = yPos + 60
@@ -110,6 +113,9 @@ Public Class PrnPayPj
 
         ' Everything fits on one page, so the job always ends here.
         e.HasMorePages = False
+
+        prnFont.Dispose()
+        rowtxtFont.Dispose()
 
     End Sub
 End Class
