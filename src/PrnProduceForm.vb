@@ -42,11 +42,13 @@ Public Class PrnProduceForm
         ppvw.PrintPreviewControl.Zoom = 1
         ppvw.Document = pdoc1
         ppvw.ShowDialog()
+        ppvw.Dispose()
     End Sub
 
     Public Sub ResultPageSet()
         Dim pgdlg As New PageSetupDialog
         pgdlg.Document = pdoc1
+        pgdlg.PageSettings = CType(pdoc1.DefaultPageSettings.Clone(), PageSettings)
         ' PageSetupDialog reads margins as tenths of a millimetre when the region is metric, while
         ' PageSettings keeps hundredths of an inch, so they are converted before the dialog opens.
         ' Example: the default left margin of 20 (0.2 inch) goes in as about 51, which is 5.1 mm.
@@ -296,10 +298,10 @@ Public Class PrnProduceForm
                         End If
                         Dim strf As String = .Columns(i).DefaultCellStyle.Format
 
-                        ' The cell must hold a value or DBNull, since GetType is called on it
-                        ' first. DBNull prints blank. Otherwise the column's format string applies
+                        ' An empty cell, holding Nothing or DBNull, prints blank. Otherwise the
+                        ' column's format string applies
                         ' in the current culture, e.g. "N2" turns 1234.5 into 1,234.50 in en-US.
-                        If .Item(i, ii).Value.GetType.ToString = "System.DBNull" Then
+                        If .Item(i, ii).Value Is Nothing OrElse .Item(i, ii).Value.GetType.ToString = "System.DBNull" Then
                             str2 = ""
                         ElseIf strf <> "" Then
                             str2 = Format(.Item(i, ii).Value, strf)
@@ -364,7 +366,7 @@ Public Class PrnProduceForm
                             _strf2.Alignment = StringAlignment.Center
                         End If
                         Dim strf As String = .Columns(i).DefaultCellStyle.Format
-                        If .Item(i, ii).Value.GetType.ToString = "System.DBNull" Then
+                        If .Item(i, ii).Value Is Nothing OrElse .Item(i, ii).Value.GetType.ToString = "System.DBNull" Then
                             str2 = ""
                         ElseIf strf <> "" Then
                             str2 = Format(.Item(i, ii).Value, strf)
@@ -426,7 +428,7 @@ Public Class PrnProduceForm
                             _strf2.Alignment = StringAlignment.Center
                         End If
                         Dim strf As String = .Columns(i).DefaultCellStyle.Format
-                        If .Item(i, ii).Value.GetType.ToString = "System.DBNull" Then
+                        If .Item(i, ii).Value Is Nothing OrElse .Item(i, ii).Value.GetType.ToString = "System.DBNull" Then
                             str2 = ""
                         ElseIf strf <> "" Then
                             str2 = Format(.Item(i, ii).Value, strf)
