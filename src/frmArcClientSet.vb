@@ -19,6 +19,12 @@ Partial Class frmArcClientSet
         For Each EditCtl In PalBox.Controls
             AddHandler EditCtl.KeyPress, AddressOf EditCtl_KeyPress
         Next
+        For Each EditCtl In PaLP1.Controls
+            AddHandler EditCtl.KeyPress, AddressOf EditCtl_KeyPress
+        Next
+        For Each EditCtl In PaLP2.Controls
+            AddHandler EditCtl.KeyPress, AddressOf EditCtl_KeyPress
+        Next
 #End Region '结束'对所有编辑控件的处理
     End Sub
 
@@ -99,10 +105,11 @@ Partial Class frmArcClientSet
         Dim EditCtl As Control
         Try
             ' Pushes pending control edits into the row before the required-field checks; a
-            ' failure is only reported.
+            ' failure is reported and stops the save.
             ArcOrIniBmb.EndCurrentEdit()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "提示")
+            Exit Sub
         End Try
 
 #Region "在保存文件之前,先检查必需填写的栏位"
