@@ -83,9 +83,11 @@ Public Class frmBaoyangAndCheck
         useThisPlanDA.DeleteCommand.Transaction = usedTrans
         useThisPlanDA.InsertCommand.Transaction = usedTrans
         Try
+            useThisPlanDA.AcceptChangesDuringUpdate = False
             useThisPlanDA.Update(usePlanDS, "Machine_Plan")
 
             usedTrans.Commit()
+            useThisPlanDt.AcceptChanges()
 
             Me.btnHistory.Enabled = True
         Catch exp As Exception
@@ -98,6 +100,10 @@ Public Class frmBaoyangAndCheck
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         usedIdtCN.Close()
         Me.Close()
+    End Sub
+
+    Private Sub frmBaoyangAndCheck_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        usedIdtCN.Dispose()
     End Sub
 
     Private Sub btnHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHistory.Click
@@ -156,7 +162,7 @@ Public Class frmBaoyangAndCheck
             Dim cri As Integer = DataGridView1.CurrentRow.Index
             If PlanDv.Item(cri)("IsChecked") Then
                 MsgBox("该项已通过检查，不能继续进行保养！", MsgBoxStyle.Exclamation, "提示")
-            ElseIf MayBeNullToString(PlanDv.Item(cri)("MachinePerson")).IndexOf(CurrentUserName) <> -1 Then
+            ElseIf ("," & MayBeNullToString(PlanDv.Item(cri)("MachinePerson")) & ",").IndexOf("," & CurrentUserName & ",") <> -1 Then
                 MsgBox("您已对该项进行过保养！", MsgBoxStyle.Exclamation, "提示")
             ElseIf CDate(PlanDv.Item(cri)("BillDate")).AddDays(PlanDv.Item(cri)("BaoyangZhouqi")) <= Today() Then
                 MsgBox("该条目已过期，不能继续进行保养！", MsgBoxStyle.Exclamation, "提示")
