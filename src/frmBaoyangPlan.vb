@@ -106,6 +106,7 @@ Public Class frmBaoyangPlan
         reader.Close()
         If recordCount <> 0 Then
             MsgBox("已有此月的计划数据，不能重新生成！", MsgBoxStyle.Exclamation, "提示")
+            usedIdtCN.Close()
             Return
         End If
 
@@ -214,6 +215,11 @@ Public Class frmBaoyangPlan
                         Exit For
                     End If
                 Next
+                If tmpNowDate < New Date(Today.Year, CInt(cbxMonth.Text), 1) Then
+                    tmpNowDate = New Date(Today.Year, CInt(cbxMonth.Text), 1)
+                ElseIf tmpNowDate > New Date(Today.Year, CInt(cbxMonth.Text), MaxDayOfMonth(Today.Year, CInt(cbxMonth.Text))) Then
+                    tmpNowDate = New Date(Today.Year, CInt(cbxMonth.Text), MaxDayOfMonth(Today.Year, CInt(cbxMonth.Text)))
+                End If
                 tmpRowNumber = tmpRowNumber + 1
                 tmpddr = useThisPlanDt.NewRow
                 tmpddr.Item("Sys_RecordNo") = tmpRowNumber
@@ -294,8 +300,11 @@ Public Class frmBaoyangPlan
             useThisPlanDA.DeleteCommand.Transaction = sqlTrans
             useThisPlanDA.InsertCommand.Transaction = sqlTrans
             Try
+                useThisPlanDA.AcceptChangesDuringUpdate = False
                 useThisPlanDA.Update(usePlanDS, "Machine_Plan")
                 sqlTrans.Commit()
+                usePlanDS.AcceptChanges()
+                btnPrePai.Enabled = True
                 btnHistory.Enabled = True
                 isEditStatus = False
             Catch ex As Exception
