@@ -63,9 +63,9 @@ Public Class frmBaseArcSet
             End If
 
         Next
-        ' CInt rounds halves to even: 5 fields give CInt(2.5)=2 rows and height 88, while 7 fields
-        ' give CInt(3.5)=4 and height 136.
-        GrpBox1.Height = CInt(mCount / 2) * 24 + 40
+        ' Rows are rounded up: 5 fields give 3 rows and height 112, while 7 fields
+        ' give 4 rows and height 136.
+        GrpBox1.Height = ((mCount + 1) \ 2) * 24 + 40
         Me.Height = GrpBox1.Height + 100
     End Sub
     '--------------------------------------------------------------------------------------------------------
@@ -150,10 +150,11 @@ Public Class frmBaseArcSet
         Dim mNull As Control
         Try
             ' This pushes pending control values into the row before the empty check; if it fails,
-            ' the message is shown and the check still runs.
+            ' the message is shown and the save stops.
             ArcOrIniBmb.EndCurrentEdit()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "提示")
+            Exit Sub
         End Try
         '资料为空检查
         For Each mNull In PalBox.Controls
