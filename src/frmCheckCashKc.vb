@@ -44,7 +44,11 @@ Public Class frmCheckCashKc
             ' The array grows by one element per row read, so its upper bound equals the row count
             ' minus one.
             ReDim Preserve Itemarr(iBook)
-            Itemarr(iBook) = sdr.GetValue(0)
+            If sdr.IsDBNull(0) Then
+                Itemarr(iBook) = "(null)"
+            Else
+                Itemarr(iBook) = CStr(sdr.GetValue(0))
+            End If
         End While
         sdr.Close()
         ' Itemarr stays Nothing when no method exists. In that case the root gets no children and
@@ -100,10 +104,12 @@ Public Class frmCheckCashKc
         ' Despite its name, sStartDate holds the end-date condition plus ORDER BY, so it must stay
         ' the last thing appended to each query below.
         sStartDate = " AND BillDate<=" & sEndDate & " ORDER BY BillDate"
+        ' The "(null)" node stands for bills with no method.
+        Dim sMethod As String = If(TreeView1.SelectedNode.Text = "(null)", "PayMethod IS NULL", "PayMethod=@PayMethod")
         Dim objConn As New SqlClient.SqlConnection(PubConnString)
         objConn.Open()
         Dim objDtAdapter As New SqlClient.SqlDataAdapter
-        sSql = "SELECT * FROM Pay_Sale WHERE PayMethod=@PayMethod" & sStartDate
+        sSql = "SELECT * FROM Pay_Sale WHERE " & sMethod & sStartDate
         objDtAdapter.SelectCommand = New SqlClient.SqlCommand(sSql, objConn)
         objDtAdapter.SelectCommand.Parameters.AddWithValue("@PayMethod", TreeView1.SelectedNode.Text)
         ' Each table is cleared before Fill so that repeated refreshes do not append to earlier
@@ -111,25 +117,25 @@ Public Class frmCheckCashKc
         SaleIncomDt.Clear()
         objDtAdapter.Fill(SaleIncomDt)
 
-        sSql = "SELECT * FROM Pay_InCome WHERE PayMethod=@PayMethod" & sStartDate
+        sSql = "SELECT * FROM Pay_InCome WHERE " & sMethod & sStartDate
         objDtAdapter.SelectCommand = New SqlClient.SqlCommand(sSql, objConn)
         objDtAdapter.SelectCommand.Parameters.AddWithValue("@PayMethod", TreeView1.SelectedNode.Text)
         OhterIncomDt.Clear()
         objDtAdapter.Fill(OhterIncomDt)
 
-        sSql = "SELECT * FROM Pay_Buy WHERE PayMethod=@PayMethod" & sStartDate
+        sSql = "SELECT * FROM Pay_Buy WHERE " & sMethod & sStartDate
         objDtAdapter.SelectCommand = New SqlClient.SqlCommand(sSql, objConn)
         objDtAdapter.SelectCommand.Parameters.AddWithValue("@PayMethod", TreeView1.SelectedNode.Text)
         BuyOutDt.Clear()
         objDtAdapter.Fill(BuyOutDt)
 
-        sSql = "SELECT * FROM Pay_Other WHERE PayMethod=@PayMethod" & sStartDate
+        sSql = "SELECT * FROM Pay_Other WHERE " & sMethod & sStartDate
         objDtAdapter.SelectCommand = New SqlClient.SqlCommand(sSql, objConn)
         objDtAdapter.SelectCommand.Parameters.AddWithValue("@PayMethod", TreeView1.SelectedNode.Text)
         OhterOutDt.Clear()
         objDtAdapter.Fill(OhterOutDt)
 
-        sSql = "SELECT * FROM Pay_Cost WHERE PayMethod=@PayMethod" & sStartDate
+        sSql = "SELECT * FROM Pay_Cost WHERE " & sMethod & sStartDate
         objDtAdapter.SelectCommand = New SqlClient.SqlCommand(sSql, objConn)
         objDtAdapter.SelectCommand.Parameters.AddWithValue("@PayMethod", TreeView1.SelectedNode.Text)
         CostOutDt.Clear()
@@ -246,7 +252,7 @@ Public Class frmCheckCashKc
         Dim fj As Integer
         Dim sTitle As String
         For RowI = 0 To ItemNameDt.Rows.Count - 1
-            ' A NULL method is shown and queried as "(null)".
+            ' A NULL method is shown as "(null)" and queried with IS NULL.
             If IsDBNull(ItemNameDt.Rows(RowI).Item("PayMethod")) Then
                 sTitle = "(null)"
             Else
@@ -257,7 +263,7 @@ Public Class frmCheckCashKc
                 Try
                     Dim objDr As SqlClient.SqlDataReader
                     Dim iCashIn As Double
-                    sSql = "SELECT sum(" & FieldName(fj) & ".PaySum) AS S1 FROM " & FieldName(fj) & " WHERE PayMethod=@PayMethod" & sWhere
+                    sSql = "SELECT sum(" & FieldName(fj) & ".PaySum) AS S1 FROM " & FieldName(fj) & If(IsDBNull(ItemNameDt.Rows(RowI).Item("PayMethod")), " WHERE PayMethod IS NULL", " WHERE PayMethod=@PayMethod") & sWhere
                     Dim objCmd As New SqlClient.SqlCommand(sSql, objConn)
                     objCmd.Parameters.AddWithValue("@PayMethod", sTitle)
                     objDr = objCmd.ExecuteReader(CommandBehavior.SingleRow)
