@@ -193,6 +193,7 @@ Public Class frmGoodsArcList
                   "ORDER BY GoodsTopID,GoodsSysID"
         FillOriginalTable(BaseArcDS, BaseKindDA, cmdText, "BaseKind")
         DataGridView2.Focus()
+        BaseArcDT.Clear()
         refCurBaseArcDt()
     End Sub
     Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
