@@ -172,11 +172,12 @@ Public Class frmGoodsArcSet1
         Dim r As Integer
         Dim ctl As Control
         Try
-            ' Pushes the control values into the row before checking them. A failure is only
-            ' reported, and the checks still run.
+            ' Pushes the control values into the row before checking them. A failure is
+            ' reported and the save stops.
             ArcOrIniBmb.EndCurrentEdit() '保证数据的规整性
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation Or MsgBoxStyle.OKOnly, "提示")
+            Exit Sub
         End Try
         For Each ctl In PalBox.Controls
             If CType(ctl.Tag, Integer) = 1 Then '是关联项
@@ -283,7 +284,7 @@ Public Class frmGoodsArcSet1
     Private Sub ctlPriceZ_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctlPriceZ.GotFocus
         ' Recomputed only for "普通单张纸" and only once a ton price has been entered.
         If ctlPaperTopKind.Text = "普通单张纸" Then
-            If ctlPriceD.Text <> "0" Then
+            If ctlPriceD.Text <> "0" AndAlso Trim(ctlWeight.Text) <> "" AndAlso ctlVersion.SelectedIndex <> -1 Then
                 ' Sheet price is weight × ZhiDuX × ZhiDuY × ton price / 10^12, rounded to three
                 ' decimals by the ×1000, CInt, /1000 steps. For example, 80, 787, 1092 and 6000
                 ' give 0.41251392, which is stored as 0.413.
@@ -295,7 +296,9 @@ Public Class frmGoodsArcSet1
     Private Sub ctlPriceD_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctlPriceD.LostFocus
         If ctlPaperTopKind.Text = "普通单张纸" Then
             ' Same sheet-price formula as on GotFocus, but it runs even when the ton price is "0".
-            ctlPriceZ.Text = CInt(1000 * (CDbl(ctlWeight.Text) * papersizeData(ctlVersion.SelectedIndex).ZhiDuX * papersizeData(ctlVersion.SelectedIndex).ZhiDuY * CDbl(ctlPriceD.Text) / 1000000000000)) / 1000
+            If Trim(ctlWeight.Text) <> "" AndAlso ctlVersion.SelectedIndex <> -1 Then
+                ctlPriceZ.Text = CInt(1000 * (CDbl(ctlWeight.Text) * papersizeData(ctlVersion.SelectedIndex).ZhiDuX * papersizeData(ctlVersion.SelectedIndex).ZhiDuY * CDbl(ctlPriceD.Text) / 1000000000000)) / 1000
+            End If
             If ctlPriDw.Text = "张" Then
                 ctlPriceJ.Text = ctlPriceZ.Text
             ElseIf ctlPriDw.Text = "令" Then
@@ -326,6 +329,7 @@ Public Class frmGoodsArcSet1
     Private Sub btnOther_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOther.Click
         Dim otherSet As New frmOtherSet
         otherSet.ShowDialog()
+        otherSet.Dispose()
         ' Reloads the brand and unit lists after the dialog closes.
         FillComboxPro()
     End Sub
