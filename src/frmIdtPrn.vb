@@ -41,7 +41,7 @@ Public Class frmIdtPrn
         ' MaxLength only limits typing, not text assigned in code, so appended terms are cut back
         ' here to 1024 characters.
         If txtCondition.Text.Length > txtCondition.MaxLength Then
-            txtCondition.Text = txtCondition.Text.Substring(1, txtCondition.MaxLength)
+            txtCondition.Text = txtCondition.Text.Substring(0, txtCondition.MaxLength)
         End If
     End Sub
 
