@@ -21,6 +21,8 @@ Public Class frmKaiZhi
     Private mResultyzY() As Integer
     Private mResultAFang() As Integer
     Private tag1 As String
+    Private mResultA As Integer
+    Private mResultB As Integer
 
     Private Sub btnNo_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
         Me.DialogResult = Windows.Forms.DialogResult.No
@@ -72,6 +74,8 @@ Public Class frmKaiZhi
         ReDim mResultyzX(4 * (arrayBound + 1) - 1)
         ReDim mResultyzY(4 * (arrayBound + 1) - 1)
         ReDim mResultAFang(4 * (arrayBound + 1) - 1)
+        mResultA = a
+        mResultB = b
 
         ' Items are added in result-slot order, so the selected item index equals the slot index,
         ' e.g. paper 2, method 3 is item 4 * 2 + 2 = 10.
@@ -199,13 +203,13 @@ Public Class frmKaiZhi
         Else
             pablr = mResultyzY(ListBox1.SelectedIndex) / 150
         End If
-        ' The job size is read from the text boxes now, without the trim, so edits made after
-        ' calculating change the drawing.
+        ' The job size is the one used for the stored layout, with the trim, so edits made after
+        ' calculating do not change the drawing.
         DrawCommRec(CRBrush, 8, 8, _
             mResultyzX(ListBox1.SelectedIndex), _
             mResultyzY(ListBox1.SelectedIndex), _
-            CDbl(txta.Text), _
-            CDbl(txtb.Text), _
+            mResultA, _
+            mResultB, _
             mResultKai(ListBox1.SelectedIndex), _
             mResultXGeshu(ListBox1.SelectedIndex), _
             mResultAFang(ListBox1.SelectedIndex), _
