@@ -14,6 +14,7 @@ Partial Public Class frmMain
     Private Sub GetPubVar()
         Dim PubConnection As New SqlConnection(PubConnString)
         PubConnection.Open()
+        Try
 
         Dim pubsql As String = "SELECT * FROM _sysShezhi ORDER BY xtID"
         Dim SetDateAdapter As SqlDataAdapter
@@ -48,7 +49,9 @@ Partial Public Class frmMain
 
         End Try
 
-        PubConnection.Close()
+        Finally
+            PubConnection.Close()
+        End Try
     End Sub
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
