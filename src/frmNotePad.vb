@@ -27,18 +27,24 @@ Partial Public Class frmNotePad
         TodayStr = String.Format("{0:MM\/dd\/yyyy}", Today.Date)
         strsql = "SELECT * FROM _NoteRec WHERE CONVERT(nvarchar,fTime,101) LIKE '%' + @TodayStr + '%' ORDER BY fTime"
         myConn = New SqlConnection(PubConnString)
-        myConn.Open()
-        myCmd = New SqlCommand(strsql, myConn)
-        myCmd.Parameters.AddWithValue("@TodayStr", TodayStr)
-        mydr = myCmd.ExecuteReader(CommandBehavior.SingleResult)
-        While mydr.Read()
-            ' Columns are read by position from SELECT *, so indexes 1, 2 and 4 depend on the
-            ' table's column order, not on names.
-            StrText += MayBeNullToString(mydr.GetValue(1)) & Space(2) & MayBeNullToString(mydr.GetValue(2)) & Space(2) & "说：" & vbCrLf & Space(2) & MayBeNullToString(mydr.GetValue(4)) & vbCrLf
-        End While
-        mydr.Close()
-        myConn.Close()
-        TextBox1.Text = StrText
+        mydr = Nothing
+        Try
+            myConn.Open()
+            myCmd = New SqlCommand(strsql, myConn)
+            myCmd.Parameters.AddWithValue("@TodayStr", TodayStr)
+            mydr = myCmd.ExecuteReader(CommandBehavior.SingleResult)
+            While mydr.Read()
+                ' Columns are read by position from SELECT *, so indexes 1, 2 and 4 depend on the
+                ' table's column order, not on names.
+                StrText += MayBeNullToString(mydr.GetValue(1)) & Space(2) & MayBeNullToString(mydr.GetValue(2)) & Space(2) & "说：" & vbCrLf & Space(2) & MayBeNullToString(mydr.GetValue(4)) & vbCrLf
+            End While
+            TextBox1.Text = StrText
+        Catch ex As Exception
+            ' A failed refresh keeps the current board; the next tick tries again.
+        Finally
+            If mydr IsNot Nothing Then mydr.Close()
+            myConn.Close()
+        End Try
 
     End Sub
 
@@ -58,15 +64,19 @@ Partial Public Class frmNotePad
         TodayStr = String.Format("{0:MM\/dd\/yyyy}", Today.Date)
         strsql = "SELECT * FROM _NoteRec WHERE CONVERT(nvarchar,fTime,101) LIKE '%' + @TodayStr + '%' ORDER BY fTime"
         myConn = New SqlConnection(PubConnString)
-        myConn.Open()
-        myCmd = New SqlCommand(strsql, myConn)
-        myCmd.Parameters.AddWithValue("@TodayStr", TodayStr)
-        mydr = myCmd.ExecuteReader(CommandBehavior.SingleResult)
-        While mydr.Read()
-            StrText += MayBeNullToString(mydr.GetValue(1)) & Space(2) & MayBeNullToString(mydr.GetValue(2)) & Space(2) & "说：" & vbCrLf & Space(2) & MayBeNullToString(mydr.GetValue(4)) & vbCrLf
-        End While
-        mydr.Close()
-        myConn.Close()
+        mydr = Nothing
+        Try
+            myConn.Open()
+            myCmd = New SqlCommand(strsql, myConn)
+            myCmd.Parameters.AddWithValue("@TodayStr", TodayStr)
+            mydr = myCmd.ExecuteReader(CommandBehavior.SingleResult)
+            While mydr.Read()
+                StrText += MayBeNullToString(mydr.GetValue(1)) & Space(2) & MayBeNullToString(mydr.GetValue(2)) & Space(2) & "说：" & vbCrLf & Space(2) & MayBeNullToString(mydr.GetValue(4)) & vbCrLf
+            End While
+        Finally
+            If mydr IsNot Nothing Then mydr.Close()
+            myConn.Close()
+        End Try
         TextBox1.Text = StrText
 
     End Sub
