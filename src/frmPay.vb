@@ -314,6 +314,10 @@ Public Class frmPay
             End If
         End If
         ' CDbl throws if the amount text is empty or not a number.
+        If Not IsNumeric(txtPaySum.Text) Then
+            MsgBox("请输入正确的金额！", MsgBoxStyle.Exclamation, "提示")
+            Return
+        End If
         If CDbl(txtPaySum.Text) = 0 Then
             msgboxReturnValue = MessageBox.Show("付/收金额为零，确实保存吗？", "询问",
                                               MessageBoxButtons.OKCancel, MessageBoxIcon.Question,
@@ -342,14 +346,14 @@ Public Class frmPay
             End If
             EndCurrentEditB(IdtPubBmb)
             UpdOriginalTable(usedIdtDS, usedIdtPubDA, tableName)
-            If tableName = "Pay_Sale" Or tableName = "Pay_Buy" Then
-                ' Orders or delivery notes are marked settled right after the voucher is written
-                ' and before HasErrors is checked below.
-                mdfForXdanStatus()  '修改已收款出库单标记
-            End If
             ' Buttons switch to the saved state only when the table holds no row errors.
             bRet = usedIdtPubDt.HasErrors()
             If bRet = False Then
+                If tableName = "Pay_Sale" Or tableName = "Pay_Buy" Then
+                    ' Orders or delivery notes are marked settled only after the voucher is
+                    ' written without row errors.
+                    mdfForXdanStatus()  '修改已收款出库单标记
+                End If
                 If isNewAdd Then
                     ' In edit mode Add stays disabled, so the form handles one voucher.
                     btnAdd.Enabled = True
