@@ -33,8 +33,11 @@ Public Class frmProcessArcSet
 
         '循环取得Panel里面的控件--------
         For Each ctl In Me.PaLBox.Controls
-            ' Only typed keys set isModified. A mouse pick in a combo does not.
+            ' Typed keys and a mouse pick in a combo set isModified.
             AddHandler ctl.KeyPress, AddressOf EditCtl_KeyPress
+            If TypeOf ctl Is ComboBox Then
+                AddHandler CType(ctl, ComboBox).SelectionChangeCommitted, AddressOf EditCtl_SelectionChangeCommitted
+            End If
             ' These fields come from the kind, so they change only through the kind panel.
             If ctl.Name = "ProcessNo" Or ctl.Name = "ProcessKind" Or ctl.Name = "ProcessPriceMode" Or ctl.Name = "ProcessMetering" Then
                 ctl.Enabled = False
@@ -99,6 +102,8 @@ Public Class frmProcessArcSet
         If Not DataGridView2.CurrentRow Is Nothing Then
             ' Single quotes in the kind name are doubled so it can sit inside the SQL literal.
             strSql = "SELECT * FROM " & ProcessTableName & " WHERE ProcessKind='" & Replace(CStr(ProcessKindDV(DataGridView2.CurrentRow.Index)("ProcessKind")), "'", "''") & "' ORDER BY Sys_RecordNo"
+        Else
+            strSql = "SELECT * FROM " & ProcessTableName & " WHERE 1=0"
         End If
 
         FillOriginalTable(ProcessArcDS, ProcessArcDA, strSql, ProcessTableName)
@@ -159,6 +164,9 @@ Public Class frmProcessArcSet
         If isModified Then
             MsgBox("请先保存工艺设置！", MsgBoxStyle.Exclamation, "提示")
             Exit Sub
+        End If
+        If Not Me.DataGridView2.CurrentRow Is Nothing Then
+            DataGridView2_CellClick(Me.DataGridView2, New DataGridViewCellEventArgs(0, Me.DataGridView2.CurrentRow.Index))
         End If
         ' ProcessArcDT holds only the selected kind's operations, so any row means this kind is
         ' still in use.
@@ -252,6 +260,7 @@ Public Class frmProcessArcSet
                 ' Both tables live in ProcessArcDS, so this also reverts pending kind rows.
                 ProcessArcDS.RejectChanges()         '放弃所有变更
                 isModified = False
+                isKindModified = False
             Case "Add"          '增加
                 If Me.isKindModified Then
                     MsgBox("请先保存工序设置！", MsgBoxStyle.Exclamation, "提示")
@@ -399,10 +408,15 @@ ExitProc:
         frm2.ShowDialog()
         If frm2.DialogResult = DialogResult.OK Then
             Me.ctlVerApply.Text = frm2.applyString
+            isModified = True
         End If
     End Sub
 
     Private Sub EditCtl_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+        isModified = True
+    End Sub
+
+    Private Sub EditCtl_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs)
         isModified = True
     End Sub
 
