@@ -104,6 +104,7 @@ Public Class frmPyCost
     Private Sub btnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         '先清除原来的
         usedIdtDS.Clear()
+        isNewAdd = True
         '产生一个新行并填写部分数据
         Dim Rowx As DataRow = usedIdtPubDt.NewRow
         '分析类型计算表序号
@@ -137,7 +138,7 @@ Public Class frmPyCost
             MsgBox("项目名称不能为空！", MsgBoxStyle.Exclamation, "提示")
             Exit Sub
         End If
-        If txtPaySum.Text = 0 Then
+        If Val(txtPaySum.Text) = 0 Then
             nResult = MessageBox.Show("付/收金额为零，确实保存吗？", "询问", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
             If nResult <> 1 Then Exit Sub
         End If
