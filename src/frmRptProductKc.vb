@@ -353,7 +353,7 @@ Public Class frmRptProductKc
         ' is given the shipped number's digit count, and CInt needs that number to fit in an
         ' Integer. When both numbers are equal, everything has shipped and the text stays empty.
         If mstrtInvIn <> "" And mstrtInvOut <> "" Then
-            If tstrtInvIn <> tstrtInvOut Then
+            If tstrtInvIn <> tstrtInvOut AndAlso tstrtInvOut <> "" Then
                 TextBox1.Text = "库存号码：" & _
                                 CompleteString(CStr(CInt(tstrtInvOut) + 1), tstrtInvOut.Length) & _
                                 "-" & tstrtInvIn
