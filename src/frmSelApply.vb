@@ -19,9 +19,9 @@ Public Class frmSelApply
         FillCheckListBox()
         Dim i As Int32
         For i = 0 To CheckedListBox1.Items.Count - 1
-            ' An item is ticked when its text appears anywhere in iniAplString, so iniAplString
-            ' must not be Nothing when the form loads.
-            If iniAplString.IndexOf(CStr(CheckedListBox1.Items(i))) <> -1 Then
+            ' An item is ticked when its text appears as a whole space-separated entry in
+            ' iniAplString; Nothing is treated as an empty string.
+            If (" " & iniAplString & " ").IndexOf(" " & CStr(CheckedListBox1.Items(i)) & " ") <> -1 Then
                 CheckedListBox1.SetItemChecked(i, True)
             End If
         Next
