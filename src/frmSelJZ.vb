@@ -40,6 +40,7 @@ Public Class frmSelJZ
                 ' The loaded table must have an IsSelect column. Every row starts unticked.
                 useJzDtlDt.Rows(i)("IsSelect") = False
             Next
+            useJzDtlDt.AcceptChanges()
         End If
     End Sub
 
@@ -84,10 +85,11 @@ Public Class frmSelJZ
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         ' GetChanges returns Nothing when no row was edited, so nothing is sent. Only idtJZFinish
         ' is written back, keyed by SelfNumber.
+        Me.BindingContext(DataGridView2.DataSource).EndCurrentEdit()
         Dim ModifyDt As DataTable = useJzDtlDt.GetChanges()
         If ModifyDt Is Nothing Then Exit Sub
         Try
-            Dim sCn As New SqlConnection(PubConnString)
+            Using sCn As New SqlConnection(PubConnString)
             sCn.Open()
             Dim i As Int32
             Dim IdtSelfNumberStr As String
@@ -105,7 +107,7 @@ Public Class frmSelJZ
                 UpdateCom.Parameters.AddWithValue("@SelfNumber", IdtSelfNumberStr)
                 UpdateCom.ExecuteNonQuery()
             Next
-            sCn.Close()
+            End Using
             MsgBox("保存成功！", MsgBoxStyle.Information, "提示")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "提示")
