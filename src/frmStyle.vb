@@ -161,6 +161,7 @@ Public Class frmStyle
         ' Commits the cell still being edited into the DataTable; otherwise the last typed value
         ' would miss the checks below and the save.
         DataGrid1.EndEdit(DataGrid1.TableStyles(0).GridColumnStyles(DataGrid1.CurrentCell.ColumnNumber), DataGrid1.CurrentCell.RowNumber, False)
+        Me.BindingContext(DataGrid1.DataSource, DataGrid1.DataMember).EndCurrentEdit()
         Dim myDt As DataTable = UpdateDS.Tables(struTableName)
 
         Dim i As Integer
