@@ -234,8 +234,8 @@ Public Class frmTypeINHt
                     End If
                 Next
 
-                ' CDbl raises an exception on blank or non-numeric text.
-                If CDbl(TextGoodsAmount.Text) = 0 Then
+                ' Blank or non-numeric text is caught before CDbl, which would raise an exception.
+                If Not IsNumeric(TextGoodsAmount.Text) OrElse CDbl(TextGoodsAmount.Text) = 0 Then
                     MsgBox("数量不能为零！", MsgBoxStyle.Exclamation, "提示")
                     GoTo Part_Exit
                 End If
@@ -526,6 +526,11 @@ Part_Exit:
         Try
             ' The header is written before the detail tables, all in one transaction. A failure in
             ' any table rolls back the whole order.
+            IndentIdtPubDA.AcceptChangesDuringUpdate = False
+            IndentIdtPaperDA.AcceptChangesDuringUpdate = False
+            IndentIdtYqDA.AcceptChangesDuringUpdate = False
+            IndentIdtYhDA.AcceptChangesDuringUpdate = False
+            IndentIdtOtherDA.AcceptChangesDuringUpdate = False
             IndentIdtPubDA.Update(IndentIdtDS, tableIdtName)
             IndentIdtPaperDA.Update(IndentIdtDS, "Idt_SaleIndent_PaperDtl")
             IndentIdtYqDA.Update(IndentIdtDS, "Idt_SaleIndent_YqDtl")
@@ -533,6 +538,7 @@ Part_Exit:
             IndentIdtOtherDA.Update(IndentIdtDS, "Idt_SaleIndent_OtherDtl")
 
             tt.Commit()
+            IndentIdtDS.AcceptChanges()
             success = 1
             errHaved = False
         Catch ex As Exception
@@ -590,7 +596,10 @@ Part_Exit:
             tblTemp.Rows(0)("CheckPerson") = CurrentUserName
             tblTemp.Rows(0)("IdtChkTime") = Now()
 
-            UpdAddedTable()
+            If UpdAddedTable() <> 1 Then
+                tblTemp.Rows(0).RejectChanges()
+                Exit Sub
+            End If
         End If
 
         MsgBox("已执行操作！", MsgBoxStyle.Exclamation, "提示")
@@ -726,7 +735,7 @@ Part_Exit:
     Private Sub txtGdsZj_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGdsZj.LostFocus, TextGoodsAmount.LostFocus
         ' With Option Strict Off, these texts are compared and divided as numbers. Example: an
         ' amount of 1200 and a quantity of 400 give a unit price of 3.
-        If txtGdsZj.Text <> 0 AndAlso TextGoodsAmount.Text <> 0 Then
+        If IsNumeric(txtGdsZj.Text) AndAlso IsNumeric(TextGoodsAmount.Text) AndAlso txtGdsZj.Text <> 0 AndAlso TextGoodsAmount.Text <> 0 Then
             Dim goodsUnitPrice As Double = txtGdsZj.Text / TextGoodsAmount.Text
 
             txtGdsDj.Text = CStr(goodsUnitPrice)
@@ -822,4 +831,7 @@ Part_Exit:
         IndentIdtOtherBmb.EndCurrentEdit()
     End Sub
 
+    Private Sub frmTypeINHt_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+        usedIdtCN.Close()
+    End Sub
 End Class
