@@ -541,12 +541,18 @@ Public Class frmTypeINPro
             ' The header is written first, then paper, finishing, prepress and other costs. Any
             ' failure rolls back all five tables together, and the rows keep their pending state
             ' so the user can correct them and save again.
+            IndentIdtPubDA.AcceptChangesDuringUpdate = False
+            IndentIdtPaperDA.AcceptChangesDuringUpdate = False
+            IndentIdtYhDA.AcceptChangesDuringUpdate = False
+            IndentIdtYqDA.AcceptChangesDuringUpdate = False
+            IndentIdtOtherDA.AcceptChangesDuringUpdate = False
             IndentIdtPubDA.Update(IndentIdtDS, tableIdtName)
             IndentIdtPaperDA.Update(IndentIdtDS, "Idt_SaleIndent_PaperDtl")
             IndentIdtYhDA.Update(IndentIdtDS, "Idt_SaleIndent_YhDtl")
             IndentIdtYqDA.Update(IndentIdtDS, "Idt_SaleIndent_YqDtl")
             IndentIdtOtherDA.Update(IndentIdtDS, "Idt_SaleIndent_OtherDtl")
             sqlTran.Commit()
+            IndentIdtDS.AcceptChanges()
             sucUpdated = 1
             errHaved = False '恢复 errHaved 为 假
         Catch Ex As Exception
@@ -695,10 +701,12 @@ Public Class frmTypeINPro
                     ElseIf CStr(PaperDtlDt.Rows(rowNbr)("GoodsTopID")) = "普通卷筒纸" Then
                         jiTaiHeight = MayBeNullToString(PaperDtlDt.Rows(rowNbr)("UnitJiTai"))
                         If comYsJitai.FindString(jiTaiHeight) = -1 Then
+                            ' While saving, the exception stops the save and the caller shows the
+                            ' message.
+                            If savIng = True Then Throw New Exception("请确定印刷机台")
                             MsgBox("请确定印刷机台", MsgBoxStyle.Exclamation, "提示")
                             ' This leaves the whole recalculation, not just this row. Later rows,
-                            ' the totals and the balance row keep their old values, and the caller
-                            ' gets no exception.
+                            ' the totals and the balance row keep their old values.
                             Exit Sub
                         Else
                             ' The index found in comYsJitai is used to read comYsJizc. The two
@@ -1165,4 +1173,8 @@ Public Class frmTypeINPro
         idtPrnClass.ResultPageSet()
     End Sub
 #End Region
+
+    Private Sub frmTypeINPro_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+        usedIdtCN.Close()
+    End Sub
 End Class
