@@ -221,9 +221,9 @@ Public Class frmTypeINx
                         If tableIdtName = "Idt_ProductIn" Or tableIdtName = "Idt_ProductOut" Then
 
                             ' OrElse keeps the amount from being converted when the goods name is
-                            ' already null. A null amount with a goods name present still throws
-                            ' in CDbl.
+                            ' already null. A null amount is caught before it reaches CDbl.
                             If usedIdtDtlDt.Rows(i)("GoodsName").GetType().ToString = "System.DBNull" _
+                            OrElse IsDBNull(usedIdtDtlDt.Rows(i)("GoodsAmount")) _
                             OrElse CDbl(usedIdtDtlDt.Rows(i)("GoodsAmount")) = 0 Then
 
                                 MsgBox("明细项目中品名不能为空，数量不能为零！", MsgBoxStyle.Exclamation, "提示")
@@ -701,11 +701,15 @@ EndSub:
         usedIdtDtlDA.DeleteCommand.Transaction = tran
         usedIdtDtlDA.InsertCommand.Transaction = tran
 
+        usedIdtPubDA.AcceptChangesDuringUpdate = False
+        usedIdtDtlDA.AcceptChangesDuringUpdate = False
+
         Try
             usedIdtPubDA.Update(usedIdtDS, tableIdtName)
             usedIdtDtlDA.Update(usedIdtDS, tableIdtName & "_Dtl")
 
             tran.Commit()
+            usedIdtDS.AcceptChanges()
 
             rtn = 1
 
@@ -734,7 +738,11 @@ EndSub:
             ' edits and cleared cells leave the totals as they were.
             If CbxDataGridView1.UserDGView.CurrentCell.ValueType.ToString = "System.Double" Or CbxDataGridView1.UserDGView.CurrentCell.ValueType.ToString = "System.Int32" Then
                 If IsDBNull(CbxDataGridView1.UserDGView.CurrentCell.Value) = False Then
-                    Call CompleteFieldItem(False)
+                    Try
+                        Call CompleteFieldItem(False)
+                    Catch exp As InvalidCastException
+                        ' A row still missing a number leaves the totals as they were.
+                    End Try
 
                 End If
 
@@ -1152,6 +1160,7 @@ EndSub:
     ''' Closing a product form refreshes the list of the form that opened it, if one was given.
     ''' </summary>
     Private Sub frmTypeINx_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+        usedIdtCN.Close()
         If tableIdtName = "Idt_ProductOut" Or tableIdtName = "Idt_ProductIn" Then
             If Not Me.useProuductForm Is Nothing Then
                 Me.useProuductForm.RefList_Click()
