@@ -34,7 +34,7 @@ Public Class frmUsers
 
         UsersDT = UsersDS.Tables("_AllUsers")
         UsersDv = New DataView(UsersDT)
-        UsersBmb = Me.BindingContext(UsersDS, "_AllUsers")
+        UsersBmb = Me.BindingContext(UsersDv)
 
         'DataGridView1
         DataGridView1.AutoGenerateColumns = False
