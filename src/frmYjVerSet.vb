@@ -196,7 +196,8 @@ Public Class frmYjVerSet
                 End If
 
             Case "Store" '粘贴
-                If Not dtRowC Is Nothing Then
+                If Not dtRowC Is Nothing AndAlso dtRowC.Row.RowState <> DataRowState.Deleted _
+                    AndAlso dtRowC.Row.RowState <> DataRowState.Detached Then
                     Dim newRow As DataRow
                     Dim i As Integer
 
@@ -223,6 +224,7 @@ Public Class frmYjVerSet
                     ListStructDt = InstanceReadOnlyDt("SELECT * FROM Stru_" & tableArcOrIniName & " ORDER BY FieldID")
                     SetAllGrdStyleB(0, 0, DataGridView1, ListStructDt)
                 End If
+                tempForm.Dispose()
 
             Case "Exit" '退出窗体
                 If isModified Then
@@ -250,6 +252,7 @@ endsub:
         If newfrm.DialogResult = Windows.Forms.DialogResult.OK Then
             ctlVerApply.Text = newfrm.applyString
         End If
+        newfrm.Dispose()
     End Sub
 
     Private Sub mnuPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPrint.Click
