@@ -17,6 +17,7 @@ Partial Public Class frmZhuangDingSet
     Dim EditBmb As BindingManagerBase
 
     Dim WithEvents ctlVerApply As System.Windows.Forms.TextBox
+    Private isApplyEditing As Boolean = False   '由btnApply对话框改写ctlVerApply时为True
     Dim ListStructDt As DataTable
 
 
@@ -51,7 +52,7 @@ Partial Public Class frmZhuangDingSet
     End Sub
 
     Private Sub ctlVerApply_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctlVerApply.TextChanged
-        isModified = True
+        If isApplyEditing Then isModified = True
     End Sub
 
     Private Sub EditCtl_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
@@ -218,7 +219,9 @@ Partial Public Class frmZhuangDingSet
         selApplyForm.iniAplString = ctlVerApply.Text
         selApplyForm.ShowDialog()
         If selApplyForm.DialogResult = DialogResult.OK Then
+            isApplyEditing = True
             ctlVerApply.Text = selApplyForm.applyString
+            isApplyEditing = False
         End If
     End Sub
 
