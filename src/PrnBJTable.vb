@@ -16,7 +16,6 @@ Public Class PrnBJTable
     ''' modal, so this returns only after it is closed.
     ''' </summary>
     Public Sub PrnResult(ByVal txtRes() As String, ByVal bzh As Integer, ByVal zzh As Integer)
-        AddHandler pdoc2.PrintPage, AddressOf pdoc2_PrintPage
         pdoc2.DocumentName = "报价单"
 
         txtResult = txtRes
@@ -36,6 +35,7 @@ Public Class PrnBJTable
         PrintPreviewDialog.PrintPreviewControl.Zoom = 1
         PrintPreviewDialog.Document = pdoc2
         PrintPreviewDialog.ShowDialog()
+        PrintPreviewDialog.Dispose()
 
     End Sub
 
@@ -134,7 +134,7 @@ Public Class PrnBJTable
         Dim Msg() As String = txtResult(16).Split(KeyChar, 12)     '处理数据
         For i = 0 To UBound(Msg)      '换行
             e.Graphics.DrawString(Msg(i), lFont, Brushes.Black, leftMargin, topMargin)
-            topMargin += 10
+            topMargin += lFont.GetHeight(e.Graphics)
         Next
 
         ' The company block starts no higher than 950 but moves down when the notes run longer.
@@ -155,5 +155,8 @@ Public Class PrnBJTable
         e.Graphics.DrawLine(Pens.Black, leftMargin + 360 + 100, topMargin + 15, leftMargin + 720, topMargin + 15)
 
         e.HasMorePages = False  '表示打印工作完成
+        tbFont.Dispose()
+        tFont.Dispose()
+        lFont.Dispose()
     End Sub
 End Class
