@@ -134,6 +134,7 @@ Public Class frmOtherSet
         usedNewAddDA.DeleteCommand.Transaction = userTr
         usedNewAddDA.InsertCommand.Transaction = userTr
         Try
+            usedNewAddDA.AcceptChangesDuringUpdate = False
             usedNewAddDA.Update(usedNewAddDS, "_EnumClass")
             retValue = 1
         Catch myex As Exception
@@ -147,6 +148,7 @@ Public Class frmOtherSet
             ' Update succeeded.
             If Not (userTr Is Nothing) Then
                 userTr.Commit()
+                usedNewAddDS.AcceptChanges()
                 userTr = Nothing
             End If
         End Try
