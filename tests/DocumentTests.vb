@@ -259,10 +259,13 @@ Public Class DocumentTests
         f.usedIdtDtlDt.Rows(0)("GoodsAmount") = 1000
         f.usedIdtDtlDt.Rows(0)("GoodsName") = DBNull.Value
         ClickTool(f.ToolBar1, "Save")
+        f.usedIdtDtlDt.Rows(0)("GoodsName") = "产品画册"
+        f.usedIdtDtlDt.Rows(0)("GoodsAmount") = DBNull.Value
+        ClickTool(f.ToolBar1, "Save")
         f.Close()
         list.Close()
         Assert.Equal(0, db.Scalar("SELECT count(*) FROM Idt_ProductIn"))
-        Assert.Equal({"明细项目中品名不能为空，数量不能为零！", "明细项目中品名不能为空，数量不能为零！"}, Modal.Messages)
+        Assert.Equal({"明细项目中品名不能为空，数量不能为零！", "明细项目中品名不能为空，数量不能为零！", "明细项目中品名不能为空，数量不能为零！"}, Modal.Messages)
     End Sub
 
     <Fact>

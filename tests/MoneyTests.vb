@@ -93,6 +93,17 @@ Public Class PayTests
     End Sub
 
     <Fact>
+    Public Sub AVoucherWhoseAmountIsNoNumberIsRefused()
+        Dim f = OpenPay("Pay_Sale")
+        f.ComClientName.SelectedIndex = f.ComClientName.FindStringExact("示例收付客户")
+        f.txtPaySum.Text = ""
+        f.btnSave.PerformClick()
+        Assert.True(f.btnSave.Enabled)
+        f.Close()
+        Assert.Equal({"请输入正确的金额！"}, Modal.Messages)
+    End Sub
+
+    <Fact>
     Public Sub OutsourcingPaymentNeedsAClientAsksOnZeroAndVoids()
         db.Execute("INSERT INTO Idt_Wjg_Ys (SelfNumber, ClientName) VALUES (@a, @c)", "YF2024030001", "示例收付装订厂")
         db.Execute("INSERT INTO Idt_Wjg_Ys_Dtl (Sys_RecordNo, SelfNumber, UnitSum) VALUES (1, @a, 150)", "YF2024030001")
@@ -166,6 +177,26 @@ Public Class CostTests
         Assert.Equal(before, db.Scalar("SELECT count(*) FROM Pay_Cost"))
         Assert.Equal({"项目名称不能为空！", "付/收金额为零，确实保存吗？"}, Modal.Messages)
     End Sub
+
+    <Fact>
+    Public Sub AVoucherAddedAfterOneIsEditedTakesTheNextNumber()
+        Dim edited = "FY" & month & "0050"
+        db.Execute("INSERT INTO Pay_Cost (SelfNumber, BillDate, AccSub, PaySum) VALUES (@n, @d, N'管理费用', 10)", edited, Now)
+        Try
+            Dim f As New frmPyCost With {.tableName = "Pay_Cost", .isNewAdd = False, .modifySelfNumber = edited}
+            f.Show()
+            f.txtPaySum.Text = "20"
+            f.btnSave.PerformClick()
+            f.btnAdd.PerformClick()
+            f.Comkm.Text = "管理费用"
+            f.txtPaySum.Text = "30"
+            f.btnSave.PerformClick()
+            f.Close()
+            Assert.Equal({edited, "FY" & month & "0051"}, db.Rows("SELECT SelfNumber FROM Pay_Cost WHERE PaySum IN (20, 30) ORDER BY PaySum").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
+        Finally
+            db.Execute("DELETE FROM Pay_Cost WHERE SelfNumber>=@n", edited)
+        End Try
+    End Sub
 End Class
 
 ''' <summary>The cash-flow statement (frmCheckCashKc) over the five payment tables.</summary>
@@ -203,6 +234,24 @@ Public Class CashTests
         f.mnuPrintView.PerformClick()
         Assert.Equal({1}, pages)
         f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BillsWithoutAPaymentMethodAreShownUnderNull()
+        db.Execute("INSERT INTO Pay_Cost (SelfNumber, BillDate, ClientName, AccSub, PaySum) VALUES (@n, @d, @c, @s, 30)", "FY2024030009", New Date(2024, 3, 6), "示例收付客户", "其他收入")
+        Try
+            Dim f As New frmCheckCashKc
+            f.Show()
+            f.TreeView1.SelectedNode = f.TreeView1.Nodes(0)
+            Dim all = Report(f)
+            Choose(f.TreeView1, "(null)")
+            Dim bills = Report(f)
+            f.Close()
+            Assert.Equal("总计   1200 480 720", all.Last())
+            Assert.Equal({"No1  其他收入 0 30 -30", "总计   0 30 -30"}, bills)
+        Finally
+            db.Execute("DELETE FROM Pay_Cost WHERE SelfNumber=@n", "FY2024030009")
+        End Try
     End Sub
 
     <Fact>
@@ -377,6 +426,23 @@ Public Class MaintenanceTests
         Assert.Equal({Today, Today}, {done(0)("ActDate"), done(0)("CheckDate")})
         Assert.Equal(1, done.Count)
         Assert.Equal({"该项还未进行过保养！", "确实进行吗？", "您已对该项进行过保养！", "确实进行吗？", "该项已通过检查，不能继续进行保养！", "该条目已过期，不能继续进行保养！"}, Modal.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub AMaintainerWhoseNameHoldsTheUsersDoesNotBlockIt()
+        db.Execute("INSERT INTO Machine_Plan (Sys_RecordNo, BillDate, MachineName, BaoyangZhouqi, BaoyangRenshu, MachinePerson, IsFinish) VALUES (21, @d, @m, 7, 1, @p, 1)", Today, "装订机", ",sysadmin")
+        Try
+            Dim f = Open()
+            f.chkSts_2.Checked = True
+            f.btnHistory.PerformClick()
+            Choose(f, "装订机")
+            f.btnBaoyang.PerformClick()
+            f.Close()
+            Assert.Equal(",sysadmin,admin", db.Scalar("SELECT MachinePerson FROM Machine_Plan WHERE Sys_RecordNo=21"))
+            Assert.Equal({"确实进行吗？"}, Modal.Messages)
+        Finally
+            db.Execute("DELETE FROM Machine_Plan WHERE Sys_RecordNo=21")
+        End Try
     End Sub
 
     <Fact>

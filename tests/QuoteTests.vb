@@ -38,6 +38,21 @@ Public Class QuoteTests
     End Function
 
     <Fact>
+    Public Sub APaperWithoutAWeightLeavesTheQuoteWindowOpen()
+        db.Execute("INSERT INTO GoodsArc_Buy (GoodsTopID, GoodsName, GoodsVersion, GoodsSize, GoodsSizeX, GoodsSizeY, GoodsPriceD, GoodsPriceZ, IsBJUsed) VALUES (N'普通单张纸', N'无克重纸', 0, 0, 787, 1092, 6000, 0.5, 1)")
+        Try
+            Using f As New frmJiaHua
+                f.Show()
+                Dim papers = f.ComNei1Zhi.Items.Cast(Of String)().ToArray()
+                Assert.Contains("128克进口大度铜版纸", papers)
+                Assert.DoesNotContain("无克重纸", papers)
+            End Using
+        Finally
+            db.Execute("DELETE FROM GoodsArc_Buy WHERE GoodsName=@n", "无克重纸")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub BrochureIsPricedSavedAndOrdered()
         Dim f = OpenBrochure()
         f.btnSuan.PerformClick()

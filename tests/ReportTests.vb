@@ -52,6 +52,15 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub AClientWithoutASalespersonKeepsTheClientTree()
+        db.Execute("INSERT INTO Arc_Client_Sale (ClientName, ClientLx) VALUES (N'无业务员客户', N'无业务员类型')")
+        Dim f = Open("Stru_Rpt_Debt_SaleClient")
+        Choose(f.TreeView1, "无业务员类型")
+        Assert.Equal({"无业务员客户"}, f.TreeView1.SelectedNode.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub ReceivablesByDeliveryNoteCountTheNoteEntered()
         db.Execute("INSERT INTO Arc_Client_Sale (ClientName, ClientLx, SalesPerson, InitDebt) VALUES (N'出库客户', N'出版社', N'出库甲', 100)")
         db.Execute("INSERT INTO Arc_CliChild (ClientName, ShopName) VALUES (N'出库客户', N'出库客户门市')")
