@@ -212,7 +212,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' The menu item and the LinkLc2 link share this handler, so both need permission P01.
     ''' </summary>
-    Private Sub MsMsMenuI51_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MsMenuI51.Click, LinkLc2.Click
+    Private Sub MsMenuI51_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MsMenuI51.Click, LinkLc2.Click
         Dim havePermit As Boolean = Module5.havePermit("P01", CurrentUserName)
         ' The permission check comes before the wait cursor, so a refused request never changes
         ' the cursor.

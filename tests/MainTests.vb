@@ -10,7 +10,7 @@ Public Class MainTests
 
     ''' <summary>Each handler of frmMain that opens a window: handler|right|window|fields the handler sets.</summary>
     Private Shared ReadOnly Handlers As String() = {
-        "MsMsMenuI51_Click|P01|frmUsers|",
+        "MsMenuI51_Click|P01|frmUsers|",
         "MsMenuI52_Click||frmPassWord|",
         "MsMenuI55_Click|P18|frmIdtInfo|",
         "MsMenuI57_Click|P17|frmOtherSet|",
