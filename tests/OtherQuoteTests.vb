@@ -4,7 +4,7 @@
 ''' copy × sheet price × (run + spoilage) / sheet kai, spoilage = fixed × colours + run × colours × %;
 ''' printing and plates by tier; 对开机 spoils 80 a colour, 四开机 50, both 0.5 %.
 ''' </summary>
-Public Class QuoteTests2
+Public Class OtherQuoteTests
     Implements IClassFixture(Of DatabaseFixture)
     Private ReadOnly db As DatabaseFixture
 
