@@ -28,7 +28,7 @@ Module MdlGetAllData
             ReDim Preserve YjGuige(0 To n)
             ' A row missing any of its columns is still kept, filled with empty and zero values, so
             ' element n stays aligned with the nth row of the ORDER BY.
-            If drs.IsDBNull(0) OrElse drs.IsDBNull(1) OrElse drs.IsDBNull(2) OrElse drs.IsDBNull(3) OrElse drs.IsDBNull(4) OrElse drs.IsDBNull(5) Then
+            If HasNull(drs) Then
                 YjGuige(n).YJGGName = ""
                 YjGuige(n).YJa = 0
                 YjGuige(n).YJb = 0
@@ -94,8 +94,7 @@ Module MdlGetAllData
             ReDim Preserve zhiPrice(0 To n)
             ' Every column is checked. If any is null, the whole entry is
             ' zeroed, including price and weight.
-            If drs.IsDBNull(0) OrElse drs.IsDBNull(1) OrElse drs.IsDBNull(2) OrElse drs.IsDBNull(3) OrElse drs.IsDBNull(4) _
-            OrElse drs.IsDBNull(5) OrElse drs.IsDBNull(6) OrElse drs.IsDBNull(7) Then
+            If HasNull(drs) Then
                 zhiPrice(n).ZhiName = ""
                 zhiPrice(n).ZhiGuige = 0
                 zhiPrice(n).ZhiSize = 0
@@ -133,8 +132,7 @@ Module MdlGetAllData
             ReDim Preserve YinQianPrice(0 To n)
             ' YqGxName takes ProcessKind, YqName takes ProcessName and YqKind takes
             ' ProcessPriceMode. The mapping follows column position, not name.
-            If drs.IsDBNull(0) OrElse drs.IsDBNull(1) OrElse drs.IsDBNull(2) OrElse drs.IsDBNull(3) OrElse drs.IsDBNull(4) OrElse drs.IsDBNull(5) OrElse drs.IsDBNull(6) _
-            OrElse drs.IsDBNull(7) OrElse drs.IsDBNull(8) OrElse drs.IsDBNull(9) OrElse drs.IsDBNull(10) OrElse drs.IsDBNull(11) OrElse drs.IsDBNull(12) Then
+            If HasNull(drs) Then
                 YinQianPrice(n).YqGxName = ""
                 YinQianPrice(n).YqName = ""
                 YinQianPrice(n).YqKind = 0
@@ -183,9 +181,7 @@ Module MdlGetAllData
             ' The check covers every column, from the name up to ProcessPS. If any of
             ' them is null, the whole row is zeroed, including tiers 4 and 5, the price and
             ' ProcessPS.
-            If drs.IsDBNull(0) OrElse drs.IsDBNull(1) OrElse drs.IsDBNull(2) OrElse drs.IsDBNull(3) OrElse drs.IsDBNull(4) _
-            OrElse drs.IsDBNull(5) OrElse drs.IsDBNull(6) OrElse drs.IsDBNull(7) OrElse drs.IsDBNull(8) OrElse drs.IsDBNull(9) _
-            OrElse drs.IsDBNull(10) OrElse drs.IsDBNull(11) OrElse drs.IsDBNull(12) OrElse drs.IsDBNull(13) OrElse drs.IsDBNull(14) OrElse drs.IsDBNull(15) OrElse drs.IsDBNull(16) Then
+            If HasNull(drs) Then
                 YinshuaPrice(n).YsName = ""
                 YinshuaPrice(n).YsKind = ""
                 YinshuaPrice(n).YsFangFix = 0
@@ -242,8 +238,7 @@ Module MdlGetAllData
         Do While drs.Read
             n = n + 1
             ReDim Preserve YinHouPrice(0 To n)
-            If drs.IsDBNull(0) OrElse drs.IsDBNull(1) OrElse drs.IsDBNull(2) OrElse drs.IsDBNull(3) OrElse drs.IsDBNull(4) OrElse drs.IsDBNull(5) OrElse drs.IsDBNull(6) _
-            OrElse drs.IsDBNull(7) OrElse drs.IsDBNull(8) OrElse drs.IsDBNull(9) OrElse drs.IsDBNull(10) OrElse drs.IsDBNull(11) OrElse drs.IsDBNull(12) Then
+            If HasNull(drs) Then
                 ' Same layout and defaults as the pre-press table, filled from YinHou_Process
                 ' instead.
                 YinHouPrice(n).YinHouGxName = ""
@@ -293,8 +288,7 @@ Module MdlGetAllData
             ReDim Preserve ZhuangDingPrice(0 To n)
             ' ZDName takes ProcessKind. A row is defaulted when that column or any other column is
             ' null.
-            If drs.IsDBNull(0) OrElse drs.IsDBNull(1) OrElse drs.IsDBNull(2) OrElse drs.IsDBNull(3) OrElse drs.IsDBNull(4) OrElse drs.IsDBNull(5) _
-            OrElse drs.IsDBNull(6) OrElse drs.IsDBNull(7) OrElse drs.IsDBNull(8) OrElse drs.IsDBNull(9) OrElse drs.IsDBNull(10) Then
+            If HasNull(drs) Then
                 ZhuangDingPrice(n).ZDName = ""
                 ZhuangDingPrice(n).ZDPrice1 = 0
                 ZhuangDingPrice(n).ZDPrice2 = 0
@@ -325,4 +319,12 @@ Module MdlGetAllData
         BuDingCn.Close()
         End Using
     End Sub
+
+    ''' <summary>True when any column of the reader's current row is NULL.</summary>
+    Private Function HasNull(ByVal drs As SqlClient.SqlDataReader) As Boolean
+        For i As Integer = 0 To drs.FieldCount - 1
+            If drs.IsDBNull(i) Then Return True
+        Next
+        Return False
+    End Function
 End Module
