@@ -103,17 +103,17 @@ Public Class PrnBJTable
         Dim Zifu() As String = txtResult(10).Split(KeyChar, 40)
 
         For i = 0 To UBound(Zifu)
-            ' The rules are 50 tall but the cursor moves only zhenwenZh, so successive rules
+            ' The rules are 50 tall but the cursor moves one font height, so successive rules
             ' overlap into one continuous cell border.
             e.Graphics.DrawLine(Pens.Black, leftMargin, topMargin, leftMargin, topMargin + 50)
             e.Graphics.DrawLine(Pens.Black, leftMargin + 120, topMargin, leftMargin + 120, topMargin + 50)
             e.Graphics.DrawString(Zifu(i), lFont, Brushes.Black, leftMargin + 130, topMargin + 15)
             e.Graphics.DrawLine(Pens.Black, leftMargin + 720, topMargin, leftMargin + 720, topMargin + 50)
-            topMargin += zhenwenZh
+            topMargin += lFont.GetHeight(e.Graphics)
         Next
-        ' This brings the closing rule to the bottom of the last 50-tall rules. For example, 3
-        ' items at size 10 move 30 in the loop and 40 here, for 70 in all.
-        topMargin += 50 - zhenwenZh
+        ' This brings the closing rule to the bottom of the last 50-tall rules, 50 below the top
+        ' of the last item's row.
+        topMargin += 50 - lFont.GetHeight(e.Graphics)
         e.Graphics.DrawLine(Pens.Black, leftMargin, topMargin, leftMargin + 720, topMargin)
         topMargin += 20
         e.Graphics.DrawString("开票方式：", lFont, Brushes.Black, leftMargin, topMargin)

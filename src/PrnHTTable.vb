@@ -159,17 +159,17 @@ Public Class PrnHTTable
         Dim Zifu() As String = txtResult(10).Split(KeyChar, 40)
 
         For i = 0 To UBound(Zifu)
-            ' The rules are 50 tall but the step is zhenwenZh, so they overlap into continuous
-            ' cell sides.
+            ' The rules are 50 tall but the step is the font's height, so they overlap into
+            ' continuous cell sides.
             e.Graphics.DrawLine(Pens.Black, leftMargin, topMargin, leftMargin, topMargin + 50)
             e.Graphics.DrawLine(Pens.Black, leftMargin + 120, topMargin, leftMargin + 120, topMargin + 50)
             e.Graphics.DrawString(Zifu(i), lFont, Brushes.Black, leftMargin + 130, topMargin + 15)
             e.Graphics.DrawLine(Pens.Black, leftMargin + 720, topMargin, leftMargin + 720, topMargin + 50)
-            topMargin += zhenwenZh
+            topMargin += lFont.GetHeight(e.Graphics)
         Next
-        ' This lines up the closing rule with the bottom of the last 50-tall rules. For example, 2
-        ' items at size 12 move 24, then 38 here, for 62 in all.
-        topMargin += 50 - zhenwenZh
+        ' This lines up the closing rule with the bottom of the last 50-tall rules, 50 below the
+        ' top of the last item's row.
+        topMargin += 50 - lFont.GetHeight(e.Graphics)
         e.Graphics.DrawLine(Pens.Black, leftMargin, topMargin, leftMargin + 720, topMargin)
         topMargin += 20
         e.Graphics.DrawString("开票方式：", lFont, Brushes.Black, leftMargin, topMargin)

@@ -132,6 +132,22 @@ Public Class QuoteTests
         Assert.Equal({"4 240", "16 960"}, db.Rows(plates, "零帖1", "内页").Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", r.ItemArray)))
     End Sub
 
+    ''' <summary>
+    ''' How many lines of text the requirements cell of the previewed page holds: the ink bands
+    ''' between its value column's rules, in the cell between the table's last two full-width rules.
+    ''' </summary>
+    Private Shared Function RequirementLines(d As PrintPreviewDialog) As Integer
+        Dim pc As New Drawing.Printing.PreviewPrintController
+        d.Document.PrintController = pc
+        d.Document.Print()
+        Dim page = CType(pc.GetPreviewPageInfo()(0).Image, Drawing.Bitmap)
+        Dim ink = Function(x As Integer, y As Integer) page.GetPixel(x, y).R < 128
+        Dim rules = Enumerable.Range(0, page.Height).Where(Function(y) ink(60, y) AndAlso ink(400, y) AndAlso ink(760, y)).ToList()
+        Dim inked = Enumerable.Range(rules(rules.Count - 2) + 2, rules.Last() - rules(rules.Count - 2) - 3).
+            Select(Function(y) Enumerable.Range(180, 580).Any(Function(x) ink(x, y))).ToList()
+        Return Enumerable.Range(0, inked.Count).Count(Function(i) inked(i) AndAlso (i = 0 OrElse Not inked(i - 1)))
+    End Function
+
     <Fact>
     Public Sub QuoteIsFoundByDateAndClientAndPrintedWithItsOwnRows()
         For Each q In {({"BJ2024030001", "华文出版社", "周明", New Date(2024, 3, 5), "128克进口大度铜版纸", "骑马钉"}),
@@ -152,7 +168,7 @@ Public Class QuoteTests
         Ui.ClickTool(f.ToolBar1, "List")
         Assert.Equal({"BJ2024030001"}, Column(f.DataGridView1, "SelfNumber"))
 
-        Dim memo = "", printer = "", pages = 0
+        Dim memo = "", printer = "", pages = 0, lines As New List(Of Integer)
         Modal.Drive(Of frmIdtPrn)(Sub(p)
                                       memo = p.txtYaoqiu.Text
                                       Modal.Drive(Of PrintPreviewDialog)(Sub(d)
@@ -166,6 +182,17 @@ Public Class QuoteTests
                                                                              d.DialogResult = DialogResult.OK
                                                                          End Sub)
                                       p.btnPrint.PerformClick()
+                                      ' Requirements typed on two lines (Enter types a line feed here) print on two
+                                      ' lines, in the quotation and in the contract.
+                                      p.txtYaoqiu.Text = "覆膜" & vbLf & "烫金"
+                                      For Each kind In {p.RdbBj, p.RdbHt}
+                                          kind.Checked = True
+                                          Modal.Drive(Of PrintPreviewDialog)(Sub(d)
+                                                                                 lines.Add(RequirementLines(d))
+                                                                                 d.DialogResult = DialogResult.OK
+                                                                             End Sub)
+                                          p.btnPrint.PerformClick()
+                                      Next
                                       p.btnCancel.PerformClick()
                                   End Sub)
         Ui.ClickTool(f.ToolBar1, "Print")
@@ -173,6 +200,7 @@ Public Class QuoteTests
         ' The notes list the chosen quote's own paper, items and binding, none of the other's.
         Assert.Equal("内页 16页，用128克进口大度铜版纸。PS版晒版 " & vbCrLf & "装订方式：骑马钉", memo)
         Assert.Equal({"PDF", "1"}, {printer, CStr(pages)})
+        Assert.Equal({2, 2}, lines)
         Assert.Empty(Modal.Messages)
     End Sub
 End Class
